@@ -1,0 +1,6 @@
+Partial Public Class ProductShortCodes
+    Partial Public Class MachineModels
+        Partial Public Class Variante6403
+        End Class 'Partial Public Class Variante6403
+    End Class
+End Class

@@ -1,0 +1,60 @@
+Partial Class DosierungHeiss
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents cboMotorgruppe As System.Windows.Forms.ComboBox
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents fraProdukt As System.Windows.Forms.GroupBox
+    Friend WithEvents fraProduktmenge As System.Windows.Forms.GroupBox
+    Friend WithEvents dupProduktmotormenge As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents fraProduktlaufzeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupProduktmotorlaufzeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents fraProduktwartezeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupProduktmotorwartezeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents cmdErsetzenProdukt As System.Windows.Forms.Button
+    Friend WithEvents fraVentil As System.Windows.Forms.GroupBox
+    Friend WithEvents fraWassermenge As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents dupVentilMenge As System.Windows.Forms.NumericUpDown
+    Friend WithEvents fraWasserlaufzeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupVentillaufzeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents fraWasserwartezeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupVentilwartezeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents cmdErsetzenVentil As System.Windows.Forms.Button
+    Friend WithEvents fraMixer As System.Windows.Forms.GroupBox
+    Friend WithEvents fraMixerlaufzeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupMixermotorlaufzeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents fraMixerwartezeit As System.Windows.Forms.GroupBox
+    Friend WithEvents dupMixermotorwartezeit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents cmdErsetzenMixer As System.Windows.Forms.Button
+    Friend WithEvents cbSeqIndex As System.Windows.Forms.ComboBox
+    Friend WithEvents lbSeqIndex As System.Windows.Forms.Label
+    Friend WithEvents fraMokka As System.Windows.Forms.GroupBox
+    Friend WithEvents optReduzierwert3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optReduzierwert2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optReduzierwert1 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkMokkaerlauben As System.Windows.Forms.CheckBox
+    Friend WithEvents Diagramm As System.Windows.Forms.TabPage
+    Friend WithEvents lbWatersumText As System.Windows.Forms.Label
+    Friend WithEvents lbWatersumUnit As System.Windows.Forms.Label
+    Friend WithEvents tbWatersum As System.Windows.Forms.TextBox
+    Friend WithEvents chkKalibrierwerte As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTyp As System.Windows.Forms.Label
+    Friend WithEvents lblProdukttyp As System.Windows.Forms.Label
+    Friend WithEvents lblNummer As System.Windows.Forms.Label
+    Friend WithEvents lblProduktnummer As System.Windows.Forms.Label
+    Friend WithEvents fraDosierung As System.Windows.Forms.GroupBox
+    Friend WithEvents fraExtraMengenstep1 As System.Windows.Forms.GroupBox
+    Friend WithEvents fraExtraLaufzeit1 As System.Windows.Forms.GroupBox
+    Friend WithEvents fraExtraLaufzeit2 As System.Windows.Forms.GroupBox
+    Friend WithEvents fraExtraMengenstep2 As System.Windows.Forms.GroupBox
+    Friend WithEvents fraDruckwert3 As System.Windows.Forms.GroupBox
+    Friend WithEvents fraDruckwert2 As System.Windows.Forms.GroupBox
+
+End Class

@@ -1,0 +1,51 @@
+Imports Microsoft.VisualBasic.Compatibility.VB6
+
+Public Class Hilfe
+
+    Dim MyPath As String = GetPath() & "\Hilfe"
+
+    Private Sub cmdStarten_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStarten.Click
+        Try
+            If optWin.Checked = True Then
+                Dim Webseite As String = MyPath & "\Microsoft_HTML_Help\SielectorHIlfe.chm"
+                Process.Start(Webseite)
+            Else
+                Dim Webseite As String = MyPath & "\FlashHelp\SielectorHIlfe.htm"
+                Process.Start(Webseite)
+            End If
+            ' Reached only when Process.Start did not throw, so on failure the dialog stays open
+            ' after the error message.
+            Me.Close()
+        Catch ex As Exception
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Laufzeit, "", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Sub New()
+        Dim nc As Globalization.CultureInfo
+        nc = System.Threading.Thread.CurrentThread.CurrentUICulture
+        CountryCode = nc.Name
+        ' Only the neutral names "de" and "en" are mapped; a specific culture such as "de-DE"
+        ' stays unchanged in CountryCode.
+        If CountryCode = "de" Then
+            CountryCode = "Deutsch"
+        ElseIf CountryCode = "en" Then
+            CountryCode = "Englisch"
+        End If
+
+        ' Dieser Aufruf ist für den Windows Form-Designer erforderlich.
+        InitializeComponent()
+
+        ' Fügen Sie Initialisierungen nach dem Aufruf InitializeComponent() hinzu.
+    End Sub
+
+    Private Sub Hilfe_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' HTML help is preselected on every load.
+            optHtml.Checked = True
+        Catch ex As Exception
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Laufzeit, "", ex.Message, ex.StackTrace)
+        End Try
+
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class ZuordnungCis500_14Wahlen
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents fraAnwahlgesamt As System.Windows.Forms.GroupBox
+    Friend WithEvents lblEbene As System.Windows.Forms.Label
+    Friend WithEvents chkUm2 As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDisplay As System.Windows.Forms.TextBox
+    Friend WithEvents chkUm1 As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents txtWahl14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl11 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtWahl1 As System.Windows.Forms.TextBox
+    Friend WithEvents fraAnwahl As System.Windows.Forms.GroupBox
+    Friend WithEvents optAnwahl14 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl13 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl12 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl11 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl10 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl9 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl8 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl7 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl6 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl5 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl4 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl3 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl2 As Anwahl.UserControl1
+    Friend WithEvents optAnwahl1 As Anwahl.UserControl1
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents Zuordnung As System.Windows.Forms.TabPage
+    Friend WithEvents fraSchacht As System.Windows.Forms.GroupBox
+    Friend WithEvents fraProdukte As System.Windows.Forms.GroupBox
+    Friend WithEvents fraZuwahl As System.Windows.Forms.GroupBox
+    Friend WithEvents Preise As System.Windows.Forms.TabPage
+    Friend WithEvents optPreisliste1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optPreisliste2 As System.Windows.Forms.RadioButton
+    Friend WithEvents fraBecherpreis As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlBecher2 As System.Windows.Forms.Panel
+    Friend WithEvents Becherpreis2 As ModulLantario.Preisanzeige
+End Class

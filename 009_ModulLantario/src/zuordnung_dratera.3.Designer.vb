@@ -1,0 +1,4 @@
+Partial Class zuordnung_dratera
+    Inherits System.Windows.Forms.UserControl
+
+End Class

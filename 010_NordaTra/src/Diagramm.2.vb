@@ -1,0 +1,7 @@
+Partial Public Class Diagramm
+    Inherits System.Windows.Forms.UserControl
+
+#Region "Labels"
+#End Region
+
+End Class
