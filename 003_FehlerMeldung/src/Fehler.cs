@@ -92,7 +92,7 @@ namespace FehlerMeldung
         }
 
 
-        public static void Meldung(Fehler.Art Typ, string Kommentar, string Message, string Trace)
+        public static void Meldung(Fehler.Art Typ = Fehler.Art.Fehler, string Kommentar = "", string Message = "", string Trace = "")
         {
             Meldung(Typ, Kommentar, "", Message, Trace);
         }
@@ -111,17 +111,12 @@ namespace FehlerMeldung
                     DateTime sysZeit = DateTime.Now;
                     if (!Directory.Exists(FehlerMeldung.Fehler.FehlerLogPfad))
                         Directory.CreateDirectory(FehlerMeldung.Fehler.FehlerLogPfad);
-                    // The date part is the first 10 characters of the culture-dependent
-                    // DateTime.ToString(), e.g. "31.01.2024 14:05:09" gives "31.01.2024"; a
-                    // culture with a shorter date or a path separator in it would change or break
-                    // the file name.
-                    string debugLog = FehlerMeldung.Fehler.FehlerLogPfad + "Errorlog_" + sysZeit.ToString().Substring(0, 10) + ".log";
+                    // The date part is the day as "dd.MM.yyyy", e.g. "31.01.2024", whatever the culture.
+                    string debugLog = FehlerMeldung.Fehler.FehlerLogPfad + "Errorlog_" + sysZeit.ToString("dd.MM.yyyy") + ".log";
                     // AppendText creates the daily file if needed and adds to it, so several
                     // messages on one day share one file.
                     StreamWriter log = File.AppendText(debugLog);
-                    // Substring(11) keeps the time after the date and the separating space,
-                    // matching the 10-character date taken for the file name.
-                    log.WriteLine("{0}   {1}   {2}   {3}", sysZeit.ToString().Substring(11), Kommentar + Schuldiger, Message, Trace);
+                    log.WriteLine("{0}   {1}   {2}   {3}", sysZeit.ToString("HH:mm:ss"), Kommentar + Schuldiger, Message, Trace);
                     log.Close();
                 }
                 // When ShowPopUpOnWarning is false no popup appears for any type, not only
@@ -142,7 +137,7 @@ namespace FehlerMeldung
             {
                 try
                 {
-                    System.Windows.Forms.MessageBox.Show(resources.GetString(Fehler.Art.FEHLER.ToString()) + resources.GetString("FLogSchreibFehler") + "\r\n" + resources.GetString(Typ.ToString()) + resources.GetString(Kommentar) + Schuldiger + "\r\n" + Message + "\r\n" + Trace, resources.GetString("FEHLER"), System.Windows.Forms.MessageBoxButtons.OK,
+                    System.Windows.Forms.MessageBox.Show(resources.GetString(Fehler.Art.Fehler.ToString()) + resources.GetString("FLogSchreibFehler") + "\r\n" + resources.GetString(Typ.ToString()) + resources.GetString(Kommentar) + Schuldiger + "\r\n" + Message + "\r\n" + Trace, resources.GetString("FEHLER"), System.Windows.Forms.MessageBoxButtons.OK,
                         System.Windows.Forms.MessageBoxIcon.Hand, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.DefaultDesktopOnly);
                 }
                 catch
@@ -164,9 +159,81 @@ namespace FehlerMeldung
         public enum Art
         {
             WARNUNG,
-            FEHLER,
-            KRITISCH,
-            MESSAGE
+            Fehler,
+            Kritisch,
+            MESSAGE,
+            ACHTUNG,
+            Allgemein,
+            Anzeige,
+            Behebar,
+            Betriebsfehler,
+            Err,
+            ERROR,
+            Exception,
+            Extern,
+            Fatal,
+            FehlerAnzeigen,
+            FehlerFkt,
+            FehlerHinweis,
+            FehlerImWindows,
+            FehlerMitExit,
+            Fehlermituser,
+            FehlerText,
+            FehlerWarnung,
+            GrundModul,
+            Hinweis,
+            Info,
+            Information,
+            interneFehler,
+            IO_Error,
+            Kein,
+            KeinAutomat,
+            KeinFehler,
+            Klassenfehler,
+            laufen,
+            Laufzeit,
+            Laufzeitfehler,
+            Leicht,
+            MELDUNG,
+            mitProgrammabbruch,
+            mitWarnung,
+            MsgNurAnzeigen,
+            Nachricht,
+            NichtdefinierterFehler,
+            NichtdefinierterFehlerOhneExit,
+            Normal,
+            NurLogPars,
+            nur_loggen,
+            Produktion,
+            ProgrammAbbruch,
+            Programmfehler,
+            Programmierfehler,
+            Programm_Fehler,
+            ResumeNext,
+            Schwer,
+            SendToDeveloper,
+            SendToUserAndLog,
+            SOFTWAREFEHLER,
+            Speicherfehler,
+            Speicherzugriff,
+            StandardFehler,
+            Systemfehler,
+            TechFehler,
+            TestFehlerStufe1,
+            TestFehlerStufe2,
+            TestMeldung,
+            TypeExcel,
+            Unbehandelt,
+            UNBEKANNTER_FEHLER,
+            UNBEKANNTE_ROUTINE,
+            Uncritical,
+            VERURSACHTER_FEHLER,
+            Warning,
+            Warung,
+            Wichtig,
+            Ziel,
+            Zugriff,
+            zustandsinfo
         }
     }
 }

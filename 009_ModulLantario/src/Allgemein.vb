@@ -49,11 +49,6 @@ Partial Public Class Allgemein
     ''' places.
     ''' </summary>
     Private intNachkommastellen As Integer
-    ''' <summary>
-    ''' Each array here has its own As clause. All six are Nothing until assigned.
-    ''' </summary>
-    Private destrKreditsystem1() As String, enstrKreditsystem1() As String, destrKreditsystem2() As String, enstrKreditsystem2() As String, _
-                destrMuenzsortierer() As String, enstrMuenzsortierer() As String
 
 #End Region
 

@@ -1,6 +1,6 @@
 Imports FehlerMeldung
 
-Public Class AnwahlTouch
+Partial Public Class AnwahlTouch
     Public Delegate Sub NewClick(ByVal Sender As Object)
     Public Delegate Sub newPreisChange(ByVal Sender As Object)
     Public Delegate Sub newStateChange(ByVal sender As Object, ByVal State As Byte)

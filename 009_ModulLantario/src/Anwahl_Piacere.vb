@@ -1,7 +1,7 @@
 Imports FehlerMeldung
 Imports FehlerMeldung.Fehler
 
-Public Class Anwahl_Piacere
+Partial Public Class Anwahl_Piacere
     'Events anzeigen
 #Region "Events"
     Public Delegate Sub DelAnwahlCheckChange(ByVal Sender As Object)

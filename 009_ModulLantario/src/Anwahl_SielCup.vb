@@ -1,6 +1,6 @@
 Imports FehlerMeldung
 
-Public Class Anwahl_SielCup
+Partial Public Class Anwahl_SielCup
 
     Public Delegate Sub DelAnwahlCheckChange(ByVal Sender As Object)
     Public Delegate Sub newPreisChange(ByVal Sender As Object)

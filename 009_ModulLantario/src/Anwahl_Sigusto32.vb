@@ -1,4 +1,4 @@
-Public Class Anwahl_Sigusto32
+Partial Public Class Anwahl_Sigusto32
 
     Public Delegate Sub DelAnwahlClick(ByVal Sender As Object)
     Public Delegate Sub DelTextChange(ByVal Sender As Object)

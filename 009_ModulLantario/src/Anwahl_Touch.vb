@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 ''' Hosts up to three button pages inside pnlBedienung and relays the buttons' events through one
 ''' set of events. Pages other than Wahlen are built only for MT_HPE.
 ''' </summary>
-Public Class Anwahl_Touch
+Partial Public Class Anwahl_Touch
 #Region "Definitionen"
     Public Structure newWahltexte
         Dim Wahl() As String

@@ -9,7 +9,7 @@ Imports FehlerMeldung
 ''' the panel becomes visible. Each edited field is compared with the stored object when it loses
 ''' focus, and the changes are confirmed when the panel is left.
 ''' </summary>
-Public Class AutomatenspezifischFSSUE
+Partial Public Class AutomatenspezifischFSSUE
     ' Kopfdrucken
     Private printFont As Font
     Private ÜberschriftFont As Font

@@ -4,7 +4,7 @@ Imports FehlerMeldung
 ''' Settings page for one machine, hosted by a PL100 or SCPL form. Values are read from the parent's
 ''' data object when the page is shown and confirmed when focus leaves it.
 ''' </summary>
-Public Class AutomatenspezifischPL100
+Partial Public Class AutomatenspezifischPL100
     Inherits System.Windows.Forms.UserControl
     ' Deklaration der globalen Variablen zum Drucken
 

@@ -3,7 +3,7 @@ Imports LanveTec.HGPZKurzbezeichner.versVARIANTE_DEF
 Imports FehlerMeldung
 Imports Microsoft.VisualBasic.Compatibility.VB6
 
-Public Class Cis500
+Partial Public Class Cis500
 
     Inherits BasisModul.BasisDialog
 

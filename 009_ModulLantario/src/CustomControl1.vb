@@ -7,7 +7,7 @@ Imports ModulLantario.mod_Declare
 ''' One tile per selection slot. It keeps the slot's selection list, motor list and promo selection
 ''' list, and passes drag and click input up to the ZuordnungFSSUE form that holds its MFrame.
 ''' </summary>
-Public Class CustomControl1
+Partial Public Class CustomControl1
     Inherits Control
 
     Const TEXT_MOTOR_Y As Integer = 3&

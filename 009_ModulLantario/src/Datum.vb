@@ -1,6 +1,6 @@
 Imports ModulBasis
 Imports FehlerMeldung
-Public Class Datum
+Partial Public Class Datum
 
     Sub New()
 

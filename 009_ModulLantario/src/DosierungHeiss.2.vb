@@ -8,33 +8,6 @@ Partial Public Class DosierungHeiss
     Inherits System.Windows.Forms.UserControl
 #Region "Declarations"
 
-    'MotorNummern fix festgelegt, um gleiches Verständnis in diesem Modul und der Konfiguration zu schaffen
-    ''' <summary>
-    ''' Every number below is an offset from WV_KAFFEE1 = 20, so changing it moves them all:
-    ''' MTP_KAFFEE2 = 10, MTP_KAKAO = 11, MTP_UNI = 13, MTP_TOPPING = 14, WV_DUMMY = 17.
-    ''' </summary>
-    Private Const MTP_KAFFEE2 As Integer = WV_KAFFEE1 - 10
-    Private Const MTP_KAKAO As Integer = WV_KAFFEE1 - 9
-    Private Const MTP_UNI As Integer = WV_KAFFEE1 - 7
-    Private Const MTP_TOPPING As Integer = WV_KAFFEE1 - 6
-    Private Const WV_DUMMY As Integer = WV_KAFFEE1 - 3
-    ''' <summary>
-    ''' Valve numbers run from 22 to 31, but not in line order: WV_WEISSER (27) is declared after
-    ''' WV_HWASSER (28).
-    ''' </summary>
-    Private Const WV_KAKAO As Integer = WV_KAFFEE1 + 2
-    Private Const WV_TOPPING As Integer = WV_KAFFEE1 + 5
-    Private Const WV_HWASSER As Integer = WV_KAFFEE1 + 8
-    Private Const WV_WEISSER As Integer = WV_KAFFEE1 + 7
-    Private Const WV_MILCH As Integer = WV_KAFFEE1 + 9
-    Private Const WV_KOMP As Integer = WV_KAFFEE1 + 10
-    Private Const WV_KALTVENTIL As Integer = WV_KAFFEE1 + 11
-
-    'Für Every Motor when dosing via bit write
-    ''' <summary>
-    ''' Also sets the size of MotorBase to 64 entries, 0 to 63.
-    ''' </summary>
-    Private Const HGF_ADDVANI As Integer = 64
 
     'Limits
     Private AnzMotoren As Integer = WV_DUMMY

@@ -9,7 +9,6 @@ Imports FehlerMeldung
 Partial Public Class DosierungHeiss
     Inherits System.Windows.Forms.UserControl
 #Region "Konstanten"
-    Private Const BZ_VORBRUEH = &H3C
 #End Region
 #Region "Displayfelder"
 #End Region

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Cancel closes with DialogResult.Abort, not Cancel, so callers should test for OK.
 ''' </summary>
-Public Class Export
+Partial Public Class Export
 
     Public Sub New()
         MyBase.New()

@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic.Compatibility.VB6
 
-Public Class Hilfe
+Partial Public Class Hilfe
 
     Dim MyPath As String = GetPath() & "\Hilfe"
 

@@ -12,7 +12,7 @@ Imports System.Threading
 Imports GarreZo.Codes
 Imports Microsoft.VisualBasic.Compatibility.VB6
 
-Public Class InfoCis500
+Partial Public Class InfoCis500
     Dim printFont As Font
     Dim ÜberschriftFont As Font
     Dim ZwischenüberschriftFont As Font

@@ -7,7 +7,7 @@ Imports FehlerMeldung
 ''' Framed group of motor or promotion buttons built from an INI section. It hands mouse selection
 ''' to the parent form and owns the created buttons as child controls.
 ''' </summary>
-Public Class MFrame
+Partial Public Class MFrame
     Inherits System.Windows.Forms.Control
 
     'Motormatrixhandling: Sichtbare Teile

@@ -1,4 +1,4 @@
-Public Class Offset
+Partial Public Class Offset
     Dim m_fOffset As Double
 
 #Region "Eigene Funktionen"

@@ -1,6 +1,6 @@
 Imports FehlerMeldung
 
-Public Class Preisanzeige
+Partial Public Class Preisanzeige
     Inherits System.Windows.Forms.UserControl
 
 #Region "Deklarationen"

@@ -1,4 +1,4 @@
-Public Class Provider
+Partial Public Class Provider
 
     Sub New()
         MyBase.New

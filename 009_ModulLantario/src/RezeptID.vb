@@ -13,7 +13,7 @@ Imports System.Windows.Forms
 Imports System.Windows.Forms.SaveFileDialog
 Imports System.Drawing.Printing.PrintDocument
 
-Public Class RezeptID
+Partial Public Class RezeptID
 
     Dim printFont As Font
     Dim ÜberschriftFont As Font

@@ -2,7 +2,7 @@ Option Explicit On
 Imports System.Threading
 Imports System.Globalization
 
-Public Class Sortiergrid
+Partial Public Class Sortiergrid
 
     ''' <summary>
     ''' Sixteen slots, indexes 0 to 15. The array exists from construction, so the ValueChanged

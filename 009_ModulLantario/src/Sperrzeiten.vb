@@ -10,7 +10,7 @@ Imports System.Drawing.Printing
 ''' minutes plus seven weekday flags, held in arrays indexed 0 to 3. Edits reach DataCompare when a
 ''' control loses focus and are committed or dropped in DataSave.
 ''' </summary>
-Public Class Sperrzeiten
+Partial Public Class Sperrzeiten
     Private printFont As System.Drawing.Font
     Private ÜberschriftFont As System.Drawing.Font
     Private ZwischenüberschriftFont As System.Drawing.Font

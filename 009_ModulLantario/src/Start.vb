@@ -2,7 +2,7 @@ Imports Microsoft.VisualBasic.Compatibility
 Imports System.IO.File
 Imports System.Threading
 
-Public Class Start
+Partial Public Class Start
 #Region "Deklarationen"
     Dim fileName As String = VB6.Support.GetPath() & "\Sielector.ini"
 #End Region 'Deklarationen

@@ -1,6 +1,6 @@
 Imports System.Threading
 
-Public Class StatistikAnzeige
+Partial Public Class StatistikAnzeige
 
     Private _TextAnzeige As String
     Private _TextEinheit As String = "Einheit"

@@ -1,6 +1,6 @@
 Imports System.Threading
 
-Public Class Status
+Partial Public Class Status
 
     Public Sub New()
         MyBase.New()

@@ -1,4 +1,4 @@
-Public Class Userwahl
+Partial Public Class Userwahl
     Inherits UserControl
     Public Enum State
         Aktiv = 0

@@ -1,4 +1,4 @@
-Public Class Wahl_SielCup
+Partial Public Class Wahl_SielCup
 
 #Region "EventHandler"
     Public Delegate Sub NewClick(ByVal sender As Object)

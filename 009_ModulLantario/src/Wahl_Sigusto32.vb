@@ -1,5 +1,5 @@
 Imports FehlerMeldung
-Public Class Wahl_Sigusto32
+Partial Public Class Wahl_Sigusto32
 
     Public Delegate Sub NewClick(ByVal sender As Object)
     Public Delegate Sub newPreisChange(ByVal Sender As Object)

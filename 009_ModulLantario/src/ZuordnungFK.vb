@@ -8,7 +8,7 @@ Imports System.IO
 ''' This settings page is hosted in an FK form. All per-selection arrays run 0 to 11 for selections
 ''' 1 to 12, and the index always comes from a control's TabIndex.
 ''' </summary>
-Public Class ZuordnungFK
+Partial Public Class ZuordnungFK
 
     Private printFont As Font
     Private ÜberschriftFont As Font

@@ -9,7 +9,7 @@ Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic.Compatibility
 
-Public Class ZuordnungPL100
+Partial Public Class ZuordnungPL100
 
     Private printFont As System.Drawing.Font
     Private ÜberschriftFont As System.Drawing.Font

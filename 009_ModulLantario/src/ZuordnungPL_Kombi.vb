@@ -7,7 +7,7 @@ Imports FehlerMeldung
 Imports System.IO
 
 
-Public Class ZuordnungPL_Kombi
+Partial Public Class ZuordnungPL_Kombi
 
   '***Variablendefinition für Druck ***'
     Dim printFont As Font

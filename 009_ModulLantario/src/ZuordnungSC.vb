@@ -4,7 +4,7 @@ Imports C1.C1Excel
 ''' Settings page that assigns 25 selections to 32 chutes. All per-selection arrays are indexed 0 to
 ''' 24 by the radio button's TabIndex.
 ''' </summary>
-Public Class ZuordnungSC
+Partial Public Class ZuordnungSC
 
     'Variablen für Druck
     Dim printFont As Font

@@ -7,7 +7,7 @@ Imports FehlerMeldung
 ''' form's getDataObj. Arrays sized (24) hold selections 1 to 25 at index 0 to 24, and Schächte(31)
 ''' holds the 32 variant defaults.
 ''' </summary>
-Public Class ZuordnungSC20
+Partial Public Class ZuordnungSC20
     Private printFont As Font
     Private ÜberschriftFont As Font
     Private ZwischenüberschriftFont As Font

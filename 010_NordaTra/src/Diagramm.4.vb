@@ -11,7 +11,6 @@ Imports FehlerMeldung
 Partial Public Class Diagramm
     Inherits System.Windows.Forms.UserControl
 
-    Private Const xmaxSkala As Integer = 120
     Private Const y0 As Single = 60
     Private Const ypix As Integer = 360
     Private Const WV_DUMMY As Integer = 17

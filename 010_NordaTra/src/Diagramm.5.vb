@@ -177,5 +177,60 @@ Simple2:                        Dia_Laufzeit(7) = Dia_Laufzeit(7) - 0.1
 
     End Sub
 
+    'Verwaltung Label beim Ziehen der Balkenkante: Breite in Zeit umrechnen und speichern
+    Private Sub newLabel1_ChangeWidth(ByVal sender As Object, ByVal ChangeSender As Object, ByVal Width As Integer) Handles newLabel1.ChangeWidth, newLabel2.ChangeWidth, newLabel3.ChangeWidth, _
+        newLabel4.ChangeWidth, newLabel5.ChangeWidth, newLabel6.ChangeWidth, newLabel7.ChangeWidth, _
+        newLabel8.ChangeWidth, newLabel9.ChangeWidth, newLabel10.ChangeWidth, newLabel11.ChangeWidth, _
+        newLabel12.ChangeWidth, newLabel13.ChangeWidth, newLabel14.ChangeWidth, newLabel15.ChangeWidth, _
+        newLabel16.ChangeWidth, newLabel17.ChangeWidth, newLabel18.ChangeWidth, newLabel19.ChangeWidth, _
+        newLabel20.ChangeWidth, newLabel21.ChangeWidth, newLabel22.ChangeWidth, newLabel23.ChangeWidth, _
+        newLabel24.ChangeWidth, newLabel25.ChangeWidth, newLabel26.ChangeWidth, newLabel27.ChangeWidth
+        Try
+            Dim zeit As Single = Width / varifx
+            If ChangeSender Is sender.lblLaufzeit Then
+                ' Same conversion as the Laufzeit dialog for flowmeter impulse bars.
+                If sender.IsFlowmeter = True And sender.Index = 1 And sender.IsInstant = True And sender.IsFrischMilch = False And sender.IsDampf = False Then
+                    If MachTyp = MACHTYPE_DEF.MT_HPE And Dia_Ventillaufzeiten.Count > 0 Then
+                        zeit = ((Width / varifx) * (Dia_Ventillaufzeiten(Dia_Motornummer(sender.TabIndex)) / 10)) / 20
+                    Else
+                        zeit = (Width / FLOWMETER_FAKTOR) / varifx
+                    End If
+                End If
+                Dia_Laufzeit(sender.TabIndex) = zeit
+            ElseIf sender.IsVorbrühzeit Then
+                Dia_Vordosierlaufzeit = zeit
+                RaiseEvent VordosLZChanged(sender.TabIndex, Dia_Vordosierlaufzeit)
+            Else
+                Dia_Wartezeit(sender.TabIndex) = zeit
+            End If
+
+            ' Shows the value beside the dragged edge; ChangeEnde hides it again.
+            myTextlabel.Text = String.Format("{0:0.0}", zeit)
+            myTextlabel.Location = New Point(sender.Left + ChangeSender.Left + Width, sender.Top - myTextlabel.Height)
+            myTextlabel.Visible = True
+            myTextlabel.BringToFront()
+
+            If ChangeSender Is sender.lblLaufzeit Or Not sender.IsVorbrühzeit Then
+                RaiseEvent ValueChanged(sender.TabIndex, sender.Index, sender.ProduktIndex, Dia_Wartezeit(sender.TabIndex), Dia_Laufzeit(sender.TabIndex))
+            End If
+            SetValueForLabel(sender, Dia_Menge(sender.TabIndex))
+            PrüfeMaxWidth()
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.Fehler, "WertFalsch", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    'Nach dem Zurücksetzen einer Wartezeit alle Labels neu anordnen
+    Private Sub newLabel1_NewResize() Handles newLabel1.NewResize, newLabel2.NewResize, newLabel3.NewResize, _
+        newLabel4.NewResize, newLabel5.NewResize, newLabel6.NewResize, newLabel7.NewResize, _
+        newLabel8.NewResize, newLabel9.NewResize, newLabel10.NewResize, newLabel11.NewResize, _
+        newLabel12.NewResize, newLabel13.NewResize, newLabel14.NewResize, newLabel15.NewResize, _
+        newLabel16.NewResize, newLabel17.NewResize, newLabel18.NewResize, newLabel19.NewResize, _
+        newLabel20.NewResize, newLabel21.NewResize, newLabel22.NewResize, newLabel23.NewResize, _
+        newLabel24.NewResize, newLabel25.NewResize, newLabel26.NewResize, newLabel27.NewResize
+        ChangeLabelWidth()
+        PrüfeMaxWidth()
+    End Sub
+
 
 End Class

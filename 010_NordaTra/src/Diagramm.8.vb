@@ -47,7 +47,6 @@ Partial Public Class Diagramm
 
     Private Const y2pix As Integer = 60         ' 10 Sekunden entsprechen 60 Pixel 
 
-    Private Const WV_WEISSER As Integer = 27
     Private Const WV_TOPPING As Integer = 25
 
     Private Const BZ_TROCKENZUCKER As Integer = 115

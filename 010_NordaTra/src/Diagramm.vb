@@ -18,15 +18,6 @@ Partial Public Class Diagramm
     Public mx As Integer
     Public Header As String
     Public xBeschriftung As String
-    Public ShowProdukt() As Boolean
-    ''' <summary>
-    ''' SortedList keeps its keys sorted, so all keys must be comparable with each other. Add throws
-    ''' on a duplicate key.
-    ''' </summary>
-    Public Dia_Ventillaufzeiten As SortedList
-    Public Dia_Menge() As Single
-    Public Dia_Motornummer() As Integer
-    Public Dia_Bezeichnung() As Integer
     Public Dia_Vordosierlaufzeit As Single
     Public Dia_Vordosierwassermenge As Double
     Public Produkttyp As Integer
@@ -48,7 +39,6 @@ Partial Public Class Diagramm
     Const ymaxSkala As Integer = 9
 
     Const fx As Integer = 45
-    Const fy As Integer = 40
     Const y1pix As Integer = 300
 
     Private WithEvents lblHeader As System.Windows.Forms.Label

@@ -1008,8 +1008,8 @@ Public Class Meldungcodes
                     ' resolved. A non-numeric field throws InvalidCastException to the caller,
                     ' because this part is outside the Try.
                     If einteilen(1) = 1 Then
+                        ausgeben.Aktiv = True
                         If CountryCode = mycountrycode.COUNTRY_GER Then
-                            ausgeben.Aktiv = True
                             ausgeben.MeldungstextKurz = SilCupEreignistabelle(einteilen(2)).MeldungstextDE
                             ausgeben.Meldungstext = SilCupEreignistabelle(einteilen(2)).MeldungstextDE & " - " & MyResourcetext("straufgetreten")
                         Else
@@ -1045,8 +1045,8 @@ Public Class Meldungcodes
                     ' Same numeric comparison as in the SilCup branch. A non-numeric field 1
                     ' throws to the caller.
                     If einteilen(1) = 1 Then
+                        ausgeben.Aktiv = True
                         If CountryCode = mycountrycode.COUNTRY_GER Then
-                            ausgeben.Aktiv = True
                             ausgeben.MeldungstextKurz = HGEreignistabelle(einteilen(2)).MeldungstextDE
                             ausgeben.Meldungstext = HGEreignistabelle(einteilen(2)).MeldungstextDE & " - " & MyResourcetext("straufgetreten")
                         Else
@@ -1111,4 +1111,35 @@ Public Class Meldungcodes
             Return Nothing
         End Try
     End Function
+
+    ''' <summary>
+    ''' One device-group row of the event tables, copied from an Ereignistabelle when constructed.
+    ''' </summary>
+    Public Class colHGEreignis
+
+        Public Structure Ereignistabelle
+            Dim newGerätegruppe As String
+            Dim newMeldungscodeEva50 As String
+            Dim newMeldungscodeEva61 As String
+            Dim newMeldungstextDE As String
+            Dim newMeldungstextEN As String
+            Dim newAusserBetrieb As Boolean
+        End Structure
+
+        Public Sub New(ByVal neuesEreignis As Ereignistabelle)
+            Gerätegruppe = neuesEreignis.newGerätegruppe
+            MeldungscodeEva50 = neuesEreignis.newMeldungscodeEva50
+            MeldungscodeEva61 = neuesEreignis.newMeldungscodeEva61
+            MeldungstextDE = neuesEreignis.newMeldungstextDE
+            MeldungstextEN = neuesEreignis.newMeldungstextEN
+            AusserBetrieb = neuesEreignis.newAusserBetrieb
+        End Sub
+
+        ReadOnly Property Gerätegruppe As String
+        ReadOnly Property MeldungscodeEva50 As String
+        ReadOnly Property MeldungscodeEva61 As String
+        ReadOnly Property MeldungstextDE As String
+        ReadOnly Property MeldungstextEN As String
+        ReadOnly Property AusserBetrieb As Boolean
+    End Class
 End Class

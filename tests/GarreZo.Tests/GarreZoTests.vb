@@ -1,0 +1,68 @@
+Imports Xunit
+
+' CountryCode is one module field in GarreZo, shared by all three classes, so every test sets it first.
+Public Class GarreZoTests
+
+    <Fact>
+    Public Sub Debugcode_GibtDeutschenUndEnglischenText()
+        Dim deb As New GarreZo.Debugcodes
+        deb.SetCountryCode(0)
+        Assert.Equal("Automat erfolgreich konfiguriert", deb.DebugAllgemein("1", "14", "0"))
+        deb.SetCountryCode(1)
+        Assert.Equal("Machine successful configured", deb.DebugAllgemein("1", "14", "0"))
+    End Sub
+
+    <Fact>
+    Public Sub Debugcode_UnbekannteKennungOderFalscherWert_GibtLeerenText()
+        Dim deb As New GarreZo.Debugcodes
+        deb.SetCountryCode(0)
+        Assert.Equal(String.Empty, deb.DebugAllgemein("0", "99999", "0"))
+        ' Id 13 needs Wert1 as a number for (x3).
+        Assert.Equal(String.Empty, deb.DebugAllgemein("abc", "13", "250"))
+    End Sub
+
+    <Fact>
+    Public Sub Geraetemeldung_DeutschBehobenUndEnglischAufgetretenMitEva61Code()
+        Dim mel As New GarreZo.Meldungcodes
+        mel.SetCountryCode(0)
+        Dim m = mel.HGGerätemeldung("0,0,G9_1", False)
+        Assert.Equal("Becherkarussell leer - behoben", m.Meldungstext)
+        Assert.False(m.Aktiv)
+
+        mel.SetCountryCode(1)
+        mel.EvaState = GarreZo.Meldungcodes.newEvaState.Eva6_1
+        m = mel.HGGerätemeldung("0,1,G1_1", False)
+        Assert.Equal("EIO", m.Meldungscode)
+        Assert.Equal("Full flash in online modul", m.MeldungstextKurz)
+        Assert.True(m.Aktiv)
+    End Sub
+
+    <Fact>
+    Public Sub Meldung_UnbekannteGruppeOderFehlendeZeile_GibtKeinenText()
+        Dim mel As New GarreZo.Meldungcodes
+        mel.SetCountryCode(0)
+        Assert.Null(mel.HGGerätemeldung("0,1,G999_9", False).Meldungstext)
+        Assert.Null(mel.Allgemein("PFV", Nothing).Meldungstext)
+    End Sub
+
+    <Fact>
+    Public Sub OnlinemodulErrorcode_WirdNachgeschlagen()
+        Dim olm As New GarreZo.OnlinemodulErrorcodes
+        olm.SetCountryCode(0)
+        Dim text As String = "vorher"
+        olm.Errorcodes("EBPI2", text)
+        Assert.Equal("Keine Antwort vom Server", text)
+    End Sub
+
+    <Fact>
+    Public Sub OnlinemodulErrorcode_UnbekanntBehaeltTextFehlerLeert()
+        Dim olm As New GarreZo.OnlinemodulErrorcodes
+        olm.SetCountryCode(1)
+        Dim text As String = "vorher"
+        olm.Errorcodes("XXXX9", text)
+        Assert.Equal("vorher", text)
+        olm.Errorcodes(Nothing, text)
+        Assert.Equal(String.Empty, text)
+    End Sub
+
+End Class
