@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
   Partial Public Class COOL
 

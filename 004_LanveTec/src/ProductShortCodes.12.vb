@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
 
     Partial Public Class BeverageCodes32

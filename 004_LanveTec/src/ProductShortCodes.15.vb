@@ -3,7 +3,7 @@ Imports System.Math
 Imports HOB_Struct
 Imports FehlerMeldung.ErrorMeldung
 
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
     Partial Public Class BeverageCodes32
         Partial Public Class Variante6306
             ''' <summary>

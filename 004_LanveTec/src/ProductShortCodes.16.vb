@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
     ''' <summary>
     ''' Kurzbez wird je nach Rechnername angepasst

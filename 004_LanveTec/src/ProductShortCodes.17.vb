@@ -1,5 +1,5 @@
 Option Explicit On
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
     Partial Public Class ChoiceCodes
 

@@ -5,7 +5,7 @@ Imports FehlerMeldung.HGFehlermeldung
 Imports System.Globalization.CultureInfo
 
 
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
 #Region " Méthodes publiques "
 

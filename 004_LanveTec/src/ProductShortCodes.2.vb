@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
 
     ''' <summary>
@@ -7,7 +7,7 @@ Partial Public Class ProductShortCodes
     ''' <param name="Cooloption">0...Kein Kühlfach, 1...Kalt im Hauptfach, 2...Kalt 2. Fach, 3...Wahlweise, Hauptfach, Kühlfach oder hinzubuchbar</param>
     Public Function setKurzbezeichner(ByVal MachTyp As MACHTYPE_DEF, ByVal Variante As String, ByVal Cooloption As Byte) As Boolean
 
-        Dim kzb As colKurzbezeichner.DesignationData
+        Dim kzb As Kurzbezeichnung.DesignationData
         ' Declared as Object because the variant classes share no common type. PZFeld and
         ' PZFeld_Kalt are resolved by late binding at run time, so a variant class without
         ' them fails only here, inside the Try.
@@ -17,17 +17,17 @@ Partial Public Class ProductShortCodes
         Dim TDIndex_HG_Ext As String(,)
 
         Try
-            ' Cleared first, so after a False return Designations is empty. After an exception
+            ' Cleared first, so after a False return HGKurzbezeichner is empty. After an exception
             ' it may hold only part of the slots.
-            Designations.Clear()
-            ' Resets every field of the reused structure. Each New colKurzbezeichner(kzb)
+            HGKurzbezeichner.Clear()
+            ' Resets every field of the reused structure. Each New Kurzbezeichnung(kzb)
             ' receives its own copy, because a structure is passed by value.
             kzb = Nothing
 
             ' An unknown machine type or a variant string with no exact match leaves HauptCfg
-            ' as Nothing. The function then returns False with Designations already emptied.
+            ' as Nothing. The function then returns False with HGKurzbezeichner already emptied.
             Select Case CInt(MachTyp)
-                Case MACHTYPE_DEF.MT_VBC20 : ZuwahlCfg = FixedSelections.SelectionCodeTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CFS : ZuwahlCfg = FixedSelections.SelectionCodeTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "8405" : HauptCfg = New FixedSelections.Variante8405
                         Case "8406" : HauptCfg = New FixedSelections.Variante8406
@@ -35,7 +35,7 @@ Partial Public Class ProductShortCodes
                         Case "7305" : HauptCfg = New FixedSelections.Variante7305
                         Case "8301" : HauptCfg = New FixedSelections.Variante8301
                     End Select
-                Case MACHTYPE_DEF.MT_VBR82 : ZuwahlCfg = MachineVariants.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CFT : ZuwahlCfg = MachineVariants.WahlFixPZFeld : MaxAnzMotore = 18
                     Select Case Variante
                         Case "7302" : HauptCfg = New MachineVariants.Variante7302
                         Case "6304" : HauptCfg = New MachineVariants.Variante6304
@@ -44,7 +44,7 @@ Partial Public Class ProductShortCodes
                         Case "7304" : HauptCfg = New MachineVariants.Variante7304
                         Case "6305" : HauptCfg = New MachineVariants.Variante6305
                     End Select
-                Case MACHTYPE_DEF.MT_VBC12 : ZuwahlCfg = MachineCodeSet.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CIS : ZuwahlCfg = MachineCodeSet.SelectionTable : MaxAnzMotore = 18
 
                     Select Case Variante
                         Case "7401" : HauptCfg = New MachineCodeSet.Variante7401
@@ -58,7 +58,7 @@ Partial Public Class ProductShortCodes
                         Case "6306" : HauptCfg = New MachineCodeSet.Variante6306
                     End Select
 
-                Case MACHTYPE_DEF.MT_VBC32 : ZuwahlCfg = BeverageCodes32.FixedSelectionCodes : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CPM : ZuwahlCfg = BeverageCodes32.FixedSelectionCodes : MaxAnzMotore = 18
                     Select Case Variante
                         Case "7401" : HauptCfg = New BeverageCodes32.Variante7401
                         Case "8401" : HauptCfg = New BeverageCodes32.Variante8401
@@ -70,7 +70,7 @@ Partial Public Class ProductShortCodes
                         Case "7502" : HauptCfg = New BeverageCodes32.Variante7502
                         Case "6306" : HauptCfg = New BeverageCodes32.Variante6306
                     End Select
-                Case MACHTYPE_DEF.Hpe : ZuwahlCfg = CoffeeMachineModels.SelectionFixTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CIT : ZuwahlCfg = CoffeeMachineModels.SelectionFixTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "6302" : HauptCfg = New CoffeeMachineModels.Variante6302
                         Case "7301" : HauptCfg = New CoffeeMachineModels.Variante7301
@@ -78,14 +78,14 @@ Partial Public Class ProductShortCodes
                         Case "7405" : HauptCfg = New CoffeeMachineModels.Variante7405
                     End Select
 
-                Case MACHTYPE_DEF.MT_VDC20 : ZuwahlCfg = COOL.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_COOL : ZuwahlCfg = COOL.SelectionTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "7402" : HauptCfg = New COOL.Variante7402
                         Case "8402" : HauptCfg = New COOL.Variante8402
                         Case "8403" : HauptCfg = New COOL.Variante8403
                     End Select
 
-                Case MACHTYPE_DEF.MT_VSC20 : ZuwahlCfg = MachineModels.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVS : ZuwahlCfg = MachineModels.WahlFixPZFeld : MaxAnzMotore = 18
                     Select Case Variante
                         Case "6301" : HauptCfg = New MachineModels.Variante6301
                         Case "6402" : HauptCfg = New MachineModels.Variante6402
@@ -97,14 +97,14 @@ Partial Public Class ProductShortCodes
                         Case "4301" : HauptCfg = New MachineModels.Variante4301
                     End Select
 
-                Case MACHTYPE_DEF.MT_VSC20_TS01 : ZuwahlCfg = CvsTs01Machine.FixedSelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVS_TS01 : ZuwahlCfg = CvsTs01Machine.FixedSelectionTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "6301" : HauptCfg = New CvsTs01Machine.Variante6301
                         Case "6406" : HauptCfg = New CvsTs01Machine.Variante6406
                         Case "4303" : HauptCfg = New CvsTs01Machine.Variante4303
                     End Select
 
-                Case MACHTYPE_DEF.MT_VTC20 : ZuwahlCfg = ChoiceCodes.ChoiceFixCodes : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVT : ZuwahlCfg = ChoiceCodes.ChoiceFixCodes : MaxAnzMotore = 18
                     Select Case Variante
                         Case "4301" : HauptCfg = New ChoiceCodes.Variante4301
                         Case "5303" : HauptCfg = New ChoiceCodes.Variante5303
@@ -114,24 +114,24 @@ Partial Public Class ProductShortCodes
                         Case "5201" : HauptCfg = New ChoiceCodes.Variante5201
                     End Select
                 ' The only type with 27 motors, which gives 9 motor groups.
-                Case MACHTYPE_DEF.MT_VTS10 : ZuwahlCfg = CvtKpCatalog.WahlFixPZFeld : MaxAnzMotore = 27
+                Case MACHTYPE_DEF.MT_CVT_KP : ZuwahlCfg = CvtKpCatalog.WahlFixPZFeld : MaxAnzMotore = 27
                     Select Case Variante
                         Case "KP01" : HauptCfg = New CvtKpCatalog.Variante01
                         Case "KP02" : HauptCfg = New CvtKpCatalog.Variante02
                     End Select
 
-                Case MACHTYPE_DEF.Ext : ZuwahlCfg = ExtensionModels.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_EXT : ZuwahlCfg = ExtensionModels.SelectionTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "Extended1" : HauptCfg = New ExtensionModels.VarianteXtend
                     End Select
-                Case MACHTYPE_DEF.MT_BU : ZuwahlCfg = HBU.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_HBU : ZuwahlCfg = HBU.WahlFixPZFeld : MaxAnzMotore = 18
                     Select Case Variante
                         Case "BARISTA_UNO" : HauptCfg = New HBU.VarianteUNO
                         Case "BARISTA_IN" : HauptCfg = New HBU.VarianteIN
                     End Select
                 ' Equals Piacere.MAXANZMOTORE but does not read it, so changing one does not
                 ' change the other.
-                Case MACHTYPE_DEF.MT_HPC : ZuwahlCfg = Piacere.SelectionSlotTable : MaxAnzMotore = 30
+                Case MACHTYPE_DEF.MT_HPE : ZuwahlCfg = Piacere.SelectionSlotTable : MaxAnzMotore = 30
                     Select Case Variante
                         Case "2101" : HauptCfg = New Piacere.Variante2101
                         Case "1101" : HauptCfg = New Piacere.Variante1101
@@ -140,13 +140,13 @@ Partial Public Class ProductShortCodes
                         Case "BARISTA_UNO" : HauptCfg = New Piacere.VarianteUNO
                         Case "BARISTA_IN" : HauptCfg = New Piacere.VarianteIN
                     End Select
-                Case MACHTYPE_DEF.MT_HPR : ZuwahlCfg = SiamonieSmart.FixedSelectionCodes : MaxAnzMotore = 30
+                Case MACHTYPE_DEF.MT_ESE : ZuwahlCfg = SiamonieSmart.FixedSelectionCodes : MaxAnzMotore = 30
                     Select Case Variante
                         Case "3201" : HauptCfg = New SiamonieSmart.Variante3201
                         Case "3202" : HauptCfg = New SiamonieSmart.Variante3202
                         Case "2101" : HauptCfg = New SiamonieSmart.Variante2101
                     End Select
-                Case MACHTYPE_DEF.MT_SIEL : ZuwahlCfg = SielCup.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_SiCu : ZuwahlCfg = SielCup.SelectionTable : MaxAnzMotore = 18
                     Select Case Variante
                         Case "2" : HauptCfg = New SielCup.Variante2
                     End Select
@@ -161,11 +161,11 @@ Partial Public Class ProductShortCodes
             ' Only the Ext type reads HGTDIndex_Ext, and all others read HGTDIndex_HG. The
             ' table in use must be filled before this call, with enough rows for every index
             ' in column 5.
-            If MachTyp = MACHTYPE_DEF.Ext Then
+            If MachTyp = MACHTYPE_DEF.MT_EXT Then
                 TDIndex_HG_Ext = HGTDIndex_Ext
             Else
                 TDIndex_HG_Ext = HGTDIndex_HG
-                If MachTyp = MACHTYPE_DEF.Hpe Then
+                If MachTyp = MACHTYPE_DEF.MT_HPE Then
                     ' This writes into the shared HGTDIndex_HG array itself, not a copy, so
                     ' these three rows stay changed on this instance for every later call,
                     ' whatever the machine type.
@@ -197,10 +197,10 @@ Partial Public Class ProductShortCodes
                                 .newToolTipEN = KühlfachCfg(0, 4)
                                 .newBezeichnungDE = TDIndex_HG_Ext(CInt(KühlfachCfg(0, 5)), 0)
                                 .newBezeichnungEN = TDIndex_HG_Ext(CInt(KühlfachCfg(0, 5)), 1)
-                                ' Designations was cleared at the start and is not checked
+                                ' HGKurzbezeichner was cleared at the start and is not checked
                                 ' here. This means row 0 and row 1 of PZFeld_Kalt must have
                                 ' different codes when Cooloption is 3, or Add throws.
-                                Me.Designations.Add(KühlfachCfg(0, 0), New colKurzbezeichner(kzb))
+                                Me.HGKurzbezeichner.Add(KühlfachCfg(0, 0), New Kurzbezeichnung(kzb))
                                 AnzahlMainSchächte += CByte(1)
                             End With
                         End If
@@ -213,7 +213,7 @@ Partial Public Class ProductShortCodes
                                 .newToolTipEN = KühlfachCfg(1, 4)
                                 .newBezeichnungDE = TDIndex_HG_Ext(CInt(KühlfachCfg(1, 5)), 0)
                                 .newBezeichnungEN = TDIndex_HG_Ext(CInt(KühlfachCfg(1, 5)), 1)
-                                Me.Designations.Add(KühlfachCfg(1, 0), New colKurzbezeichner(kzb))
+                                Me.HGKurzbezeichner.Add(KühlfachCfg(1, 0), New Kurzbezeichnung(kzb))
                                 AnzahlMainSchächte += CByte(1)
                             End With
                         End If
@@ -244,10 +244,10 @@ Partial Public Class ProductShortCodes
                         .newBezeichnungEN = TDIndex_HG_Ext(CInt(MotorCfg(i, 5)), 1)
                         ' The first entry for a code wins. A motor row whose code was already
                         ' added as a cold slot is dropped, and the cold slot's texts stay.
-                        If Not Me.Designations.ContainsKey(MotorCfg(i, 0)) Then
+                        If Not Me.HGKurzbezeichner.ContainsKey(MotorCfg(i, 0)) Then
                             ' The dictionary key is the code text, not the parsed byte, so "3"
                             ' and "03" would become two entries with the same SlotCode.
-                            Me.Designations.Add(MotorCfg(i, 0), New colKurzbezeichner(kzb))
+                            Me.HGKurzbezeichner.Add(MotorCfg(i, 0), New Kurzbezeichnung(kzb))
                         Else
                             ' Never goes below zero, because this row was already counted
                             ' above.
@@ -260,7 +260,7 @@ Partial Public Class ProductShortCodes
                 If Not IsNothing(ZuwahlCfg) Then
                     ' Set only when a main configuration was found. On a False return it keeps
                     ' its value from the previous call.
-                    AddOnCount = CByte(ZuwahlCfg.GetLength(0))
+                    AnzahlZuwahlen = CByte(ZuwahlCfg.GetLength(0))
                     For i = 0 To ZuwahlCfg.GetLength(0) - 1
                         With kzb
                             .SlotCode = CByte(ZuwahlCfg(i, 0))
@@ -272,8 +272,8 @@ Partial Public Class ProductShortCodes
                             .newBezeichnungEN = TDIndex_HG_Ext(CInt(ZuwahlCfg(i, 5)), 1)
                             ' An add-on row whose code is already a main or cold slot is
                             ' skipped, and the existing entry is kept.
-                            If Not Me.Designations.ContainsKey(ZuwahlCfg(i, 0)) Then
-                                Me.Designations.Add(ZuwahlCfg(i, 0), New colKurzbezeichner(kzb))
+                            If Not Me.HGKurzbezeichner.ContainsKey(ZuwahlCfg(i, 0)) Then
+                                Me.HGKurzbezeichner.Add(ZuwahlCfg(i, 0), New Kurzbezeichnung(kzb))
                             Else
                                 AnzahlMainSchächte -= CByte(1)
                             End If
@@ -296,7 +296,7 @@ Partial Public Class ProductShortCodes
     ''' Holds one slot's labels in both languages, copied from a DesignationData when
     ''' constructed.
     ''' </summary>
-    Public Class colKurzbezeichner
+    Public Class Kurzbezeichnung
 
         Public Structure DesignationData
             Dim SlotCode As Byte
@@ -331,7 +331,7 @@ Partial Public Class ProductShortCodes
         End Property
 
         Private _ProduktkurzbezeichnerDE As String
-        Property ProductShortNameDE As String
+        Property ProduktkurzbezeichnerDE As String
             Get
                 Return _ProduktkurzbezeichnerDE
             End Get

@@ -1,5 +1,5 @@
 Imports FehlerMeldung
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
     Partial Public Class MachineVariants
         Partial Public Class Variante7302

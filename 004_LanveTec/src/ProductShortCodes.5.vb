@@ -4,7 +4,7 @@ Imports System.Security.Cryptography
 Imports System.Math
 Imports System.Runtime.Serialization.Formatters.Binary
 
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
     Partial Public Class SiamonieSmart
         Partial Public Class Variante3202

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
 	Partial Public Class CvsTs01Machine
 

@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 
     ''' <summary>
     ''' Each instance creates its own empty dictionary. Keys are compared with the default
@@ -6,14 +6,14 @@ Partial Public Class ProductShortCodes
     ''' reading a missing key through the indexer throws KeyNotFoundException, so use ContainsKey or
     ''' TryGetValue when a key may be absent.
     ''' </summary>
-    Public Designations As New Dictionary(Of String, colKurzbezeichner)
+    Public HGKurzbezeichner As New Dictionary(Of String, Kurzbezeichnung)
 
     ''' <summary>
     ''' Byte limits this and the other counters to 0 through 255. With Visual Basic's default
     ''' overflow checking, going above 255 or below 0 throws OverflowException instead of wrapping
     ''' around.
     ''' </summary>
-    Public AddOnCount As Byte = 0
+    Public AnzahlZuwahlen As Byte = 0
     Public AnzahlMainSchächte As Byte = 0
     ''' <summary>
     ''' Has no initializer, so this starts at 0, as MaxMotorgruppen does. Any divisor or loop bound

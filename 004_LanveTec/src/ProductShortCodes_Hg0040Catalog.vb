@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 	Public Class Hg0040Catalog
 
 		Public Const MAXANZMOTORE As Byte = 30

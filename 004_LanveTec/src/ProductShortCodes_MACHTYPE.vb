@@ -1,25 +1,26 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 	''' <summary>
-	''' No explicit values: MT_NONE is 0 and each later member is one more, so inserting a member
-	''' shifts the numbers after it.
+	''' No explicit values except the alias MT_CPM: MT_NONE is 0 and each later member is one
+	''' more, so inserting a member shifts the numbers after it.
 	''' </summary>
 	Public Enum MACHTYPE_DEF
 		MT_NONE
-		Cis
-		Cis32
+		MT_CIS
+		MT_CIS_32
 		MT_COOL
-		Ext
-		Cvs
-		CvsTs01
-		Cit
-		Cvt
-		Cfs
-		Cft
-		CvtKp
-		Hbu
-		Hpe
-		SielCup2
-		Hsm
+		MT_EXT
+		MT_CVS
+		MT_CVS_TS01
+		MT_CIT
+		MT_CVT
+		MT_CFS
+		MT_CFT
+		MT_CVT_KP
+		MT_HBU
+		MT_HPE
+		MT_SiCu
+		MT_ESE
+		MT_CPM = MT_CIS_32
 	End Enum
 
 End Class

@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
 	Public Class SielCup
 
 		Public Const MAXANZMOTORE As Byte = 18
@@ -31,6 +31,7 @@ Partial Public Class ProductShortCodes
 		Public Class Variante2
 
 			Public PZFeld(,) As String
+			Public PZFeld_Kalt(,) As String
 
 			Sub New()
 

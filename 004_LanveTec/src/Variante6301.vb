@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
     Partial Public Class MachineModels
         Partial Public Class Variante6301
             ''' <summary>

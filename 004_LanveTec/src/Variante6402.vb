@@ -1,4 +1,4 @@
-Partial Public Class ProductShortCodes
+Partial Public Class HGPZKurzbezeichner
     Partial Public Class MachineModels
         ''' <summary>
         ''' The tables are instance fields, not Shared, so every new Variante6402 builds its own

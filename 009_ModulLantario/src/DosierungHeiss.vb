@@ -344,7 +344,7 @@ Partial Public Class DosierungHeiss
 
 #End Region
 
-    Private MotorNames() As MotorNameDef                ' Steuerdatei Motornamen
+    Private MotorNames() As NordaTra.Diagramm.MotorNameDef                ' Steuerdatei Motornamen
 
     Private MaxMotorBaseNum As Integer
     Private MaxMotorGroupBaseNum As Integer
