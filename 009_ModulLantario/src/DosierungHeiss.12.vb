@@ -175,20 +175,20 @@ Partial Public Class DosierungHeiss
             For i = 0 To case_Motor.Motortab.GetLength(0) - 1
                 Select Case case_Motor.Motortab(i, 0)
                     Case "BRUHER"
-                        MotorBaseType = BRUEHER_TYP
+                        MotorBaseType = md_BRUHER
 
                     Case "MIXER"
-                        MotorBaseType = MIX_TYP
+                        MotorBaseType = md_MIXER
                     Case "MOTORE"
-                        MotorBaseType = MOTOR_TYP
+                        MotorBaseType = md_MOTOR
                     Case "VENTILE WARM"
-                        MotorBaseType = WARMVENTIL_TYP
+                        MotorBaseType = md_VENTIL
                     Case "VENTILE KALT"
-                        MotorBaseType = KALTVENTIL_TYP
+                        MotorBaseType = md_KALTVENTIL
                     Case "VENTILE"
-                        MotorBaseType = WARMVENTIL_TYP
+                        MotorBaseType = md_VENTIL
                     Case "DUMMYS"
-                        MotorBaseType = CS_DUMMY
+                        MotorBaseType = md_DUMMY
                 End Select
                 With MotorBase(i)
                     .mNumber = case_Motor.Motortab(i, 1)
@@ -229,9 +229,9 @@ Partial Public Class DosierungHeiss
             ' water valves. IDs left at -1 mean that group does not exist. MG_DummyID holds a
             ' MotorBase index, while every MGB_ ID holds a MotorGroupBase index.
             For i = 0 To MaxMotorBaseNum - 1
-                If (((MotorBase(i).mType = MOTOR_TYP) Or ((MotorBase(i).mType = CS_DUMMY) And _
+                If (((MotorBase(i).mType = md_MOTOR) Or ((MotorBase(i).mType = md_DUMMY) And _
                     (MotorBase(i).mNumber = WV_DUMMY))) Or _
-                    ((MotorBase(i).mType = WARMVENTIL_TYP) And _
+                    ((MotorBase(i).mType = md_VENTIL) And _
                     ((MotorBase(i).mNumber = WV_MILCH) Or (MotorBase(i).mNumber = WV_HWASSER)))) Then
                     MotorGroupBase(j).mName = MotorBase(i).mName
                     MotorGroupBase(j).mPID = MotorBase(i).mPID
@@ -271,19 +271,19 @@ Partial Public Class DosierungHeiss
                 MotorGroupBase(j).mMotorId = MG_DummyID
                 For i = 0 To MaxMotorBaseNum - 1
                     If MotorBase(i).mPID = MotorGroupBase(j).mPID Then
-                        If MotorBase(i).mType = BRUEHER_TYP Then
+                        If MotorBase(i).mType = md_BRUHER Then
                             MotorGroupBase(j).mBruherId = i
                         End If
-                        If MotorBase(i).mType = MIX_TYP Then
+                        If MotorBase(i).mType = md_MIXER Then
                             MotorGroupBase(j).mMixerId = i
                         End If
-                        If MotorBase(i).mType = WARMVENTIL_TYP Then
+                        If MotorBase(i).mType = md_VENTIL Then
                             MotorGroupBase(j).mVentilId = i
                         End If
-                        If MotorBase(i).mType = KALTVENTIL_TYP Then
+                        If MotorBase(i).mType = md_KALTVENTIL Then
                             MotorGroupBase(j).mKaltVentilId = i
                         End If
-                        If MotorBase(i).mType = MOTOR_TYP Then
+                        If MotorBase(i).mType = md_MOTOR Then
                             MotorGroupBase(j).mMotorId = i
                         End If
                     End If

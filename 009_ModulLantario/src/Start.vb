@@ -4,7 +4,7 @@ Imports System.Threading
 
 Partial Public Class Start
 #Region "Deklarationen"
-    Dim fileName As String = VB6.Support.GetPath() & "\Sielector.ini"
+    Dim fileName As String = GetPath() & "\Sielector.ini"
 #End Region 'Deklarationen
 
     Public Sub New()

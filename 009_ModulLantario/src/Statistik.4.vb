@@ -84,7 +84,7 @@ Partial Public Class Statistik
                 Or Öffnungen.Visible _
                 Or JournalKomplett.Visible Then
 
-                    ExcelVorlage = VB6.GetPath() & "\Vorlage_Statistik.xls"
+                    ExcelVorlage = GetPath() & "\Vorlage_Statistik.xls"
                     temppfad = New System.IO.FileInfo(ExcelVorlage)
 
                     'STATISTIKDATEN

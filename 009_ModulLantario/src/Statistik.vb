@@ -295,18 +295,6 @@ Partial Public Class Statistik
     Dim Meldungs_Text As GarreZo.Meldungcodes
 #End Region
 
-    ''' <summary>
-    ''' The DllImport entry uses the default ANSI character set, so "GetPrivateProfileString"
-    ''' resolves to the ANSI export, and characters outside the system code page come back altered.
-    ''' The caller must give the StringBuilder a capacity of at least nSize. The return value is the
-    ''' number of characters copied, not counting the terminating null; a value of nSize - 1 means
-    ''' the text was cut off. If the section or key is missing, lpDefault is copied instead. Because
-    ''' SetLastError is True, Marshal.GetLastWin32Error can report a missing file even though a
-    ''' default was returned.
-    ''' </summary>
-    <System.Runtime.InteropServices.DllImport("kernel32.dll", EntryPoint:="GetPrivateProfileString", SetLastError:=True)>
-    Private Shared Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    End Function
 
     Private components As System.ComponentModel.IContainer
 

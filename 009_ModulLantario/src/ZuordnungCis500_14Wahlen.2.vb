@@ -28,7 +28,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
 
             End If
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToDeveloper, "KeinAutomat", exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToDeveloper, "KeinAutomat", exp.Message, exp.StackTrace)
             ' On any load failure the control removes itself rather than stay open without a data
             ' object.
             Me.Dispose()
@@ -134,7 +134,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 Me.Cursor = Cursors.Default
             End If
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToDeveloper, "KeinAutomat", exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToDeveloper, "KeinAutomat", exp.Message, exp.StackTrace)
             Me.Dispose()
         End Try
 
@@ -154,7 +154,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             DataSave()
 
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub
@@ -165,7 +165,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             boolAllePreiseÄndern = False
             boolÄnderungsabfrage = False
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             DisplayanzeigeAutomat()
 
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub
@@ -321,7 +321,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             End Select
             DataCompare(Displaybezeichnung(i + Adder), StrDisplaybezeichnung(i + Adder))
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub
@@ -376,7 +376,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 End If
             End If
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub
@@ -452,7 +452,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             DisplayanzeigeAutomat()
 
         Catch exp As Exception
-            FehlerMeldung.Meldung(FehlerMeldung.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.SendToUserAndLog, , exp.Message, exp.StackTrace)
         End Try
 
     End Sub

@@ -153,13 +153,13 @@ Partial Public Class ZuordnungCis500_14Wahlen
                             ' the character is converted to a number, so a non-digit throws and
                             ' the remaining boxes stay unset.
                             If WahlStatus(e, m).Substring(3, 1) = 1 Then
-                                .CheckState = CheckState.Checked
+                                .CheckState = System.Windows.Forms.CheckState.Checked
                             Else
                                 If WahlStatus(e, m).Substring(0, 1) = 1 Then
-                                    .CheckState = CheckState.Unchecked
+                                    .CheckState = System.Windows.Forms.CheckState.Unchecked
                                 Else
                                     If WahlStatus(e, m).Substring(2, 1) = 1 Then
-                                        .CheckState = CheckState.Indeterminate
+                                        .CheckState = System.Windows.Forms.CheckState.Indeterminate
                                     End If
                                 End If
                             End If

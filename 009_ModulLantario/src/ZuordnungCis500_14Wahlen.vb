@@ -128,7 +128,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
     ''' before any designer code runs. The trailing backslash lets a file name be appended directly,
     ''' as in path + "x.bmp".
     ''' </summary>
-    Private path As String = Microsoft.VisualBasic.Compatibility.VB6.Support.GetPath + "\Bilder\"   ' ermittelt Pfad aus dem das Program ausgeführt wurde
+    Private path As String = GetPath() + "\Bilder\"   ' ermittelt Pfad aus dem das Program ausgeführt wurde
 
     Private boolFrameNewStart As Boolean = False
 

@@ -142,4 +142,30 @@ Partial Public Class ZuordnungFSSUE
     End Sub
 #End Region
 
+    ' Context menu of the motor frames (SameProdukt, CancelKombi, AddRemoveMotors) and of the
+    ' promo frames (SetPromo, CancelPromo, AddRemovePromo), joined in ZuordnungWerteLesen.
+    Private Sub kopiereZuFSSUEclick(ByVal sender As Object, ByVal e As EventArgs)
+        crossFrame_SPC()
+    End Sub
+
+    Private Sub kopiereAktuelleFSSUEclick(ByVal sender As Object, ByVal e As EventArgs)
+        crossFrame_RCC()
+    End Sub
+
+    Private Sub kopiereAlleScrollFSSUEclick(ByVal sender As Object, ByVal e As EventArgs)
+        crossFrame_ARM()
+    End Sub
+
+    Private Sub kopiereZuFSSUElclick(ByVal sender As Object, ByVal e As EventArgs)
+        setPromo_Click()
+    End Sub
+
+    Private Sub kopiereAktuelleFSSUElclick(ByVal sender As Object, ByVal e As EventArgs)
+        cancelPromo_Click()
+    End Sub
+
+    Private Sub kopiereAlleScrollFSSUElclick(ByVal sender As Object, ByVal e As EventArgs)
+        addRemovePromo_Click()
+    End Sub
+
 End Class

@@ -44,6 +44,11 @@ Partial Public Class ZuordnungFSSUE
     Private hideE60 As Boolean
 
     Public WithEvents dgvPriceWahl As System.Windows.Forms.DataGridView
+    ' Created in SettingDataGridView.
+    Private colWahl, colBarPrice, colBez, colPriceList1DA, colPriceList2DA, colMotorList As DataGridViewTextBoxColumn
+    Private colFlag1, colFlag2, colFlag3, colFlag4, colFlag5, colFlag6, colFlag7, colFlag8 As DataGridViewCheckBoxColumn
+    Private gbPriceWahl As GroupBox
+    Private btCommit, btCancel As Button
 
 #End Region
 

@@ -208,7 +208,7 @@ Partial Public Class Zuordnung_BaristaUno
                                 ' without a message. If no code matches, strKurztext stays Nothing
                                 ' and the cell is written empty.
                                 If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(str)) Then
-                                    strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), Kurzbezeichnung).ProduktkurzbezeichnerDE
+                                    strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), LanveTec.HGPZKurzbezeichner.Kurzbezeichnung).ProduktkurzbezeichnerDE
                                     ' In Visual Basic, comparing a string with Nothing by = is
                                     ' also true for "". The first non-empty name therefore starts
                                     ' the list, and later names are joined with "+", for example
@@ -477,7 +477,7 @@ Partial Public Class Zuordnung_BaristaUno
                                 str = CStr(Convert.ToInt16(WahlAkt.Substring(i * 2, 2)))
                                 If CDbl(str) >= 0 Then
                                     If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(str)) Then
-                                        strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), Kurzbezeichnung).ProduktkurzbezeichnerDE
+                                        strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), LanveTec.HGPZKurzbezeichner.Kurzbezeichnung).ProduktkurzbezeichnerDE
                                         If strKurztext = Nothing Then
                                             strKurztext = strText
                                         Else
