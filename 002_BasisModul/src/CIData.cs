@@ -18,10 +18,11 @@ namespace BasisModul
 	/// Records that no entry of the descriptor takes are kept as raw data: a tree node (LongText)
 	/// named by the code, followed by one entry per field.
 	///
-	/// Descriptor (typ.DescriptorFile, ';'-separated, columns named by its header line; a missing
-	/// column or an empty cell takes the default in brackets): Id; Name_de, Name_en... (the column
-	/// langIdx of the name columns, empty: the first); Typ (EDatenTypen code; 6 = plain value);
-	/// Default (per variant: values split by '|', one value for all); Format ({0}); Min (0);
+	/// Descriptor (typ.DescriptorFile, UTF-8, ';'-separated, columns named by its header line; a
+	/// missing column or an empty cell takes the default in brackets): Id; Name_de, Name_en... (the
+	/// column langIdx of the name columns, empty: the first, then the Id); Typ (EDatenTypen code, 2;
+	/// 6 = plain value, no list); Default (per variant: values split by '|', one value for all;
+	/// ""); Format ({0}); Min (0);
 	/// Max (int.MaxValue); Offset; Sublen; Datalen; VIDTS; Stars (1); Param; ReadOnly (1/0);
 	/// Display. LongText and ListLongText entries are headings: their default is the tree level
 	/// and they are not written.
@@ -109,7 +110,7 @@ namespace BasisModul
 			m_descr.Clear();
 			if (typ.DescriptorFile == null)
 				return true;
-			string[] lines = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, typ.DescriptorFile), Encoding.Default);
+			string[] lines = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, typ.DescriptorFile));
 			string[] head = lines[0].Split(';');
 			List<int> names = new List<int>();
 			for (int c = 0; c < head.Length; c++)
@@ -127,9 +128,8 @@ namespace BasisModul
 				};
 				DataObj obj = new DataObj();
 				obj.m_strId = col("Id");
-				int nc = names[langIdx < names.Count ? langIdx : 0];
-				obj.m_strName = nc < f.Length && f[nc].Length > 0 ? f[nc] : f[names[0]];
-				obj.m_iType = Convert.ToInt32(col("Typ") ?? TYPE_VALUE.ToString());
+				obj.m_strName = col(head[names[langIdx < names.Count ? langIdx : 0]]) ?? col(head[names[0]]) ?? obj.m_strId;
+				obj.m_iType = Convert.ToInt32(col("Typ") ?? "2");
 				obj.m_strDefault = col("Default");
 				obj.m_strFormat = col("Format") ?? "{0}";
 				obj.m_iMinValue = Convert.ToInt32(col("Min") ?? "0");
@@ -167,7 +167,7 @@ namespace BasisModul
 		static string defaultOf(DataObj obj, int variante)
 		{
 			if (obj.m_strDefault == null)
-				return null;
+				return "";
 			string[] v = obj.m_strDefault.Split('|');
 			return v[variante >= 1 && variante <= v.Length ? variante - 1 : 0];
 		}
@@ -415,7 +415,7 @@ namespace BasisModul
 				if (isHeading(obj) || obj.m_iIdx > 0 || (!all && obj.m_strValue != null))
 					continue;
 				string def = defaultOf(obj, variante);
-				if (def == null || def == obj.m_strValue)
+				if (def == obj.m_strValue)
 					continue;
 				obj.m_strValue = def;
 				obj.m_bModified = true;

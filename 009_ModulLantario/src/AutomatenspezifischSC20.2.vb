@@ -18,9 +18,9 @@ Partial Public Class AutomatenspezifischSC20
                 ' Values are read only when the page sits on an SC20 form. On any other parent,
                 ' m_IData keeps whatever it held before, and only the tooltips are set.
                 If TypeOf Me.ParentForm Is SC20 Then
-                    ctlSC20 = Me.ParentForm
-                    If ctlSC20 IsNot Nothing Then
-                        m_IData = ctlSC20.getDataObj
+                    obj = Me.ParentForm
+                    If obj IsNot Nothing Then
+                        m_IData = obj.getDataObj
                         Application.DoEvents()
                         AutomatenspezifischWerteLesen()
                     End If

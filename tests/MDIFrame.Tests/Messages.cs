@@ -1,33 +1,45 @@
 using System.Collections.Generic;
+using System.Threading;
 using System.Windows.Forms;
 
 namespace MDIFrame.Tests
 {
 	/// <summary>
-	/// Answers the program's modal message boxes with their default button and keeps their texts.
+	/// Answers the program's modal message boxes with OK and keeps their texts.
 	/// </summary>
 	public class Messages : System.IDisposable
 	{
 		public List<string> Texts = new List<string>();
-		Timer timer = new Timer { Interval = 100 };
+		bool running = true;
 
 		public Messages()
 		{
-			timer.Tick += delegate
+			new Thread(delegate ()
 			{
-				foreach (Form f in new List<Form>(System.Linq.Enumerable.Cast<Form>(Application.OpenForms)))
-					if (f.Modal)
+				while (running)
+				{
+					Thread.Sleep(100);
+					try
 					{
-						foreach (Control c in f.Controls)
-							Texts.Add(c.Text);
-						f.DialogResult = f.AcceptButton != null ? ((Button)f.AcceptButton).DialogResult : DialogResult.OK;
+						foreach (Form f in new List<Form>(System.Linq.Enumerable.Cast<Form>(Application.OpenForms)))
+							if (f.Modal)
+								f.Invoke((MethodInvoker)delegate
+								{
+									// Mono's message box draws its text itself and keeps it in a field.
+									foreach (System.Reflection.FieldInfo fi in f.GetType().GetFields(System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance))
+										if (fi.FieldType == typeof(string))
+											Texts.Add((string)fi.GetValue(f));
+									Texts.Add(f.Text);
+									f.DialogResult = DialogResult.OK;
+								});
 					}
-			};
-			timer.Start();
+					catch (System.InvalidOperationException) { }
+				}
+			}) { IsBackground = true }.Start();
 		}
 
 		public string All { get { return string.Join("\n", Texts); } }
 
-		public void Dispose() { timer.Dispose(); }
+		public void Dispose() { running = false; }
 	}
 }
