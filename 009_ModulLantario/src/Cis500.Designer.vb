@@ -7,7 +7,7 @@ Partial Class Cis500
                 components.Dispose()
             End If
             If (NeuerStart.Visible = True) Then
-                NeuerStart.DialogResult = DialogResult.OK
+                NeuerStart.Close()
             End If
         End If
         MyBase.Dispose(disposing)

@@ -33,12 +33,9 @@ Partial Public Class Cis500
 
         MyBase.New()
 
-        ' The start dialog runs modally on its own thread, so it can show while this form is being
-        ' built. A new Thread is a foreground thread, so the process stays alive until that dialog
-        ' closes; Activated and Dispose close it by setting its DialogResult.
-        Dim threadStart As New System.Threading.Thread(AddressOf FrameStart)
-        threadStart.Name = "Start Thread"
-        threadStart.Start()
+        ' The start dialog shows while this form is being built; Activated and Dispose close it.
+        ' It runs on this thread: a second UI thread deadlocks the drawing under Mono.
+        NeuerStart.Show()
         ProjektStart = True
         ExcelpfadKonfiguration = GetSetting("AppExcel", "SectionExcel", "KeyExcelKonfiguration", _
         Environment.ExpandEnvironmentVariables("%userprofile%") & "\Eigene Dateien")
@@ -211,7 +208,7 @@ Partial Public Class Cis500
             Dim linuxvorhanden As String
             linuxvorhanden = Today
             'Sprachwahl nach DialogStart umstellen
-            NeuerStart.DialogResult = DialogResult.OK
+            NeuerStart.Close()
             'Log
             InputLog("Start Cis500")
 

@@ -212,13 +212,14 @@ Public Module mod_Declare
     ''' <summary>
     ''' Sets MachTyp, WahlTyp and PiaTyp for a data set: its "Automatentyp" is looked up among the
     ''' Identifier1/Identifier2 of the sections [Machine1..50] of Sielector.ini, whose "Name" names
-    ''' the type; without such a section the name of the type the data set was loaded as counts.
-    ''' HPE variants starting with "BARISTA" are Barista Uno machines.
+    ''' the type; without such a section "Automatentyp" itself is the name. HPE variants starting
+    ''' with "BARISTA" are Barista Uno machines.
     ''' </summary>
     Public Sub CisTyp(ByVal IData As CIData)
         Dim Name As String = Nothing
         Dim Automatentyp As DataObj = IData("Automatentyp")
         If Automatentyp IsNot Nothing AndAlso Automatentyp.m_strValue <> "" Then
+            Name = Automatentyp.m_strValue
             For i As Integer = 1 To 50
                 Dim Id1 As String = ReadIniFile("Machine" & i, "Identifier1")
                 If Id1 Is Nothing Then Exit For
@@ -229,7 +230,6 @@ Public Module mod_Declare
                 End If
             Next
         End If
-        If Name Is Nothing And IData.m_typ IsNot Nothing Then Name = IData.m_typ.Name
         CisTyp(Name)
         Dim Variante As DataObj = IData("Variante")
         If MachTyp = MACHTYPE_DEF.MT_HPE And Variante IsNot Nothing AndAlso Variante.m_strValue <> "" AndAlso Variante.m_strValue.StartsWith("BARISTA") Then

@@ -39,7 +39,7 @@ namespace Transfer.Tests
 			CTransfer t = dialog.transfer;
 			t.loadInterface((Protocoll)cfg.m_Protocolls[0], "COM1", "9600", "");
 			t.m_strSection = "Protocoll1";
-			t.m_strIniFile = Path.Combine(cfg.m_BasePath, "Zenmeto.ini");
+			t.m_strIniFile = cfg.m_BasePath + "\\Zenmeto.ini";
 			t.m_strDataPath = daten;
 			t.m_iDebugMode = 1;
 			machine = Path.Combine(daten, "machine.dts");
