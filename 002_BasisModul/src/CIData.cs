@@ -22,10 +22,9 @@ namespace BasisModul
 	/// missing column or an empty cell takes the default in brackets): Id; Name_de, Name_en... (the
 	/// column langIdx of the name columns, empty: the first, then the Id); Typ (EDatenTypen code, 2;
 	/// 6 = plain value, no list); Default (per variant: values split by '|', one value for all;
-	/// ""); Format ({0}); Min (0);
-	/// Max (int.MaxValue); Offset; Sublen; Datalen; VIDTS; Stars (1); Param; ReadOnly (1/0);
-	/// Display. LongText and ListLongText entries are headings: their default is the tree level
-	/// and they are not written.
+	/// ""); Format ({0}); Min (0); Max (int.MaxValue); Offset; Sublen; Datalen; VIDTS; Stars (1);
+	/// Param; ReadOnly (1/0); Display. LongText and ListLongText entries are headings: their
+	/// default is the tree level and they are not written.
 	/// </summary>
 	public class CIData
 	{
@@ -179,7 +178,7 @@ namespace BasisModul
 			loadDataMemory(File.ReadAllText(path, Encoding.Default));
 			if (m_fileType == FileType.Unkown)
 			{
-				string kind = header(2);
+				string kind = header(1);
 				m_fileType = kind == "CF" ? FileType.Config : kind == "VA" ? FileType.Statistic
 					: header(0) == null ? FileType.RawData : FileType.Unkown;
 			}
@@ -238,8 +237,8 @@ namespace BasisModul
 		}
 
 		/// <summary>
-		/// The .dts text of the set; modifiedOnly writes only modified entries (nothing at all when
-		/// none is).
+		/// The .dts text of the set: the entries that have a value, with modifiedOnly only the
+		/// modified ones (nothing at all when none is).
 		/// </summary>
 		public void BuildString(StringBuilder sb, bool modifiedOnly, bool b)
 		{
@@ -247,7 +246,7 @@ namespace BasisModul
 			Dictionary<string, List<string>> recs = new Dictionary<string, List<string>>();
 			foreach (DataObj obj in m_list)
 			{
-				if (isHeading(obj) || (modifiedOnly && !obj.m_bModified))
+				if (isHeading(obj) || obj.m_strValue == null || (modifiedOnly && !obj.m_bModified))
 					continue;
 				string key = obj.m_iIdx > 0 ? "#" + obj.m_iIdx : obj.m_strVIDTSCode ?? obj.m_strId;
 				if (!recs.ContainsKey(key))
@@ -258,7 +257,7 @@ namespace BasisModul
 				int stars = obj.m_strVIDTSCode == null ? 1 : obj.m_iVidtsStars;
 				while (recs[key].Count <= stars)
 					recs[key].Add("");
-				recs[key][stars] = obj.m_strValue ?? "";
+				recs[key][stars] = obj.m_strValue;
 			}
 			if (keys.Count == 0 && (modifiedOnly || m_journal.Count == 0))
 				return;
@@ -468,7 +467,11 @@ namespace BasisModul
 				{
 					string plain = r[1].Replace("/", "").Replace("-", "").Replace(" ", "").ToUpper();
 					if (plain == "SCPL" || plain == "FSSUELM" || plain.StartsWith("AUSTERD"))
+					{
+						if (m_Identifier == r[1])
+							m_Identifier = plain;
 						r[1] = plain;
+					}
 				}
 		}
 		#endregion
