@@ -262,7 +262,8 @@ namespace BasisModul
 			if (keys.Count == 0 && (modifiedOnly || m_journal.Count == 0))
 				return;
 			string[] eva = (mach_EVA ?? "5.0").Split('.');
-			sb.Append("DXS*" + m_Identifier + "*" + (m_fileType == FileType.Statistic ? "VA" : "CF") + "*" + eva[0] + "*" + (eva.Length > 1 ? eva[1] : "0") + "\r\n");
+			if (m_fileType != FileType.RawData || m_Identifier != null)	// raw data without identifier stays without header
+				sb.Append("DXS*" + m_Identifier + "*" + (m_fileType == FileType.Statistic ? "VA" : "CF") + "*" + eva[0] + "*" + (eva.Length > 1 ? eva[1] : "0") + "\r\n");
 			foreach (string key in keys)
 				sb.Append(string.Join("*", recs[key].ToArray()) + "\r\n");
 			if (!modifiedOnly)

@@ -233,7 +233,8 @@ namespace FehlerMeldung
             Wichtig,
             Ziel,
             Zugriff,
-            zustandsinfo
+            zustandsinfo,
+            Nothing
         }
     }
 }

@@ -9,6 +9,11 @@ Partial Public Class Statistik
 
 #Region " Vom Windows Form Designer generierter Code "
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     'HINWEIS: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form-Designer möglich.
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.    

@@ -100,7 +100,7 @@ Public Module mod_Declare
     Public newKurzbezeichner As LanveTec.HGPZKurzbezeichner
     Public b_newKurzbezeichner As Boolean
     Public b_ZusatzChanged As Boolean
-    Public ProduktSelection As Byte
+    Public ProduktSelection As Byte = Produkt_Selection.Invalid
     Public ProjektStart As Boolean
     Public ModusExpert As Boolean
     Public strPasswort As String

@@ -2248,6 +2248,7 @@ namespace MDIFrame
 				}
 				if(strLog == "1") menuItemLog.Checked = true; else menuItemLog.Checked = false;
 				m_config.m_bShowLog = menuItemLog.Checked;
+				PgMonitor.m_bShowLog = m_config.m_bShowLog;
 				if(strHighSecurity == null)
 				{
 					m_config.saveSetting("HighSecurity","1");
@@ -2316,6 +2317,7 @@ namespace MDIFrame
 					m_config.saveSetting("ShowLog","0");
 				}
 				m_config.m_bShowLog = menuItemLog.Checked;
+				PgMonitor.m_bShowLog = m_config.m_bShowLog;
 
 			}
 			catch(Exception ee) {

@@ -228,8 +228,8 @@ namespace MDIFrame
 			openUploadFileDialog.Filter = strFilter;
 			if ( m_strFileName != null )
 			{
-				// The start folder is the part of the remembered path before its last backslash.
-				string d = m_strFileName.Substring( 0, m_strFileName.LastIndexOf('\\') );
+				// The start folder is the folder of the remembered path.
+				string d = Path.GetDirectoryName( m_strFileName );
 				openUploadFileDialog.InitialDirectory = d;
 			}
 

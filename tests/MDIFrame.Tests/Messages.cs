@@ -10,6 +10,11 @@ namespace MDIFrame.Tests
 	public class Messages : System.IDisposable
 	{
 		public List<string> Texts = new List<string>();
+		/// <summary>
+		/// Answers a dialog itself, once, where it returns true (e.g. picks an entry and clicks OK).
+		/// </summary>
+		public System.Predicate<Form> Answer = f => false;
+		readonly HashSet<Form> answered = new HashSet<Form>();
 		bool running = true;
 
 		public Messages()
@@ -22,9 +27,10 @@ namespace MDIFrame.Tests
 					try
 					{
 						foreach (Form f in new List<Form>(System.Linq.Enumerable.Cast<Form>(Application.OpenForms)))
-							if (f.Modal)
+							if (f.Modal && !answered.Contains(f))
 								f.Invoke((MethodInvoker)delegate
 								{
+									if (Answer(f)) { answered.Add(f); return; }
 									// Mono's message box draws its text itself and keeps it in a field.
 									foreach (System.Reflection.FieldInfo fi in f.GetType().GetFields(System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance))
 										if (fi.FieldType == typeof(string))
