@@ -21,6 +21,19 @@ Partial Public Class HGPZKurzbezeichner
 		MT_SiCu
 		MT_ESE
 		MT_CPM = MT_CIS_32
+		MT_CIS500 = MT_EXT
+		MT_CIS350 = MT_CIS
+		MT_Classe = 100
+		MT_premio650
+		MT_premio950
+		MT_Classe_Demo
+		MT_Schokodrink
+		MT_Cafe_Fresh
+		MT_Cafe_N
+		MT_Wasser
+		MT_premio350_450
+		MT_Classe_NickelFree
+		MT_BaristaT
 	End Enum
 
 End Class

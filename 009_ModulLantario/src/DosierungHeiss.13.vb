@@ -67,7 +67,7 @@ Partial Public Class DosierungHeiss
                     If MotorNames(n).mName <> Nothing Then
                         ' On every machine type except MT_EXT, groups 1 and 2 skip the motor name
                         ' fallback and take the preinfusion and optional-selection labels below.
-                        If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_EXT Or ((i <> 1) And (i <> 2)) Then   'or HPE
+                        If mod_Declare.MachTyp = MACHTYPE_DEF.MT_EXT Or ((i <> 1) And (i <> 2)) Then   'or HPE
                             If MotorNames(n).mNumber <> WV_DUMMY Then
                                 cboMotorgruppe.Items(i) = MotorNames(n).mName
                                 ' Bit 0 of Zuwahl on the group's first slot decides whether
@@ -104,8 +104,8 @@ Partial Public Class DosierungHeiss
                                 ' Group 1 is labelled preinfusion only for product types 0, 16 and
                                 ' 32, and never on CFS or CFT machines. Otherwise it gets the
                                 ' optional-selection suffix.
-                                If ((Display_ProduktTyp = 0) Or (Display_ProduktTyp = 16) Or (Display_ProduktTyp = 32)) And (mod_Declare.MachTyp <> mod_Declare.MACHTYPE_DEF.MT_CFS) And (mod_Declare.MachTyp <> mod_Declare.MACHTYPE_DEF.MT_CFT) Then
-                                    If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HPE Then
+                                If ((Display_ProduktTyp = 0) Or (Display_ProduktTyp = 16) Or (Display_ProduktTyp = 32)) And (mod_Declare.MachTyp <> MACHTYPE_DEF.MT_CFS) And (mod_Declare.MachTyp <> MACHTYPE_DEF.MT_CFT) Then
+                                    If mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE Then
                                         ' On HPE the stored slot name is overwritten, so later
                                         ' lookups of MotorNames(n) see "Preinfusion".
                                         MotorNames(n).mName = "Preinfusion"
@@ -200,7 +200,7 @@ Partial Public Class DosierungHeiss
             ' When called from DataSave, GetChanges has already run. A default written to
             ' Display_Wasserreduzierwert here is therefore compared only on the next GetChanges,
             ' which is why the change flag is set directly.
-            If Not (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu) Then
+            If Not (mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu) Then
                 If Zuwahlerlaubnis.m_bChangeValue Then
                     If (Wasserreduzierwert.m_strValue = "000") Then
                         Display_Wasserreduzierwert = CInt(Wasserreduzierwert.m_strDefault)
@@ -253,7 +253,7 @@ Partial Public Class DosierungHeiss
                 mod_Declare.DataCompare(ExtraMenge2(Counter), String.Format("{0:000}", Display_ExtraMenge2(Counter)))
                 ' Zuwahl is compared only on HPE machines. On other types, edits to Display_Zuwahl
                 ' are not collected.
-                If (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HPE) Then
+                If (mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE) Then
                     mod_Declare.DataCompare(Zuwahl(Counter), String.Format("{0:000}", Display_Zuwahl(Counter)))
                 End If
                 mod_Declare.DataCompare(Bezeichnung(Counter), String.Format("{0:000}", Display_Bezeichnung(Counter)))
@@ -286,7 +286,7 @@ Partial Public Class DosierungHeiss
             Next Counter
             ' Zuwahlerlaubnis and Kannenverkäufe are compared without zero padding.
             mod_Declare.DataCompare(Zuwahlerlaubnis, CStr(Display_Zuwahlerlaubnis))
-            If (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HPE) Then
+            If (mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE) Then
                 mod_Declare.DataCompare(ZuwahlerlaubnisLow, CStr(Display_ZuwahlerlaubnisLow))
             End If
 
@@ -295,7 +295,7 @@ Partial Public Class DosierungHeiss
             mod_Declare.DataCompare(Schwenkarmwartezeit, String.Format("{0:00}", Display_Schwenkarmwartezeit))
 
             ' Pre-dosing and pressure values are collected only on CFS and CFT machines.
-            If (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS) Or (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFT) Then
+            If (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS) Or (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFT) Then
                 ' This display value is a Double. "{0:000}" rounds it away from zero, so 12.6
                 ' becomes "013".
                 mod_Declare.DataCompare(Vordosierwassermenge, String.Format("{0:000}", Display_Vordosierwassermenge))

@@ -44,7 +44,7 @@ Partial Public Class DosierungHeiss
             ' SiCu widens columns 3 and 4 to 100 each, which puts p3 at 330 and p4 at 430. p5 to
             ' p8 were computed earlier and keep their values; the SiCu branches here draw only up
             ' to p4.
-            If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+            If mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                 p3 = p2 + 100
                 p4 = p3 + 100
             End If
@@ -137,7 +137,7 @@ Partial Public Class DosierungHeiss
                     bott += 15
                     RowCount = RowCount + 1
 
-                    If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                    If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                         ' Headings sit 2 units above the row so the bold text lines up with the
                         ' data rows.
                         e.Graphics.DrawString("WZ [s]", InfoHeadingFontBold, Brushes.Black, p2, bott - 2, New StringFormat)
@@ -146,8 +146,8 @@ Partial Public Class DosierungHeiss
                         e.Graphics.DrawString(ExpPrd.MengeStr, InfoHeadingFontBold, Brushes.Black, p5, bott - 2, New StringFormat)
                         e.Graphics.DrawString("XDZ", InfoHeadingFontBold, Brushes.Black, p6, bott - 2, New StringFormat)
                         e.Graphics.DrawString(ExpPrd.ExtraMengeStr, InfoHeadingFontBold, Brushes.Black, p7, bott - 2, New StringFormat)
-                        If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVT Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVT_KP Or _
-                           mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HBU Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HPE Then
+                        If mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
+                           mod_Declare.MachTyp = MACHTYPE_DEF.MT_HBU Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE Then
                             e.Graphics.DrawString("SeqIdx", InfoHeadingFontBold, Brushes.Black, p8, bott - 2, New StringFormat)
                         End If
                         bott += 15
@@ -155,7 +155,7 @@ Partial Public Class DosierungHeiss
                         ' The pre-dosing row and the three pressure rows share this condition
                         ' (product type 0 on CFS/CFT). Both are covered by the extra 5 rows in the
                         ' estimate.
-                        If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFT) Then
+                        If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFT) Then
                             Dim Vordosierung As String = ExpPrd.VordosierStr
                             e.Graphics.DrawString(Vordosierung, printFont, Brushes.Black, p1, bott, New StringFormat)
                             e.Graphics.DrawString("---", printFont, Brushes.Black, p2, bott, New StringFormat)
@@ -181,7 +181,7 @@ Partial Public Class DosierungHeiss
                     ' loop. Otherwise the row estimate no longer matches what is drawn.
                     For j = 0 To AnzMotoren
                         If ExpPrd.Motornummer(j) <> WV_DUMMY Then
-                            If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                            If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                                 PrintProdukt(ExpPrd, e, j, bott)
                             Else
                                 PrintProdukt_SielCup(ExpPrd, e, j, bott)
@@ -193,13 +193,13 @@ Partial Public Class DosierungHeiss
                         End If
                     Next
 
-                    If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                    If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                         e.Graphics.DrawString(ExpPrd.WaterSumStr, InfoHeadingFontBold, Brushes.Black, p1, bott, New StringFormat)
                         e.Graphics.DrawString(String.Format("{0:0} ml", ExpPrd.WaterSum), InfoHeadingFontBold, Brushes.Black, p5, bott, New StringFormat)
                         bott += 15
                         RowCount = RowCount + 1
 
-                        If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFT) Then
+                        If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFT) Then
                             e.Graphics.DrawString(String.Format("{0} [hPa]", ExpPrd.Druckwert1Str), printFont, Brushes.Black, p1, bott, New StringFormat)
                             e.Graphics.DrawString(String.Format("{0}", ExpPrd.Druckwert1), printFont, Brushes.Black, p2, bott, New StringFormat)
                             bott += 15
@@ -216,8 +216,8 @@ Partial Public Class DosierungHeiss
                     End If
                     ' CFS, CIS, CVS and SiCu get the " WZ [s]" suffix on the swivel-arm label. All
                     ' other machine types print the label alone.
-                    If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS And Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CIS And Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVS And _
-                        Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                    If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS And Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CIS And Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVS And _
+                        Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                         e.Graphics.DrawString(String.Format("{0}", ExpPrd.SchwenkarmStr), printFont, Brushes.Black, p1, bott, New StringFormat)
                     Else
                         e.Graphics.DrawString(String.Format("{0} WZ [s]", ExpPrd.SchwenkarmStr), printFont, Brushes.Black, p1, bott, New StringFormat)
@@ -286,7 +286,7 @@ Partial Public Class DosierungHeiss
             p7 = p6 + 90                       '= 590
             p8 = p7 + 120                      '= 710
 
-            If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+            If mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                 p3 = p2 + 100
                 p4 = p3 + 100
             End If
@@ -334,19 +334,19 @@ Partial Public Class DosierungHeiss
                 e.Graphics.DrawString(Produktanzeige(i), InfoTextFontBold, Brushes.Black, p1 + 50, bott, New StringFormat)
                 bott += 30
 
-                If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                     e.Graphics.DrawString("WZ [s]", InfoHeadingFontBold, Brushes.Black, p2, bott - 2, New StringFormat)
                     e.Graphics.DrawString("LZ [s]", InfoHeadingFontBold, Brushes.Black, p3, bott - 2, New StringFormat)
                     e.Graphics.DrawString("DZ [%]", InfoHeadingFontBold, Brushes.Black, p4, bott - 2, New StringFormat)
                     e.Graphics.DrawString(ExpPrd.MengeStr, InfoHeadingFontBold, Brushes.Black, p5, bott - 2, New StringFormat)
                     e.Graphics.DrawString("XDZ", InfoHeadingFontBold, Brushes.Black, p6, bott - 2, New StringFormat)
                     e.Graphics.DrawString(ExpPrd.ExtraMengeStr, InfoHeadingFontBold, Brushes.Black, p7, bott - 2, New StringFormat)
-                    If mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVT Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVT_KP Or _
-                       mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HBU Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_HPE Then
+                    If mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
+                       mod_Declare.MachTyp = MACHTYPE_DEF.MT_HBU Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE Then
                         e.Graphics.DrawString("SeqIdx", InfoHeadingFontBold, Brushes.Black, p8, bott - 2, New StringFormat)
                     End If
                     bott += 15
-                    If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFT) Then
+                    If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFT) Then
                         Dim Vordosierung As String = ExpPrd.VordosierStr
                         e.Graphics.DrawString(Vordosierung, printFont, Brushes.Black, p1, bott, New StringFormat)
                         e.Graphics.DrawString("---", printFont, Brushes.Black, p2, bott, New StringFormat)
@@ -368,7 +368,7 @@ Partial Public Class DosierungHeiss
                 ' so the earlier value is no longer needed.
                 For i = 0 To AnzMotoren
                     If ExpPrd.Motornummer(i) <> WV_DUMMY Then
-                        If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                        If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                             PrintProdukt(ExpPrd, e, i, bott)
                         Else
                             PrintProdukt_SielCup(ExpPrd, e, i, bott)
@@ -377,12 +377,12 @@ Partial Public Class DosierungHeiss
                     End If
                 Next
 
-                If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                     e.Graphics.DrawString(ExpPrd.WaterSumStr, InfoHeadingFontBold, Brushes.Black, p1, bott, New StringFormat)
                     e.Graphics.DrawString(String.Format("{0:0} ml", ExpPrd.WaterSum), InfoHeadingFontBold, Brushes.Black, p5, bott, New StringFormat)
                     bott += 15
 
-                    If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFT) Then
+                    If ExpPrd.ProduktTyp = 0 And (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS Or mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFT) Then
                         e.Graphics.DrawString(String.Format("{0} [hPa]", ExpPrd.Druckwert1Str), printFont, Brushes.Black, p1, bott, New StringFormat)
                         e.Graphics.DrawString(String.Format("{0}", ExpPrd.Druckwert1), printFont, Brushes.Black, p2, bott, New StringFormat)
                         bott += 15
@@ -394,8 +394,8 @@ Partial Public Class DosierungHeiss
                         bott += 15
                     End If
                 End If
-                If Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CFS And Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CIS And Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_CVS And _
-                    Not mod_Declare.MachTyp = mod_Declare.MACHTYPE_DEF.MT_SiCu Then
+                If Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CFS And Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CIS And Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVS And _
+                    Not mod_Declare.MachTyp = MACHTYPE_DEF.MT_SiCu Then
                     e.Graphics.DrawString(String.Format("{0}", ExpPrd.SchwenkarmStr), printFont, Brushes.Black, p1, bott, New StringFormat)
                 Else
                     e.Graphics.DrawString(String.Format("{0} WZ [s]", ExpPrd.SchwenkarmStr), printFont, Brushes.Black, p1, bott, New StringFormat)

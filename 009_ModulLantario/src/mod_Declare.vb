@@ -8,43 +8,6 @@ Imports BasisModul
 Public Module mod_Declare
 
 #Region "Typen"
-    ''' <summary>
-    ''' Machine types in the order of LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF, which
-    ''' setKurzbezeichner takes: values are handed over by number. MT_CIS500 and MT_CIS350 are the
-    ''' CIS 500 (extension) and CIS 350 names of MT_EXT and MT_CIS. The names from MT_Classe on
-    ''' are no HG type: CisTyp never sets them.
-    ''' </summary>
-    Public Enum MACHTYPE_DEF
-        MT_NONE
-        MT_CIS
-        MT_CIS_32
-        MT_COOL
-        MT_EXT
-        MT_CVS
-        MT_CVS_TS01
-        MT_CIT
-        MT_CVT
-        MT_CFS
-        MT_CFT
-        MT_CVT_KP
-        MT_HBU
-        MT_HPE
-        MT_SiCu
-        MT_CIS500 = MT_EXT
-        MT_CIS350 = MT_CIS
-        MT_Classe = 100
-        MT_premio650
-        MT_premio950
-        MT_Classe_Demo
-        MT_Schokodrink
-        MT_Cafe_Fresh
-        MT_Cafe_N
-        MT_Wasser
-        MT_premio350_450
-        MT_Classe_NickelFree
-        MT_BaristaT
-    End Enum
-
     Public Enum newEvaState
         Eva5_0
         Eva6_1

@@ -42,7 +42,7 @@ Public Class ModulLantarioTests
             Assert.IsType(Of Cis500)(Dialog)
             Assert.Same(Daten, Dialog.getDataObj())
             CisTyp(Daten)
-            Assert.Equal(MACHTYPE_DEF.MT_CIS, MachTyp)
+            Assert.Equal(LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF.MT_CIS, MachTyp)
         End Using
     End Sub
 
@@ -83,12 +83,12 @@ Public Class ModulLantarioTests
     <Fact>
     Public Sub CisTyp_MapsMachineNames()
         CisTyp("CVT-KP")
-        Assert.Equal(MACHTYPE_DEF.MT_CVT_KP, MachTyp)
+        Assert.Equal(LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF.MT_CVT_KP, MachTyp)
         CisTyp("CPM")
-        Assert.Equal(MACHTYPE_DEF.MT_CIS, MachTyp)
+        Assert.Equal(LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF.MT_CIS, MachTyp)
         Assert.Equal(Wahl_Typen.Wahl_32, WahlTyp)
         CisTyp("Classe")
-        Assert.Equal(MACHTYPE_DEF.MT_NONE, MachTyp)
+        Assert.Equal(LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF.MT_NONE, MachTyp)
     End Sub
 
     <Fact>
