@@ -400,6 +400,23 @@ Partial Public Class DosierungHeiss
                 cbSeqIndex.Items.Add(i)
             Next i
 
+            ' The products: shaft i has the short-identifier key 15 + i (as in ConvertProduktmengen).
+            ' Produktanzeige keeps the short name per shaft ("???" without one); the cup shaft "BE"
+            ' is no dosing product.
+            cboProdukt.Items.Clear()
+            HGSelectedPZFeld.Clear()
+            ReDim Produktanzeige(AnzProdukte)
+            For i = 0 To AnzProdukte
+                Produktanzeige(i) = "???"
+                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(CStr(15 + i)) Then
+                    Produktanzeige(i) = newKurzbezeichner.HGKurzbezeichner(CStr(15 + i)).ProduktkurzbezeichnerDE
+                    If Produktanzeige(i) <> "BE" Then
+                        HGSelectedPZFeld.Add(cboProdukt.Items.Count, newKurzbezeichner.HGKurzbezeichner(CStr(15 + i)).PZFeld)
+                        cboProdukt.Items.Add(Produktanzeige(i))
+                    End If
+                End If
+            Next i
+
             'TextBoxen Extras ausblenden
             lbWatersumText.Visible = False
             tbWatersum.Visible = False

@@ -74,4 +74,14 @@ Public Class ExportProduct
     Public Druckwert3Str As String
     Public SchwenkarmStr As String
     Public Schwenkarmwartezeit As Integer
+    ' Per motor slot: name, times in tenths of a second, speed, quantity (product motors in tenths
+    ' of a gram, valves in ml), the group's extra values (product slots) and sequence index.
+    Public Motorname() As String
+    Public Wartezeit() As Double
+    Public Laufzeit() As Double
+    Public Drehzahl() As Integer
+    Public Menge() As Integer
+    Public ExtraDrehzahlStr() As String
+    Public ExtraMengeWertStr() As String
+    Public SeqIndex() As Integer
 End Class

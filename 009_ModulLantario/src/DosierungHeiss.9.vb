@@ -325,11 +325,11 @@ Partial Public Class DosierungHeiss
             End If
 
             e.HasMorePages = False
+            ' Produktnummer is already a data index and is used as is; i is its display index
+            ' for the name lookup.
+            i = Produktnummer - 15 'Produktnummer aufgrund Zielproduktstandtabelle relativieren
             If (Produktanzeige(i) <> "???") And (Produktanzeige(i) <> "BE") And (Produktanzeige(i) <> String.Empty) Then
-                ' Produktnummer is already a data index and is used as is. The next line converts
-                ' it to the display index for the name lookup.
                 Export_Wertelesen(ExpPrd, Produktnummer)      'import data object
-                i = Produktnummer - 15 'Produktnummer aufgrund Zielproduktstandtabelle relativieren
                 e.Graphics.FillRectangle(Brushes.LightGray, p1, bott, RectRight - p1, 25)
                 e.Graphics.DrawString(Produktanzeige(i), InfoTextFontBold, Brushes.Black, p1 + 50, bott, New StringFormat)
                 bott += 30

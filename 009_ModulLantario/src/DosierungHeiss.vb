@@ -174,7 +174,7 @@ Partial Public Class DosierungHeiss
 
 #Region "ProduktkonfigurationG"
 
-    Private intMotorgruppe As Integer           'globale variable für Motorgruppe des combos für die cbxChannel.text
+    Private intMotorgruppe As Integer = -1      'globale variable für Motorgruppe des combos für die cbxChannel.text
     Private Kopier_Motorgruppe As Integer          'globale Variable für das Kopieren von Motorgruppenwerten: Von influssiert die PAnel namens Dosierung_Change und Lauf- und WartezeitChange
     ''' <summary>
     ''' This array and the other arrays declared without a size are Nothing until they are sized

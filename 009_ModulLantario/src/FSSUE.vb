@@ -1,7 +1,133 @@
+Imports FehlerMeldung
+
 ''' <summary>
-''' Dialog of the FSSUE machine types, which the Zuordnung and Automatenspezifisch screens take
-''' their data set from through getDataObj. Only its type is known so far.
+''' Dialog of the FS/SUE machine types: the motor frames of motor.ini with the price and selection
+''' grid on their own page, the machine (cooling, E60 options), general and lock-period settings
+''' under Installation. The screens take their data set through getDataObj when they are shown;
+''' the frame's actions go to the screen shown.
 ''' </summary>
-Public Class FSSUE
+Partial Public Class FSSUE
     Inherits BasisModul.BasisDialog
+
+    Public Sub New()
+        MyBase.New()
+        ProjektStart = True
+        ExcelpfadKonfiguration = GetSetting("AppExcel", "SectionExcel", "KeyExcelKonfiguration", _
+            Environment.ExpandEnvironmentVariables("%userprofile%") & "\Eigene Dateien")
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' The screen shown reads the data set again (after Default or a receive).
+    ''' </summary>
+    Private Sub SeiteLesen()
+        If ZuordnungFSSUE1.Visible Then
+            ZuordnungFSSUE1.ZuordnungWerteLesen()
+            ZuordnungFSSUE1.RefreshValues()
+        ElseIf AutomatenspezifischFSSUE1.Visible Then
+            AutomatenspezifischFSSUE1.AutomatenspezifischWerteLesen()
+        ElseIf Allgemein1.Visible Then
+            Allgemein1.AllgemeinWerteLesen()
+        ElseIf Sperrzeiten1.Visible Then
+            Sperrzeiten1.SperrzeitenWerteLesen()
+        End If
+    End Sub
+
+    Public Overrides Sub OnDefault()
+        Try
+            SeiteLesen()
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Overrides Sub OnReceive()
+        Try
+            SeiteLesen()
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Focus moves off the field being edited first, so its Leave handlers note the edit before
+    ''' the screen asks whether to take it over.
+    ''' </summary>
+    Public Overrides Sub OnDataChangeSave()
+        Try
+            tabControl1.Focus()
+            If ZuordnungFSSUE1.Visible Then
+                ZuordnungFSSUE1.DataCommit(True)
+            ElseIf AutomatenspezifischFSSUE1.Visible Then
+                AutomatenspezifischFSSUE1.DataSave()
+            ElseIf Allgemein1.Visible Then
+                Allgemein1.DataSave()
+            ElseIf Sperrzeiten1.Visible Then
+                Sperrzeiten1.DataSave()
+            End If
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Overrides Sub OnPrint()
+        Try
+            If AutomatenspezifischFSSUE1.Visible Then
+                Drucken(AutomatenspezifischFSSUE1.PrintDialog1, AutomatenspezifischFSSUE1.PrintDocument1)
+            ElseIf Allgemein1.Visible Then
+                Drucken(Allgemein1.PrintDialog1, Allgemein1.PrintDocument1)
+            ElseIf Sperrzeiten1.Visible Then
+                Drucken(Sperrzeiten1.PrintDialog1, Sperrzeiten1.PrintDocument1)
+            Else
+                KeineSeite()
+            End If
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, "DruckFehler", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Overrides Sub OnDataShow()
+        Try
+            If AutomatenspezifischFSSUE1.Visible Then
+                Vorschau(AutomatenspezifischFSSUE1.PrintPreviewDialog1, AutomatenspezifischFSSUE1.PrintDocument1)
+            ElseIf Allgemein1.Visible Then
+                Vorschau(Allgemein1.PrintPreviewDialog1, Allgemein1.PrintDocument1)
+            ElseIf Sperrzeiten1.Visible Then
+                Vorschau(Sperrzeiten1.PrintPreviewDialog1, Sperrzeiten1.PrintDocument1)
+            Else
+                KeineSeite()
+            End If
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The motor frames have neither printout nor Excel export.
+    ''' </summary>
+    Public Overrides Sub OnDataExport()
+        Try
+            If AutomatenspezifischFSSUE1.Visible Then
+                AutomatenspezifischFSSUE1.ExportOnExcel()
+            ElseIf Allgemein1.Visible Then
+                Allgemein1.ExportOnExcel()
+            ElseIf Sperrzeiten1.Visible Then
+                Sperrzeiten1.ExportOnExcel()
+            Else
+                KeineSeite()
+            End If
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Overrides Sub OnHelp()
+        Try
+            Dim Hilfe As New Hilfe()
+            Hilfe.Show()
+        Catch ex As Exception
+            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
 End Class

@@ -2,15 +2,15 @@ Imports Microsoft.VisualBasic.Compatibility.VB6
 
 Partial Public Class Hilfe
 
-    Dim MyPath As String = GetPath() & "\Hilfe"
+    Dim MyPath As String = IO.Path.Combine(GetPath(), "Hilfe")
 
     Private Sub cmdStarten_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStarten.Click
         Try
             If optWin.Checked = True Then
-                Dim Webseite As String = MyPath & "\Microsoft_HTML_Help\SielectorHIlfe.chm"
+                Dim Webseite As String = IO.Path.Combine(MyPath, "Microsoft_HTML_Help", "SielectorHIlfe.chm")
                 Process.Start(Webseite)
             Else
-                Dim Webseite As String = MyPath & "\FlashHelp\SielectorHIlfe.htm"
+                Dim Webseite As String = IO.Path.Combine(MyPath, "FlashHelp", "SielectorHIlfe.htm")
                 Process.Start(Webseite)
             End If
             ' Reached only when Process.Start did not throw, so on failure the dialog stays open

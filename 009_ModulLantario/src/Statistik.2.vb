@@ -11,6 +11,15 @@ Partial Public Class Statistik
 
     Public Sub New()
         MyBase.New()
+        ' The start dialog shows while the form is built; Activated closes it. It runs on this
+        ' thread: a second UI thread deadlocks the drawing under Mono.
+        NeuerStart = New Start()
+        FrameStart()
+        ToolTipInfo = New ToolTip()
+        Zahlungsliste = New List(Of Zahlungen)
+        DEB_Text = New GarreZo.Debugcodes()
+        Meldungs_Text = New GarreZo.Meldungcodes()
+        ' Last: checking optAlleVerkäufe in it already filters the sales list.
         InitializeComponent()
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class Statistik
     ''' Runs on every layout pass, so dataGrid1 is made read-only again each time the form relays
     ''' out.
     ''' </summary>
-    Private Sub Statistk_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+    Private Sub Statistk_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles MyBase.Layout
         dataGrid1.ReadOnly = True
     End Sub
 
@@ -28,7 +28,7 @@ Partial Public Class Statistik
     ''' remaining steps, including the EVA state, and is reported as a class error under the
     ''' "KeinAutomat" key.
     ''' </summary>
-    Private Sub Statistik_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Statistik_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             'Tooltip Text's einsetzen
@@ -123,13 +123,11 @@ Partial Public Class Statistik
         End Try
     End Sub
 
-    Private Sub Statistik_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Statistik_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
-            ' Setting DialogResult on a form that is shown modally closes it, so activating this
-            ' dialog ends the ShowDialog call in FrameStart with OK. Activated fires every time
-            ' the dialog regains focus, so the assignment and the "Start Statistik" log entry
-            ' repeat on each activation.
-            NeuerStart.DialogResult = Windows.Forms.DialogResult.OK
+            ' Activated fires every time the dialog regains focus, so closing the start dialog
+            ' and the "Start Statistik" log entry repeat on each activation.
+            NeuerStart.Close()
             InputLog("Start Statistik")
         Catch ex As Exception
             Meldung(Art.Unbehandelt, "", ex.Message, ex.StackTrace)
@@ -137,12 +135,11 @@ Partial Public Class Statistik
     End Sub
 
     ''' <summary>
-    ''' Blocks until NeuerStart is closed. Statistik_Activated closes it by setting its
-    ''' DialogResult.
+    ''' Shows NeuerStart on the calling thread; Statistik_Activated closes it.
     ''' </summary>
     Private Sub FrameStart()
         Try
-            NeuerStart.ShowDialog()
+            NeuerStart.Show()
         Catch ex As Exception
             Meldung(Art.Unbehandelt, "", ex.Message, ex.StackTrace)
         End Try
@@ -154,7 +151,7 @@ Partial Public Class Statistik
     ''' visit. This tab loads JournalEintritt, while the complete journal is loaded by the
     ''' JournalKomplett tab.
     ''' </summary>
-    Private Sub tpJournal_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tpJournal_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpJournal.VisibleChanged
         Try
             If tpJournal.Visible Then
                 ' Lets pending messages run, so the newly selected tab is painted before the read
@@ -182,7 +179,7 @@ Partial Public Class Statistik
     ''' Same pattern as tpJournal_VisibleChanged, but loads the general data (Allgemein) shown on
     ''' the first statistics tab.
     ''' </summary>
-    Private Sub tpStatistik_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tpStatistik_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpStatistik.VisibleChanged
         Try
             If tpStatistik.Visible Then
                 Application.DoEvents()
@@ -203,7 +200,7 @@ Partial Public Class Statistik
     ''' <summary>
     ''' Same pattern, but loads the coin and bank note counters (Bargeld).
     ''' </summary>
-    Private Sub tpStatistik2_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tpStatistik2_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpStatistik2.VisibleChanged
         Try
             If tpStatistik2.Visible Then
                 Application.DoEvents()
@@ -224,7 +221,7 @@ Partial Public Class Statistik
     ''' <summary>
     ''' Same pattern, but loads the cash sales (Verkaeufe).
     ''' </summary>
-    Private Sub Verkäufe_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Verkäufe_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Verkäufe.VisibleChanged
         Try
             If Verkäufe.Visible Then
                 Application.DoEvents()
@@ -244,7 +241,7 @@ Partial Public Class Statistik
     ''' <summary>
     ''' Same pattern, but loads the fault list (Fehler).
     ''' </summary>
-    Private Sub Fehler_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Fehler_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Fehler_.VisibleChanged
         Try
             If Fehler_.Visible Then
                 Application.DoEvents()
@@ -265,7 +262,7 @@ Partial Public Class Statistik
     ''' <summary>
     ''' Same pattern, but loads the door openings (Oeffnungen).
     ''' </summary>
-    Private Sub Öffnungen_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Öffnungen_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Öffnungen.VisibleChanged
         Try
             If Öffnungen.Visible Then
                 Application.DoEvents()
@@ -288,7 +285,7 @@ Partial Public Class Statistik
     ''' Same pattern, but loads the complete journal (JournalKomplett) rather than only the journal
     ''' entries.
     ''' </summary>
-    Private Sub JournalKomplett_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JournalKomplett_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles JournalKomplett.VisibleChanged
         Try
             If JournalKomplett.Visible Then
                 Application.DoEvents()

@@ -6,13 +6,42 @@ Partial Public Class Statistik
 
 #Region "Drucken"
     ''' <summary>
+    ''' Prints the visible tab, as Cis500.OnPrint does for its pages.
+    ''' </summary>
+    Public Overrides Sub OnPrint()
+        Try
+            Application.DoEvents()
+            If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+        Catch ex As Exception
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    Public Overrides Sub OnDataShow()
+        Try
+            Application.DoEvents()
+            PrintPreviewDialog1.ShowDialog()
+        Catch ex As Exception
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' PrintPage counts pages from 1 and resets the resume rows on page 1, so every print job and
+    ''' preview starts again at 0.
+    ''' </summary>
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        PrintPage = 0
+    End Sub
+
+    ''' <summary>
     ''' Draws one printed page per call; the control that is visible (tab page, then sub-page)
     ''' decides which table goes on the page. Long tables span pages: the row to resume at is kept
     ''' in class fields between calls, and a page ends early by setting e.HasMorePages and
     ''' returning. The statistics page, the money pages, the tubes page and the door openings page
     ''' are never split.
     ''' </summary>
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim i, j, CountAnwahl As Integer
         Dim ay, XGeld As Single
         Dim SeitenNummer As Integer

@@ -328,7 +328,7 @@ Partial Public Class Statistik
     ''' <summary>
     ''' Runs repeatedly while the Anwahl tab is shown, so the total fields follow column resizes.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             ' The array has Columns.Count + 1 slots because VB array bounds are upper bounds. Slot
             ' k holds the left edge of column k.
@@ -372,7 +372,7 @@ Partial Public Class Statistik
         End Try
     End Sub
 
-    Private Sub TabControl2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControl2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl2.Click
         Try
             ' sender is late bound and must be the tab control. Stopping the timer on other tabs
             ' ends the repositioning while Anwahl is hidden.
@@ -387,7 +387,7 @@ Partial Public Class Statistik
 
     End Sub
 
-    Private Sub optAlleVerkäufe_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optAlleVerkäufe_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optBar.CheckedChanged, optCashless1.CheckedChanged, optCashless2.CheckedChanged, optToken.CheckedChanged, optMischzahlung.CheckedChanged, optAlleVerkäufe.CheckedChanged
         Try
             ' CheckedChanged also fires when a button is unchecked, but only the newly checked one
             ' refills the list.

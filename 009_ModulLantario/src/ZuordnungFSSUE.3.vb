@@ -53,7 +53,7 @@ Partial Public Class ZuordnungFSSUE
         MoWa.Item(0).Clear()
         For p As Integer = 0 To m_Frame.Count - 1
             For i As Integer = 0 To m_Frame(p).btnCount - 1
-                m_Frame(p).btn(i).Selected = False
+                m_Frame(p).btn(i).Selected(False)
                 m_Frame(p).btn(i).setSelection(MoWa.Item(CInt(m_Frame(p).btn(i).motor)))
                 ' The selection must lie between offset + 1 and offset + Motorliste.Count, or the
                 ' index is out of range.
@@ -63,7 +63,7 @@ Partial Public Class ZuordnungFSSUE
         Next
         For p As Integer = 0 To p_Frame.Count - 1
             For k As Integer = 0 To p_Frame(p).btnCount - 1
-                p_Frame.Item(p).btn(k).Selected = False
+                p_Frame.Item(p).btn(k).Selected(False)
                 ' Promo selections are mapped with P2W before indexing Motorliste.
                 If Motorliste.Item(map.P2W(p_Frame.Item(p).btn(k).selection) - 1 - m_IData.m_Offset).m_strValue <> "00" Then
                     p_Frame.Item(p).btn(k).setMotorList(Motorliste.Item(map.P2W(p_Frame.Item(p).btn(k).selection) - 1 - m_IData.m_Offset))

@@ -10,7 +10,7 @@ Partial Public Class ZuordnungFSSUE
         Return ziffer.IsMatch(value)
     End Function
 
-    Private Sub dgvPriceWahl_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvPriceWahl_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPriceWahl.CellDoubleClick
         Dim motHgStr As String
         Try
             If e.ColumnIndex = 5 Then
@@ -290,7 +290,7 @@ Partial Public Class ZuordnungFSSUE
         Return (s)
     End Function
 
-    Private Sub CellDirtyChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CellDirtyChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvPriceWahl.CurrentCellDirtyStateChanged
         Try
             ' Checkbox cells only raise CellValueChanged once the edit is committed. Committing as
             ' soon as they turn dirty makes a flag click take effect immediately instead of when
@@ -303,7 +303,7 @@ Partial Public Class ZuordnungFSSUE
         End Try
     End Sub
 
-    Private Sub CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvPriceWahl.CellValueChanged
         Try
             ' Header cells report -1 for the row or column and are skipped.
             If e.ColumnIndex >= 0 And e.RowIndex >= 0 Then
@@ -368,7 +368,7 @@ Partial Public Class ZuordnungFSSUE
 
     End Sub
 
-    Private Sub dgvPriceWahl_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvPriceWahl_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPriceWahl.CellEndEdit
         Try
             Dim ChangedCell As DataGridViewCell = dgvPriceWahl.Item(e.ColumnIndex, e.RowIndex)
             Dim Row As Integer = ChangedCell.RowIndex

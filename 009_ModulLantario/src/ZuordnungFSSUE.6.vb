@@ -72,7 +72,7 @@ Partial Public Class ZuordnungFSSUE
 
     End Sub
 
-    Private Sub btCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCommit.Click
         Try
             DataCommit(False)
         Catch ex As Exception
@@ -80,7 +80,7 @@ Partial Public Class ZuordnungFSSUE
         End Try
     End Sub
 
-    Private Sub btCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancel.Click
         Try
             RefreshValues()
 
@@ -131,7 +131,7 @@ Partial Public Class ZuordnungFSSUE
 
     End Sub
 
-    Private Sub dgvPriceWahl_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dgvPriceWahl_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvPriceWahl.MouseUp
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 ' The copy target that equals the current column is disabled. In any other column
@@ -162,7 +162,7 @@ Partial Public Class ZuordnungFSSUE
 
     End Sub
 
-    Private Sub dgvPriceWahl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgvPriceWahl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPriceWahl.KeyDown
         Dim Column As DataGridViewColumn
         Try
             ' Delete acts only on a single selected, editable cell.

@@ -185,7 +185,7 @@ Partial Public Class ZuordnungFSSUE
 #End Region
 
 #Region "PAINT"
-    Protected Sub PaintRectangle(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Protected Sub PaintRectangle(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim statR As Drawing.Graphics
         Try
             If (LeftMouseButtonPressed) Then

@@ -48,7 +48,7 @@ Partial Public Class ZuordnungFSSUE
     Private colWahl, colBarPrice, colBez, colPriceList1DA, colPriceList2DA, colMotorList As DataGridViewTextBoxColumn
     Private colFlag1, colFlag2, colFlag3, colFlag4, colFlag5, colFlag6, colFlag7, colFlag8 As DataGridViewCheckBoxColumn
     Private gbPriceWahl As GroupBox
-    Private btCommit, btCancel As Button
+    Private WithEvents btCommit, btCancel As Button
 
 #End Region
 
@@ -142,7 +142,11 @@ Partial Public Class ZuordnungFSSUE
             Else
                 dgvPriceWahl.Rows.Clear()
             End If
+            ' The frames of an earlier reading go, so reading again does not stack them.
+            For Each Alt As Control In m_Frame : Alt.Dispose() : Next
+            For Each Alt As Control In p_Frame : Alt.Dispose() : Next
             m_Frame.Clear()
+            p_Frame.Clear()
             ' Frames are read as F_1, F_2, ... until the first missing key. A gap in the numbering
             ' hides all later frames.
             Do

@@ -126,9 +126,7 @@ Partial Public Class ZuordnungHG
 
     Private Sub Anwahl_Sigusto32_1_PreisBLeave(ByVal Sender As Object) Handles Anwahl_Sigusto32_1.PreisBLeave
         Try
-            ' Unlike PreisBChange, this handler indexes the arrays with WahlBIndex - 1 directly,
-            ' without NewWahlindex.
-            Dim i As Integer = Sender.WahlBIndex - 1
+            Dim i As Integer = NewWahlindex(Sender.WahlBIndex - 1)
 
             If optPreisA.Checked Then
                 StrPreis1(i) = Sender.PreisanzeigeB.Value

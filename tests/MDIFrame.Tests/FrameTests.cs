@@ -21,7 +21,7 @@ namespace MDIFrame.Tests
 	public class FrameTests : IDisposable
 	{
 		const BindingFlags Any = BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Instance;
-		readonly string bin = AppDomain.CurrentDomain.BaseDirectory;
+		readonly string bin = AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/') + "/";
 		readonly Dictionary<string, string> kept = new Dictionary<string, string>();
 		readonly Messages msg = new Messages();
 		readonly Form1 frame;
@@ -49,7 +49,8 @@ namespace MDIFrame.Tests
 		object Call(string name, params object[] args) { return typeof(Form1).GetMethod(name, Any).Invoke(frame, args); }
 		void Handler(string name) { Call(name, frame, EventArgs.Empty); }
 		static string Saved(string key) { return new config().getSetting(key); }
-		static void Click(Form f, string button) { ((Button)f.GetType().GetField(button, Any).GetValue(f)).PerformClick(); }
+		// As a mouse click does: the button's DialogResult goes to the form, then its Click handlers run.
+		static void Click(Form f, string button) { typeof(Button).GetMethod("OnClick", Any).Invoke(f.GetType().GetField(button, Any).GetValue(f), new object[] { EventArgs.Empty }); }
 		static object Driver(CTransfer t) { return typeof(CTransfer).GetField("intfDll", Any).GetValue(t); }
 		string Machine { get { return File.ReadAllText(bin + "daten/machine.dts"); } }
 
@@ -152,7 +153,7 @@ namespace MDIFrame.Tests
 		[Fact]
 		public void ExtrasMenuSavesMonitorAndLogAndTheLogFilesAreKept30Days()
 		{
-			string log = bin + "Log/";
+			string log = AppDomain.CurrentDomain.BaseDirectory + "Log/";	// the Monitor's folder
 			Directory.CreateDirectory(log);
 			File.WriteAllText(log + "old.log", "");
 			// Mono takes the earlier of write and change time as the creation time.

@@ -27,7 +27,7 @@ namespace MDIFrame.Tests
 					try
 					{
 						foreach (Form f in new List<Form>(System.Linq.Enumerable.Cast<Form>(Application.OpenForms)))
-							if (f.Modal && !answered.Contains(f))
+							if (f.Modal && f.Visible && !answered.Contains(f))
 								f.Invoke((MethodInvoker)delegate
 								{
 									if (Answer(f)) { answered.Add(f); return; }
