@@ -1497,6 +1497,7 @@ namespace MDIFrame
 		private void File_Popup(object sender, System.EventArgs e)
 		{
 			try {
+				if(this.ActiveMdiChild is BasisDialog) m_dataObj = ((BasisDialog)this.ActiveMdiChild).getDataObj();
 				updateMenuState();
 			}
 			catch(Exception ee) {

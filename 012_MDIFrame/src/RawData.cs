@@ -271,6 +271,9 @@ namespace MDIFrame
 				bValidFlg=true;
 			else
 				bValidFlg=false;
+			// Mono runs Closing when the button hands on its DialogResult, before this handler; so the
+			// result is set again here, once the flag is known.
+			if(bValidFlg) DialogResult = DialogResult.OK;
 		}
 
 		private void RawData_Closing(object sender, System.ComponentModel.CancelEventArgs e)
@@ -365,6 +368,7 @@ namespace MDIFrame
 		{
 			// Cancel must set the flag too, or RawData_Closing would block closing the dialog.
 			bValidFlg = true;
+			DialogResult = DialogResult.Cancel;
 		}
 	}
 }

@@ -52,7 +52,7 @@ namespace BasisModul.Tests
 			CIData d = new CIData { m_fileType = CIData.FileType.Config, mach_EVA = "6.1", m_Identifier = "HG2540" };
 			Assert.True(d.LoadTypeFile(typ, cfg.m_iLangIdx));
 			d.CompileData();
-			int v = d.getVariante("Kaltwasser");
+			int v = d.getVariante("8401");
 			d.SetDefaults(false, v);
 			d.SetHeaders(v);
 			Assert.Equal(2, v);
@@ -71,7 +71,7 @@ namespace BasisModul.Tests
 			Assert.Equal(CIData.FileType.Config, d.m_fileType);
 			Assert.Equal("HG2540", d.m_Identifier);
 			Assert.Equal("5.0", d.mach_EVA);
-			Assert.Equal("Kaltwasser", d["Variante"].m_strValue);
+			Assert.Equal("8401", d["Variante"].m_strValue);
 			Assert.Equal("Kaffee", d["WahlBez_1"].m_strValue);
 			Assert.True(d["WahlBez_1"].m_bAvailable);
 			Assert.Equal("4711", d["Automatennummer"].m_strValue);
@@ -135,9 +135,9 @@ namespace BasisModul.Tests
 			Assert.Equal("Wahl 1", d["WahlBez_1"].m_strValue);
 			Assert.True(d["WahlBez_1"].m_bModified);
 			Assert.False(d.isDataSaved());
-			Assert.Equal("4", d.getDefault("Kaltwasser", "Zusatz"));
+			Assert.Equal("4", d.getDefault("8401", "Zusatz"));
 			Assert.Equal("4", d.getDefault("2", "Zusatz"));
-			Assert.Equal("15", d.getDefault("Standard", "Kaltwasserschacht"));
+			Assert.Equal("15", d.getDefault("7401", "Kaltwasserschacht"));
 		}
 
 		[Fact]

@@ -43,7 +43,13 @@ namespace MDIFrame.Tests
 		}
 
 		static string Bin(string name) { return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name); }
-		T Field<T>(object o, string name) { return (T)o.GetType().GetField(name, Any).GetValue(o); }
+		static T Field<T>(object o, string name)
+		{
+			Type t = o.GetType();
+			while (t.GetField(name, Any) == null)
+				t = t.BaseType;
+			return (T)t.GetField(name, Any).GetValue(o);
+		}
 		object Call(string name, params object[] args) { return typeof(Form1).GetMethod(name, Any).Invoke(frame, args); }
 		BasisDialog Active { get { return (BasisDialog)frame.ActiveMdiChild; } }
 		CIData Data
@@ -116,7 +122,8 @@ namespace MDIFrame.Tests
 			}
 			BasisDialog dialog = (BasisDialog)Call("createBasisDialog", typ);
 			Assert.True(Data.LoadTypeFile(dialog.typ, cfg.m_iLangIdx));
-			Data.CompileData();		// the EVA 6.1 flag only for FS/SUE types, none configured
+			Data.CompileData();
+			if (typ.Name == "FS/SUE-LM" | typ.Name == "FS/SUE/Robimat/Robimat XL") Data.checkEVA61Flag();
 			if (Data.m_fileType == CIData.FileType.Config)
 			{
 				int v = Data.getVariante(null);
@@ -138,7 +145,7 @@ namespace MDIFrame.Tests
 			{
 				AutomatenAuswahl a = f as AutomatenAuswahl;
 				if (a == null) return false;
-				a.Variante.SelectedItem = "Kaltwasser";
+				a.Variante.SelectedIndex = 1;
 				a.DialogResult = DialogResult.OK;
 				return true;
 			};
@@ -165,8 +172,30 @@ namespace MDIFrame.Tests
 			Data.resetNotSavedFlag();
 			Assert.Equal("ModulLantario.Cis500", Active.GetType().FullName);
 			Assert.Same(Data, Active.getDataObj());
-			Assert.Equal(new[] { "HG", "HG2540", "5.0", "Kaltwasser", "4" },
+			Assert.Equal(new[] { "HG", "HG2540", "5.0", ((Variante)typ.VariantenList[1]).text, "4" },
 				new[] { cfg.m_AutomatenTyp, Data.m_Identifier, Data.mach_EVA, Data["Variante"].m_strValue, Data["Zusatz"].m_strValue });
+		}
+
+		[Fact]
+		public void New_KgListsOnlyKgTypesAndOffersTheirEvaVersions()
+		{
+			msg.Answer = f =>
+			{
+				AutomatenAuswahl a = f as AutomatenAuswahl;
+				if (a == null) return false;
+				a.optKG.Checked = true;
+				a.AutomatenTyp.SelectedIndex = a.AutomatenTyp.Items.Count - 1;
+				a.cboEVAVersion.SelectedIndex = a.cboEVAVersion.Items.Count - 1;
+				a.DialogResult = DialogResult.OK;
+				return true;
+			};
+			AutomatenAuswahl auswahl = new AutomatenAuswahl(true);
+			Assert.Equal(DialogResult.OK, auswahl.ShowDialog(cfg, true));
+			Assert.Equal("KG", cfg.m_AutomatenTyp);
+			Assert.Equal(cfg.m_AutomatenTypenKG.Cast<AutomatenType>().Select(t => t.Name), auswahl.AutomatenTyp.Items.Cast<string>());
+			AutomatenType typ = (AutomatenType)cfg.m_AutomatenTypenKG[auswahl.AutomatenTyp.SelectedIndex];
+			Assert.True(auswahl.cboEVAVersion.Enabled);
+			Assert.Equal(new[] { ((Identifier)typ.IdentifierList[0]).text, typ.strEVAVersion.Last() }, new[] { auswahl.Identifier.Text, auswahl.cboEVAVersion.Text });
 		}
 
 		[Fact]
@@ -200,9 +229,9 @@ namespace MDIFrame.Tests
 		}
 
 		[Fact]
-		public void Open_RawDataGetsTheGenericDialog()
+		public void Open_RawDataGetsTheGenericDialogAndIsSavedAsItWas()
 		{
-			string path = Copy("raw.dts", "PA1*1*120\r\nPA1*2*150\r\nLA1*1*7\r\n");
+			string text = "PA1*1*120\r\nPA1*2*150\r\nLA1*1*7\r\n", path = Copy("raw.dts", text);
 			BasisDialog dialog = Open(path, f =>
 			{
 				if (!(f is FileTypes)) return false;
@@ -213,6 +242,8 @@ namespace MDIFrame.Tests
 			Assert.Equal(typeof(BasisDialog), dialog.GetType());
 			Assert.Equal("RawData - " + path, dialog.Text);
 			Assert.Equal(new[] { "PA1", "PA1", "LA1" }, Field<TreeView>(dialog, "treeView1").Nodes.Cast<TreeNode>().Select(n => n.Text));
+			dialog.saveData(false, false);
+			Assert.Equal(text, File.ReadAllText(path));
 		}
 
 		[Fact]
@@ -226,6 +257,7 @@ namespace MDIFrame.Tests
 		public void RawDataView_TreeNestsByLevelAndGridEditsAreClamped()
 		{
 			BasisDialog dialog = Open(Copy("HG2540.dts"));
+			dialog.tabControl1.SelectedTab = Field<TabPage>(dialog, "PgRohdaten");
 			dialog.updateTreeView();
 			TreeView tree = Field<TreeView>(dialog, "treeView1");
 			Assert.Equal("Preise", tree.Nodes.Cast<TreeNode>().Single(n => n.Text == "Wahlen").Nodes[0].Text);
@@ -318,7 +350,7 @@ namespace MDIFrame.Tests
 			dialog.updateTreeView();
 			dialog.showData(Data);
 			dialog.OnDefault();
-			Assert.Equal(new[] { "Kaltwasser", "4", "Wahl 1" }, new[] { Data["Variante"].m_strValue, Data["Zusatz"].m_strValue, Data["WahlBez_1"].m_strValue });
+			Assert.Equal(new[] { strVariante, "4", "Wahl 1" }, new[] { Data["Variante"].m_strValue, Data["Zusatz"].m_strValue, Data["WahlBez_1"].m_strValue });
 			Assert.False(Data.isDataSaved());
 		}
 

@@ -49,8 +49,7 @@ namespace MDIFrame.Tests
 		object Call(string name, params object[] args) { return typeof(Form1).GetMethod(name, Any).Invoke(frame, args); }
 		void Handler(string name) { Call(name, frame, EventArgs.Empty); }
 		static string Saved(string key) { return new config().getSetting(key); }
-		// As a mouse click does: the button's DialogResult goes to the form, then its Click handlers run.
-		static void Click(Form f, string button) { typeof(Button).GetMethod("OnClick", Any).Invoke(f.GetType().GetField(button, Any).GetValue(f), new object[] { EventArgs.Empty }); }
+		static void Click(Form f, string button) { ((Button)f.GetType().GetField(button, Any).GetValue(f)).PerformClick(); }
 		static object Driver(CTransfer t) { return typeof(CTransfer).GetField("intfDll", Any).GetValue(t); }
 		string Machine { get { return File.ReadAllText(bin + "daten/machine.dts"); } }
 

@@ -20,6 +20,7 @@ Public Class DosierungTests
     Private ReadOnly Wächter As New Timer With {.Interval = 100}
     Private ReadOnly Meldungen As New List(Of String)
     Private Eingabe As Decimal
+    Private Prüfung As Boolean
     Private ReadOnly Exportdatei As String = Path.Combine(Path.GetTempPath(), "DosierungTest.xls")
     Private ReadOnly Sprache As CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
 
@@ -60,8 +61,17 @@ Public Class DosierungTests
         Dialog.Dispose()
         Wächter.Stop()
         Threading.Thread.CurrentThread.CurrentUICulture = Sprache
-        File.Delete(Path.Combine(cfg.m_BasePath, "Sielector.ini"))
+        If Prüfung Then
+            File.Delete(Path.Combine(cfg.m_BasePath, "Sielector.ini"))
+            ReadIniFile()
+        End If
+    End Sub
+
+    ' Switches the plausibility checks on (Sielector.ini of the program's folder).
+    Private Sub Plausibilität()
+        File.WriteAllLines(Path.Combine(cfg.m_BasePath, "Sielector.ini"), {"[Sielector]", "SetPlausibilität=1", "MaxMixerDrehzahl=100"}, Text.Encoding.Default)
         ReadIniFile()
+        Prüfung = True
     End Sub
 
     Private Sub Setze(ByVal Schlüssel As String, ByVal Wert As String)
@@ -147,8 +157,7 @@ Public Class DosierungTests
 
     <Fact>
     Public Sub Laufzeit_unter_1_5_Sekunden_wird_gemeldet()
-        File.WriteAllLines(Path.Combine(cfg.m_BasePath, "Sielector.ini"), {"[Sielector]", "SetPlausibilität=1", "MaxMixerDrehzahl=100"}, Text.Encoding.Default)
-        ReadIniFile()
+        Plausibilität()
         Zeige()
         Tippe("dupProduktmotorlaufzeit", 1D)
         Assert.Contains(Meldungen, Function(m) m.Contains("1,5 Sekunden"))
@@ -158,8 +167,7 @@ Public Class DosierungTests
 
     <Fact>
     Public Sub Produktwartezeit_vor_der_Ventilwartezeit_wird_gemeldet()
-        File.WriteAllLines(Path.Combine(cfg.m_BasePath, "Sielector.ini"), {"[Sielector]", "SetPlausibilität=1", "MaxMixerDrehzahl=100"}, Text.Encoding.Default)
-        ReadIniFile()
+        Plausibilität()
         Zeige()
         Tippe("dupProduktmotorwartezeit", 0.2D)
         Wähle(3)
