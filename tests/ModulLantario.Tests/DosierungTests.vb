@@ -299,6 +299,7 @@ Public Class DosierungTests
             Assert.Equal(80.0, Kakao.GetCell(3).NumericCellValue)
         End Using
         Assert.Contains(Meldungen, Function(m) m.Contains("Excel"))
+        File.Delete(Exportdatei)
     End Sub
 
     <Fact>
