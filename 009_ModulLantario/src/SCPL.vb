@@ -145,7 +145,7 @@ Partial Public Class SCPL
     End Sub
 
     ''' <summary>
-    ''' The expert mode shows every chute and offers youth protection 16.
+    ''' The expert mode shows every chute of the SC assignment.
     ''' </summary>
     Public Overrides Sub OnMode()
         Try

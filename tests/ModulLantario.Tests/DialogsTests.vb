@@ -131,6 +131,8 @@ Public Class DialogsTests
             Assert.Equal(8, Raster.RowCount)
             Assert.Equal("Cola", Raster(2, 0).Value)
             Assert.Equal("01,02", Raster(5, 0).Value)
+            Dialog.OnDefault()
+            Assert.Single(Raster.Parent.Parent.Controls.OfType(Of MFrame)())
             Assert.Equal("1", Dialog.getDataObj()("Control Flag 20").m_strValue)
             NummerÄndern(Dialog, "1004")
         End Using

@@ -342,4 +342,21 @@ Public Class DosierungTests
         Assert.Equal(-1, Dos.Test_WZ(3))
     End Sub
 
+    <Fact>
+    Public Sub Laufzeit_ueber_25_5_Sekunden_uebersteht_Speichern_und_Laden()
+        Zeige()
+        Tippe("dupProduktmotorlaufzeit", 30D)
+        Gespeichert("Laufzeit_15_12")
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), "DosierungTest.dts")
+        Daten.SaveDataFile(Datei, False)
+        Dim Geladen As New CIData()
+        Geladen.LoadTypeFile(Dialog.typ, cfg.m_iLangIdx)
+        Geladen.loadDataFile(Datei)
+        Geladen.CompileData()
+        File.Delete(Datei)
+        ' 300 tenths: low byte 44, high byte 1.
+        Assert.Equal("044", Geladen("Laufzeit_15_12").m_strValue)
+        Assert.Equal("1", Geladen("LaufzeitHigh_15_12").m_strValue)
+    End Sub
+
 End Class
