@@ -1,5 +1,3 @@
-Imports FehlerMeldung
-
 ''' <summary>
 ''' Dialog of the PL100 machine types: the selection assignment with its card providers on its
 ''' own page, the machine, general and lock-period settings under Installation. The screens take
@@ -7,142 +5,30 @@ Imports FehlerMeldung
 ''' shown.
 ''' </summary>
 Partial Public Class PL100
-    Inherits BasisModul.BasisDialog
+    Inherits Automatendialog
 
     Public Sub New()
         MyBase.New()
-        ProjektStart = True
-        ExcelpfadKonfiguration = GetSetting("AppExcel", "SectionExcel", "KeyExcelKonfiguration", _
-            Environment.ExpandEnvironmentVariables("%userprofile%") & "\Eigene Dateien")
         strPasswort = GetSetting("AppPasswort", "SectionPasswort", "KeyPasswort", "Lantario")
         InitializeComponent()
+        Seiten = {ZuordnungPL1001, AutomatenspezifischPL1001, Allgemein1, Sperrzeiten1}
+        Lesen = {"ZuordnungWerteLesen", "AutomatenspezifischWerteLesen", "AllgemeinWerteLesen", "SperrzeitenWerteLesen"}
+        Exportseiten = Seiten
     End Sub
 
-    ''' <summary>
-    ''' The screen shown reads the data set again (after Default, a receive or a mode change).
-    ''' </summary>
-    Private Sub SeiteLesen()
-        If ZuordnungPL1001.Visible Then
-            ZuordnungPL1001.ZuordnungWerteLesen()
-        ElseIf AutomatenspezifischPL1001.Visible Then
-            AutomatenspezifischPL1001.AutomatenspezifischWerteLesen()
-        ElseIf Allgemein1.Visible Then
-            Allgemein1.AllgemeinWerteLesen()
-        ElseIf Sperrzeiten1.Visible Then
-            Sperrzeiten1.SperrzeitenWerteLesen()
-        End If
-    End Sub
-
-    Public Overrides Sub OnDefault()
-        Try
-            SeiteLesen()
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    Public Overrides Sub OnReceive()
-        Try
-            SeiteLesen()
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Focus moves off the field being edited first, so its Leave handlers note the edit before
-    ''' the screen asks whether to take it over.
-    ''' </summary>
-    Public Overrides Sub OnDataChangeSave()
-        Try
-            tabControl1.Focus()
-            If ZuordnungPL1001.Visible Then
-                ZuordnungPL1001.DataSave()
-            ElseIf AutomatenspezifischPL1001.Visible Then
-                AutomatenspezifischPL1001.DataSave()
-            ElseIf Allgemein1.Visible Then
-                Allgemein1.DataSave()
-            ElseIf Sperrzeiten1.Visible Then
-                Sperrzeiten1.DataSave()
-            End If
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    Public Overrides Sub OnPrint()
-        Try
-            If ZuordnungPL1001.Visible Then
-                Drucken(ZuordnungPL1001.PrintDialog1, ZuordnungPL1001.PrintDocument1)
-            ElseIf AutomatenspezifischPL1001.Visible Then
-                Drucken(AutomatenspezifischPL1001.PrintDialog1, AutomatenspezifischPL1001.PrintDocument1)
-            ElseIf Allgemein1.Visible Then
-                Drucken(Allgemein1.PrintDialog1, Allgemein1.PrintDocument1)
-            ElseIf Sperrzeiten1.Visible Then
-                Drucken(Sperrzeiten1.PrintDialog1, Sperrzeiten1.PrintDocument1)
-            Else
-                KeineSeite()
-            End If
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, "DruckFehler", ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    Public Overrides Sub OnDataShow()
-        Try
-            If ZuordnungPL1001.Visible Then
-                Vorschau(ZuordnungPL1001.PrintPreviewDialog1, ZuordnungPL1001.PrintDocument1)
-            ElseIf AutomatenspezifischPL1001.Visible Then
-                Vorschau(AutomatenspezifischPL1001.PrintPreviewDialog1, AutomatenspezifischPL1001.PrintDocument1)
-            ElseIf Allgemein1.Visible Then
-                Vorschau(Allgemein1.PrintPreviewDialog1, Allgemein1.PrintDocument1)
-            ElseIf Sperrzeiten1.Visible Then
-                Vorschau(Sperrzeiten1.PrintPreviewDialog1, Sperrzeiten1.PrintDocument1)
-            Else
-                KeineSeite()
-            End If
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    Public Overrides Sub OnDataExport()
-        Try
-            If ZuordnungPL1001.Visible Then
-                ZuordnungPL1001.ExportOnExcel()
-            ElseIf AutomatenspezifischPL1001.Visible Then
-                AutomatenspezifischPL1001.ExportOnExcel()
-            ElseIf Allgemein1.Visible Then
-                Allgemein1.ExportOnExcel()
-            ElseIf Sperrzeiten1.Visible Then
-                Sperrzeiten1.ExportOnExcel()
-            Else
-                KeineSeite()
-            End If
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
-
-    Public Overrides Sub OnHelp()
-        Try
-            Dim Hilfe As New Hilfe()
-            Hilfe.Show()
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
-    End Sub
+    Protected Overrides Function Druckteile() As Object()
+        If ZuordnungPL1001.Visible Then Return {ZuordnungPL1001.PrintDialog1, ZuordnungPL1001.PrintPreviewDialog1, ZuordnungPL1001.PrintDocument1}
+        If AutomatenspezifischPL1001.Visible Then Return {AutomatenspezifischPL1001.PrintDialog1, AutomatenspezifischPL1001.PrintPreviewDialog1, AutomatenspezifischPL1001.PrintDocument1}
+        If Allgemein1.Visible Then Return {Allgemein1.PrintDialog1, Allgemein1.PrintPreviewDialog1, Allgemein1.PrintDocument1}
+        If Sperrzeiten1.Visible Then Return {Sperrzeiten1.PrintDialog1, Sperrzeiten1.PrintPreviewDialog1, Sperrzeiten1.PrintDocument1}
+        Return Nothing
+    End Function
 
     ''' <summary>
     ''' The expert mode offers youth protection 16 for every selection.
     ''' </summary>
     Public Overrides Sub OnMode()
-        Try
-            Dim Modus As New Modus
-            If Modus.ShowDialog = DialogResult.OK Then SeiteLesen()
-        Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
-        End Try
+        ModusWaehlen()
     End Sub
 
 End Class

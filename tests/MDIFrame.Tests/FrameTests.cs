@@ -110,16 +110,12 @@ namespace MDIFrame.Tests
 		[Fact]
 		public void RemoteInterfaceOffersThePhoneBookAndCompletesATypedNumber()
 		{
-			// A second interface as a [Protocoll2] of Zenmeto.ini would give it.
-			Protocoll modem = new Protocoll { Name = "Modem", Assembly = "IntfRemote", Class = "IntfRemote.CIntfRemote" };
-			modem.port.Add("COM3");
-			cfg.m_Protocolls.Add(modem);
-			Field<ComboBox>("InOutInterface").Items.Add(modem.Name);
+			// Zenmeto.ini's [Protocoll2] is the modem interface.
 			Field<ComboBox>("InOutInterface").SelectedIndex = 1;
 			ComboBox tel = Field<ComboBox>("cTelefonnr");
 			Assert.True(tel.Visible && Field<Button>("cTelefonbuch").Visible);
 			Assert.False(Field<ComboBox>("comboBoxBaud").Visible);
-			Assert.Equal("COM3", Field<ComboBox>("Port").Text);
+			Assert.Equal("COM1", Field<ComboBox>("Port").Text);
 			tel.Text = "0123456789";
 			Handler("cTelefonnr_TextChanged");
 			Assert.Equal("0123456789   (Werkstatt)", tel.Text);
@@ -247,8 +243,8 @@ namespace MDIFrame.Tests
 				Click(f, "buttonOK");
 				return true;
 			};
-			// softwareUpdate after its checks, the IntfRemote branch; the child's driver is the
-			// chosen interface's.
+			// softwareUpdate after its checks, the IntfRemote branch of [Protocoll2].
+			Field<ComboBox>("InOutInterface").SelectedIndex = 1;
 			Upload upload = new Upload(cfg, frame.m_rm);
 			Assert.Equal(DialogResult.OK, upload.ShowDialog());
 			Assert.Equal(0, upload.Module);	// strModuleRemoteCtrl, from the extension
