@@ -4,6 +4,7 @@
 // default machine.dts>; the data folder is the line to the machine: while it is missing nothing answers.
 // Like the real drivers it reports only through window messages to CTransfer.m_HWndStatus (the Monitor).
 using System;
+using System.Collections.Generic;
 using System.IO;
 using System.Reflection;
 using System.Runtime.InteropServices;
@@ -68,7 +69,23 @@ namespace IntfStandIn
 				}
 				Traffic(message.WMU_RAWDATA_TRANSMIT, data);
 				if (m_bAbort) return;
-				File.WriteAllText(m_strDataFile, data, Encoding.Default);
+				// The machine takes over each record it is sent, field by field, and keeps the rest;
+				// journal records are added.
+				List<string> lines = File.Exists(m_strDataFile) ? new List<string>(File.ReadAllLines(m_strDataFile, Encoding.Default)) : new List<string>();
+				foreach (string line in data.Split(new[] { "\r\n", "\n" }, StringSplitOptions.RemoveEmptyEntries))
+				{
+					string[] sent = line.Split('*');
+					int i = sent[0] == "EA1" ? -1 : lines.FindIndex(l => l.Split('*')[0] == sent[0]);
+					if (i < 0) { lines.Add(line); continue; }
+					List<string> kept = new List<string>(lines[i].Split('*'));
+					for (int f = 1; f < sent.Length; f++)
+					{
+						while (kept.Count <= f) kept.Add("");
+						if (sent[f] != "") kept[f] = sent[f];
+					}
+					lines[i] = string.Join("*", kept.ToArray());
+				}
+				File.WriteAllLines(m_strDataFile, lines.ToArray(), Encoding.Default);
 				Send(status.eREADY_SEND, 0);
 			});
 		}

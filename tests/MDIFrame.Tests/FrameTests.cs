@@ -212,9 +212,11 @@ namespace MDIFrame.Tests
 			t.transmit(Field<ComboBox>("Port").Text, data, true, t.m_iDebugMode);
 			Until(() => !t.m_bTransmitting);
 			Assert.Equal("0", Saved("Monitor"));
+			Assert.Contains("Variante*1", dialog.richTextBox2.Text);
+			Assert.DoesNotContain("WahlBez", dialog.richTextBox2.Text);
+			// The machine takes over the change and keeps the rest.
 			Assert.Contains("Variante*1", Machine);
-			Assert.DoesNotContain("WahlBez", Machine);
-			Assert.Equal(Machine, dialog.richTextBox2.Text);
+			Assert.Contains("WahlBez_1*Kaffee", Machine);
 			Assert.DoesNotContain("T--> ", dialog.richTextBox1.Text);
 		}
 
