@@ -51,7 +51,7 @@ namespace FehlerMeldung
                 System.Windows.Forms.MessageBox.Show(resources.GetString(Typ.ToString()) + Kommentar + "\r\n", resources.GetString("WARNUNG"), System.Windows.Forms.MessageBoxButtons.OK,
                 System.Windows.Forms.MessageBoxIcon.Exclamation, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.DefaultDesktopOnly);
             else
-                FehlerMeldung.Fehler.Meldung(Typ, "", "", Kommentar, "");
+                FehlerMeldung.Fehler.Meldung(Typ, Kommentar, "", "", "");
         }
 
 
@@ -69,7 +69,7 @@ namespace FehlerMeldung
                     ret = true;
             }
             else
-                FehlerMeldung.Fehler.Meldung(Typ, "", "", Kommentar, "");
+                FehlerMeldung.Fehler.Meldung(Typ, Kommentar, "", "", "");
             return ret;
         }
 
@@ -87,7 +87,7 @@ namespace FehlerMeldung
                     ret = true;
             }
             else
-                FehlerMeldung.Fehler.Meldung(Typ, "", "", Kommentar, "");
+                FehlerMeldung.Fehler.Meldung(Typ, Kommentar, "", "", "");
             return ret;
         }
 

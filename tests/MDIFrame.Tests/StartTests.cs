@@ -12,8 +12,9 @@ namespace MDIFrame.Tests
 			using (Messages msg = new Messages())
 			{
 				typeof(Form1).GetMethod("Main", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, null);
-				Assert.Contains("Dongle", msg.All);
-				Assert.DoesNotContain("InitFehler", msg.All);
+				Assert.Contains("Kein gültiger Dongle gefunden", msg.All);
+				Assert.DoesNotContain("Programmstart", msg.All);
+				Assert.DoesNotContain("Konfigurationsdateien", msg.All);
 			}
 			config cfg = new config();
 			Assert.False(cfg.m_bErrors);
