@@ -1497,7 +1497,6 @@ namespace MDIFrame
 		private void File_Popup(object sender, System.EventArgs e)
 		{
 			try {
-				if(this.ActiveMdiChild is BasisDialog) m_dataObj = ((BasisDialog)this.ActiveMdiChild).getDataObj();
 				updateMenuState();
 			}
 			catch(Exception ee) {
@@ -1846,6 +1845,7 @@ namespace MDIFrame
 		private void Form1_MdiChildActivate(object sender, System.EventArgs e)
 		{
 			try {
+				if(this.ActiveMdiChild is BasisDialog) m_dataObj = ((BasisDialog)this.ActiveMdiChild).getDataObj();
 				updateMenuState();
 			}
 			catch(Exception ee) {
