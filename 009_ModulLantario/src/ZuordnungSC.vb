@@ -444,7 +444,7 @@ Partial Public Class ZuordnungSC
         Try
             ' Price edits stay in WahlPreis until focus leaves the price group, and are only then
             ' passed to the data object.
-            DataCompare(Preis(Wahlnummer), WahlPreis(Wahlnummer))
+            DataCompare(Preis(Wahlnummer), DeFormatausgabe(CSng(WahlPreis(Wahlnummer)), intNachkommastellen))
         Catch exp As Exception
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.NurLogPars, "", exp.Message, exp.StackTrace)
         End Try

@@ -427,7 +427,7 @@ Partial Public Class ZuordnungSC20
     ''' </summary>
     Private Sub fraPreis_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fraPreis.Leave
         Try
-            Call DataCompare(Preis(Wahlnummer), WahlPreis(Wahlnummer))
+            Call DataCompare(Preis(Wahlnummer), DeFormatausgabe(CSng(WahlPreis(Wahlnummer)), intNachkommastellen))
         Catch excpt As Exception
             Fehler.Meldung(Fehler.Art.Warnung, , excpt.Message, excpt.StackTrace)
         End Try
