@@ -623,6 +623,8 @@ namespace BasisModul
 			// Every call also logs and runs the subclass's OnDataChangeSave. clearData, getData
 			// and closing rely on that.
 			dataGrid1.PerformLayout();
+			if (dataGrid1.DataSource != null)
+				dataGrid1.EndEdit(dataGridTableStyle1.GridColumnStyles[dataGrid1.CurrentCell.ColumnNumber], dataGrid1.CurrentRowIndex, false);
 			PgMonitor.CommandLog("Geändete Daten werden gespeichert - OnDataChangeSave");
 			OnDataChangeSave();
 		}

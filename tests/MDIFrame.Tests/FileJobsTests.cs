@@ -14,7 +14,7 @@ namespace MDIFrame.Tests
 	/// FileClose, setDefaults and FileMonitor do after their checks, with Form1's fields and methods,
 	/// config's type list and the dialogs that createBasisDialog loads.
 	/// </summary>
-	public class FileJobsTests : IDisposable
+	public partial class FileJobsTests : IDisposable
 	{
 		const BindingFlags Any = BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Instance;
 		readonly string ini = Bin("Settings.ini");
