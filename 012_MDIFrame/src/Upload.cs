@@ -55,8 +55,8 @@ namespace MDIFrame
 			// -1 means nothing is chosen yet. buttonOK_Click rejects this value.
 			m_iModuleIndex		= -1;
 			m_iCatIndex			= -1;
-			// Starts as true, so closing without pressing OK is never blocked.
-			m_bDataIsValid = true;
+			// Starts as false: OK closes only once buttonOK_Click has found the input valid.
+			m_bDataIsValid = false;
 		} // Constructor
 		#endregion
 
@@ -327,19 +327,19 @@ namespace MDIFrame
 			}
 			else
 				m_bDataIsValid = true;
+			// Mono runs Closing when the button hands on its DialogResult, before this handler; so the
+			// result is set again here, once the input is known to be valid.
+			if( m_bDataIsValid ) DialogResult = DialogResult.OK;
 		}
 
 		/// <summary>
-		/// OK has DialogResult.OK, so clicking it closes the form right after buttonOK_Click. The
-		/// validation result is checked here and the close is cancelled when the input was
-		/// rejected. The flag is then reset to true, so a later Cancel or the window's close box is
-		/// never blocked by an earlier failed OK.
+		/// OK has DialogResult.OK, so clicking it closes the form. A close with OK is cancelled
+		/// while the input is not found valid; Cancel and the window's close box are never blocked.
 		/// </summary>
 		private void Upload_Closing(object sender, System.ComponentModel.CancelEventArgs e)
 		{
-			if( !m_bDataIsValid )
+			if( DialogResult == DialogResult.OK && !m_bDataIsValid )
 				e.Cancel = true;
-			m_bDataIsValid = true;
 		}
 		#endregion
 	}
