@@ -100,6 +100,10 @@ namespace BasisModul
 			}
 			catch(System.Exception e){
 				FehlerMeldung.Fehler.Meldung (FehlerMeldung.Fehler.Art.ERROR,"EmpfangsFehler", e.Message, e.StackTrace);	
+				// The receive never started: the frame's receive, transmit and interface boxes are free again.
+				m_bTransmitting = false;
+				m_dialog.TransmittingBox.Hide();
+				updateMenuState();
 			}
 		
 		}

@@ -10,7 +10,7 @@ namespace Transfer.Tests
 	/// The transfer jobs as Form1's handlers run them after their checks: CTransfer with the driver
 	/// that Zenmeto.ini names (the stand-in) and the machine's data in the data folder.
 	/// </summary>
-	public class TransferTests : IDisposable
+	public partial class TransferTests : IDisposable
 	{
 		// Form1's part for CTransfer: the MDI frame whose updateMenuState it calls.
 		public class Frame : Form { public void updateMenuState() { } }

@@ -10,6 +10,24 @@ namespace IntfEop
          public IntPtr m_ptrBuffer;
          public Boolean m_bThreadRunning;
 
+        // t is the CTransfer: the native protocol object is made for its status window, which it
+        // tells when a receive has ended.
+        unsafe public void open(object t)
+        {
+            m_pEop = (CEop*)Marshal.AllocHGlobal(sizeof(CEop));
+            m_pEop->m_iBufSize = 1024000;
+            m_pEop->m_hWndStatus = (IntPtr)t.GetType().GetField("m_HWndStatus").GetValue(t);
+        }
+        public string getData()
+        {
+            return Marshal.PtrToStringAnsi(m_ptrBuffer);
+        }
+        unsafe public void close()
+        {
+            releaseBuffer();
+            Marshal.FreeHGlobal((IntPtr)m_pEop);
+            m_pEop = null;
+        }
         public void abort()
         {
         }
@@ -30,6 +48,7 @@ namespace IntfEop
         public void releaseBuffer() 
         {
             Marshal.FreeHGlobal(m_ptrBuffer);
+            m_ptrBuffer = IntPtr.Zero;
         }
         public void arx()
         {
