@@ -1386,6 +1386,9 @@ namespace MDIFrame
 					form = (BasisDialog)Activator.CreateInstance(objType);
 				} else return null;
 				form.typ = typ;
+				// Mono raises no MdiChildActivate when the last child closes, also when a transfer
+				// closes it; the menus follow the disposed window here, once its transfer is stopped.
+				form.Disposed += new System.EventHandler(this.Form1_MdiChildActivate);
 				return form;
 			}
 			catch(Exception ee) {
