@@ -429,6 +429,8 @@ namespace BasisModul
 			// grandchild C, then D as a sibling of B. The first node must have level 0, because
 			// actNodes is still null.
 			treeView1.BeginUpdate();
+			// Unselected first: Mono selects another node of the old data while clearing.
+			treeView1.SelectedNode = null;
 			treeView1.Nodes.Clear();
 			TreeNodeCollection nodes;
 			TreeNode actNodes = null;

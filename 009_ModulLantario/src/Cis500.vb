@@ -103,7 +103,8 @@ Partial Public Class Cis500
             'Variante auslesen
             Variante = m_IData.Item("Variante")
             ' ProjektStart is set True in the constructor, so this block runs when the form loads.
-            If ProjektStart Then
+            ' A receive shows the form before its data arrives; OnReceive then sets the type.
+            If ProjektStart And Variante IsNot Nothing Then
                 Call CisTyp(m_IData)
                 ' Machine type is checked before the selection type, so HBU, HPE and SiCu never
                 ' fall into the Wahl branches. For MT_HPE with an empty Variante no flag is set
@@ -710,6 +711,9 @@ Partial Public Class Cis500
             Else
                 EvaState = newEvaState.Eva5_0
             End If
+            ' Machine type and short names follow the received data, not the data shown before.
+            Call CisTyp(m_IData)
+            newKurzbezeichner = New LanveTec.HGPZKurzbezeichner
 
             ShowTabs(True)
 
@@ -933,6 +937,7 @@ Partial Public Class Cis500
             topos(4) = False ' CIS 21 Wahlen
 
             SondereinstellungenF = m_IData.Item("SondereinstellungenF")
+            If SondereinstellungenF Is Nothing Then Exit Sub
             strSondereinstellungenF = SondereinstellungenF.m_strValue
 
             If MachTyp = MACHTYPE_DEF.MT_CVT_KP Then
