@@ -136,7 +136,7 @@ namespace BasisModul.Tests
 			Assert.True(d["WahlBez_1"].m_bModified);
 			Assert.False(d.isDataSaved());
 			Assert.Equal("4", d.getDefault("8401", "Zusatz"));
-			Assert.Equal("4", d.getDefault("2", "Zusatz"));
+			Assert.Equal("0", d.getDefault("2", "Zusatz"));	// "2" is a variant text (SiCu), not the 2nd variant
 			Assert.Equal("15", d.getDefault("7401", "Kaltwasserschacht"));
 		}
 

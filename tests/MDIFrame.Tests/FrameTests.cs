@@ -192,7 +192,7 @@ namespace MDIFrame.Tests
 			Assert.Contains("***Lese Liste 3***", dialog.richTextBox1.Text);
 			Assert.Contains("R<-- 44 58 53 2a ", dialog.richTextBox1.Text);	// "DXS*"
 			Assert.StartsWith("DXS*HG2540", dialog.richTextBox2.Text);
-			Assert.Equal("2", data["Variante*1"].m_strValue);
+			Assert.Equal("8401", data["Variante*1"].m_strValue);
 			Assert.True(Field<ToolBarButton>("receiveButton").Enabled);
 		}
 
