@@ -572,10 +572,12 @@ Partial Public Class InfoCis500
             ' Leer.tif path is used. Clearing the image first keeps an earlier machine's picture
             ' from staying when no file is found.
             Me.PictureBox2.Image = Nothing
+            ' Image.FromFile hands the path to the native library, which takes no backslashes under Mono.
+            If ImagePath <> Nothing Then ImagePath = ImagePath.Replace("\"c, IO.Path.DirectorySeparatorChar)
             If System.IO.File.Exists(ImagePath) = True Then
                 Me.PictureBox2.Image = Image.FromFile(ImagePath)
             Else
-                ImagePath = GetPath & "\Bilder\" & strvariante & "Leer.tif"
+                ImagePath = IO.Path.Combine(GetPath, "Bilder", strvariante & "Leer.tif")
                 If System.IO.File.Exists(ImagePath) = True Then
                     Me.PictureBox2.Image = Image.FromFile(ImagePath)
                 End If
