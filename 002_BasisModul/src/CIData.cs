@@ -205,7 +205,7 @@ namespace BasisModul
 					j.arg0 = field(f, 5);
 					j.arg1 = field(f, 6);
 					j.arg2 = field(f, 7);
-					j.status = field(f, 8);
+					j.status = field(f, 8) ?? "";
 					m_journal.Add(j);
 				}
 				else
