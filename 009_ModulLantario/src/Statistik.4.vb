@@ -627,7 +627,7 @@ Partial Public Class Statistik
                                 'Nur drucken wenn Tuben verkauft
                                 If fraTuben.Visible Then
                                     'Progressbar einblenden
-                                    ProgressForm.prgStatus.Maximum = lsvTuben.Items.Count
+                                    ProgressForm.prgStatus.Maximum = lsvTuben.Items.Count + 3
 
                                     intZaehler = 0
                                     ' Tubes export only columns 0 and 1, and only these two get a

@@ -441,6 +441,7 @@ Partial Public Class Statistik
                         YSeite += 20
                         StartZeileBar = 0
                         StartZeileKarte = 0
+                        boolGeldkartenverkäufe = False
                     End If
                     ' Once the cash sales table and its total are printed, this flag is True.
                     ' Further calls then skip the table.

@@ -62,9 +62,8 @@ Partial Public Class Statistik
                     If Eintrag.arg2 = 19 Then
                         strZahlungsDaten.Verkaufswert = FormatausgabeWährung(Eintrag.arg1, IntNachkommastellen, strWährung)
                     Else
-                        ' For cash sales other than arg2 = 19, arg2 is truncated and used as an
-                        ' index into Verkaufswährung, so it must lie within that array. An index
-                        ' outside it throws, the handler logs it and the function returns Nothing.
+                        ' For cash sales other than arg2 = 19, arg2 (below 64) picks the currency
+                        ' from Verkaufswährung, which WerteLesen fills with the machine's one.
                         strZahlungsDaten.Verkaufswert = FormatausgabeWährung(Eintrag.arg1, IntNachkommastellen, Verkaufswährung(CInt(Int(Eintrag.arg2))))
                     End If
                     Gesamtverkaufswert.Bar = CInt(Gesamtverkaufswert.Bar + CDbl(Eintrag.arg1))

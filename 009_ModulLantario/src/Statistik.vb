@@ -62,21 +62,20 @@ Partial Public Class Statistik
 #End Region
 #Region "DatenGeld"
     ''' <summary>
-    ''' Arrays declared without bounds are Nothing until they are assigned or given a size with
-    ''' ReDim. Reading an element or calling Length before that raises a NullReferenceException, and
-    ''' this holds for every array field below as well.
+    ''' Each array has the slots of the loop in WerteLesen that reads it: coins, tokens and tubes
+    ''' _1 to _6, notes _1 to _5, the selections _1 to MAXWAHLEN + 1.
     ''' </summary>
-    Dim Münzannahme() As BasisModul.DataObj
-    Dim MünzenRückstellung() As BasisModul.DataObj
-    Dim MünzenInitialisierung() As BasisModul.DataObj
+    Dim Münzannahme(5) As BasisModul.DataObj
+    Dim MünzenRückstellung(5) As BasisModul.DataObj
+    Dim MünzenInitialisierung(5) As BasisModul.DataObj
 
-    Dim Tokenannahme() As BasisModul.DataObj
-    Dim TokenRückstellung() As BasisModul.DataObj
-    Dim TokenInitialisierung() As BasisModul.DataObj
+    Dim Tokenannahme(5) As BasisModul.DataObj
+    Dim TokenRückstellung(5) As BasisModul.DataObj
+    Dim TokenInitialisierung(5) As BasisModul.DataObj
 
-    Dim Banknotenannahme() As BasisModul.DataObj
-    Dim BanknotenRückstellung() As BasisModul.DataObj
-    Dim BanknotenInitialisierung() As BasisModul.DataObj
+    Dim Banknotenannahme(4) As BasisModul.DataObj
+    Dim BanknotenRückstellung(4) As BasisModul.DataObj
+    Dim BanknotenInitialisierung(4) As BasisModul.DataObj
 
     Dim MünzwertGesamt As BasisModul.DataObj
     Dim TubenwertGesamt As BasisModul.DataObj
@@ -84,37 +83,37 @@ Partial Public Class Statistik
     Dim BanknotenwertGesamt As BasisModul.DataObj
 #End Region
 #Region "DatenVerkaufswerte"
-    Dim WahlVonPreis() As BasisModul.DataObj
+    Dim WahlVonPreis(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlPreisA() As BasisModul.DataObj
-    Dim AnwahlPreisB() As BasisModul.DataObj
-    Dim AnwahlPreisC() As BasisModul.DataObj
+    Dim AnwahlPreisA(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlPreisB(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlPreisC(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlVerkäufe() As BasisModul.DataObj
-    Dim AnwahlGesamtverkäufe() As BasisModul.DataObj
+    Dim AnwahlVerkäufe(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamtverkäufe(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlTestverkäufe() As BasisModul.DataObj
-    Dim AnwahlGesamttestverkäufe() As BasisModul.DataObj
+    Dim AnwahlTestverkäufe(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamttestverkäufe(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlFreiverkäufe() As BasisModul.DataObj
-    Dim AnwahlGesamtfreiverkäufe() As BasisModul.DataObj
+    Dim AnwahlFreiverkäufe(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamtfreiverkäufe(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlLeeranwahlen() As BasisModul.DataObj
+    Dim AnwahlLeeranwahlen(MAXWAHLEN) As BasisModul.DataObj
 
     'Verkäufe aufgetrennt nach Preiskanal !!
-    Dim AnwahlVerkaeufe_Pl0() As BasisModul.DataObj
-    Dim AnwahlGesamtverkaeufe_Pl0() As BasisModul.DataObj
+    Dim AnwahlVerkaeufe_Pl0(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamtverkaeufe_Pl0(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlVerkaeufe_Pl1() As BasisModul.DataObj
-    Dim AnwahlGesamtverkaeufe_Pl1() As BasisModul.DataObj
+    Dim AnwahlVerkaeufe_Pl1(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamtverkaeufe_Pl1(MAXWAHLEN) As BasisModul.DataObj
 
-    Dim AnwahlVerkaeufe_Pl2() As BasisModul.DataObj
-    Dim AnwahlGesamtverkaeufe_Pl2() As BasisModul.DataObj
+    Dim AnwahlVerkaeufe_Pl2(MAXWAHLEN) As BasisModul.DataObj
+    Dim AnwahlGesamtverkaeufe_Pl2(MAXWAHLEN) As BasisModul.DataObj
 #End Region
 #Region "DatenBehälterinhalte"
-    Dim Displaybezeichnung() As BasisModul.DataObj
-    Dim TubenwertAutomat() As BasisModul.DataObj
-    Dim TubeninhaltAutomat() As BasisModul.DataObj
+    Dim Displaybezeichnung(MAXWAHLEN) As BasisModul.DataObj
+    Dim TubenwertAutomat(5) As BasisModul.DataObj
+    Dim TubeninhaltAutomat(5) As BasisModul.DataObj
 #End Region
 #Region "DatenTüröffnungen"
     Dim ÖffnungsdatumAutomat() As BasisModul.DataObj

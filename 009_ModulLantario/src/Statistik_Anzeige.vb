@@ -81,20 +81,16 @@ Partial Public Class Statistik
 
             ' In was für einem Umfeld läuft das Programm
             Steuerungsbezeichnung = m_IData("Steuerung")
-            ' A missing value becomes an empty string so that ToUpper below does not throw on
-            ' Nothing.
-            If IsNothing(Steuerungsbezeichnung.m_strValue) Then
-                Steuerungsbezeichnung.m_strValue = String.Empty
-            End If
+            ' UCase reads a missing value as an empty string; the data set stays as it was loaded.
             ' Any name that contains "HG" anywhere counts as HG, including HGM32_Sicu, so the SiCu
             ' test has to sit inside this branch. AUSTER_SMC_PL is only checked when there is no
             ' "HG", and everything else, including an empty name, falls back to KG.
-            If Steuerungsbezeichnung.m_strValue.ToUpper.IndexOf("HG") <> -1 Then  'wenn HG oder HGM32_Sicu
+            If UCase(Steuerungsbezeichnung.m_strValue).IndexOf("HG") <> -1 Then  'wenn HG oder HGM32_Sicu
                 Steuerungsvariante = TypSteuerung.HG
-                If Steuerungsbezeichnung.m_strValue.ToUpper.IndexOf("HGM32_SIC") <> -1 Then  'HGM32_Sicu ?
+                If UCase(Steuerungsbezeichnung.m_strValue).IndexOf("HGM32_SIC") <> -1 Then  'HGM32_Sicu ?
                     MachTyp = MACHTYPE_DEF.MT_SiCu
                 End If
-            ElseIf Steuerungsbezeichnung.m_strValue.ToUpper.IndexOf("AUSTER_SMC_PL") <> -1 Then
+            ElseIf UCase(Steuerungsbezeichnung.m_strValue).IndexOf("AUSTER_SMC_PL") <> -1 Then
                 Steuerungsvariante = TypSteuerung.Auster_smc_pl
             Else
                 Steuerungsvariante = TypSteuerung.KG
@@ -149,6 +145,8 @@ Partial Public Class Statistik
                 ' in this part gets displayed.
                 IntNachkommastellen = CInt(Nachkommastellen.m_strValue)
                 strWährung = ConvertWährung(Währung.m_strValue)
+                ' Cash sales (payment codes 0 to 63) are in the machine's currency.
+                Verkaufswährung = Enumerable.Repeat(strWährung, 64).ToArray()
                 Ländercode = m_IData("Laendercode")
 
                 ' Dataobj holen ====================================================
