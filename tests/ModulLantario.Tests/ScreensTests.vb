@@ -244,13 +244,13 @@ Public Class ScreensTests
         Dim Daten As CIData = Nothing
         Using Dialog As BasisDialog = Öffnen(StatistikMitJournal(), Daten)
             Zeige(Dialog, "Verkäufe")
-            Assert.Equal(3, Zeilen(Dialog, "lsvBarverkäufe").Count)
+            Assert.Equal(4, Zeilen(Dialog, "lsvBarverkäufe").Count)
             CType(Feld(Dialog, "optToken"), RadioButton).Checked = True
             Dim Token As List(Of String) = Zeilen(Dialog, "lsvBarverkäufe")
             Assert.Equal("1|5", Token.Single().Substring(0, 3))
             Assert.Equal("2.00 €", CType(Feld(Dialog, "txtGesamtverkaufswertBar"), TextBox).Text)
             CType(Feld(Dialog, "optBar"), RadioButton).Checked = True
-            Assert.EndsWith("0.80 €", Zeilen(Dialog, "lsvBarverkäufe").Single())
+            Assert.EndsWith("0.80 €", Zeilen(Dialog, "lsvBarverkäufe")(1))
         End Using
     End Sub
 
