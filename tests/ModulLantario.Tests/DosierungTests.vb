@@ -21,6 +21,7 @@ Public Class DosierungTests
     Private ReadOnly Meldungen As New List(Of String)
     Private Eingabe As Decimal
     Private Prüfung As Boolean
+    Private Ini As Byte()
     Private ReadOnly Exportdatei As String = Path.Combine(Path.GetTempPath(), "DosierungTest.xls")
     Private ReadOnly Sprache As CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
 
@@ -62,14 +63,15 @@ Public Class DosierungTests
         Wächter.Stop()
         Threading.Thread.CurrentThread.CurrentUICulture = Sprache
         If Prüfung Then
-            File.Delete(Path.Combine(cfg.m_BasePath, "Sielector.ini"))
+            File.WriteAllBytes(Path.Combine(cfg.m_BasePath, "Sielector.ini"), Ini)
             ReadIniFile()
         End If
     End Sub
 
-    ' Switches the plausibility checks on (Sielector.ini of the program's folder).
+    ' Switches the plausibility checks on in the shipped Sielector.ini of the program's folder.
     Private Sub Plausibilität()
-        File.WriteAllLines(Path.Combine(cfg.m_BasePath, "Sielector.ini"), {"[Sielector]", "SetPlausibilität=1", "MaxMixerDrehzahl=100"}, Text.Encoding.Default)
+        Ini = File.ReadAllBytes(Path.Combine(cfg.m_BasePath, "Sielector.ini"))
+        File.AppendAllLines(Path.Combine(cfg.m_BasePath, "Sielector.ini"), {"[Sielector]", "SetPlausibilität=1", "MaxMixerDrehzahl=100"}, Text.Encoding.Default)
         ReadIniFile()
         Prüfung = True
     End Sub
