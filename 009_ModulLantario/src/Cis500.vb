@@ -893,7 +893,7 @@ Partial Public Class Cis500
     Private Sub Installation_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles Installation.Layout, Info.Layout, RezeptID.Layout
         Try
             ' The Installation, Info and RezeptID pages share one form size.
-            SizeMe(910, 695)
+            If sender.Visible Then SizeMe(910, 695)
         Catch ex As Exception
             FehlerMeldung.Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
         End Try
@@ -903,7 +903,7 @@ Partial Public Class Cis500
         Try
             'Wegen Überschreiben der Daten bei Dosierung
             setKurzBezeichnerDaten()
-            SizeMe(960, 670)
+            If Dosierung.Visible Then SizeMe(960, 670)
         Catch ex As Exception
             FehlerMeldung.Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
         End Try
@@ -922,8 +922,8 @@ Partial Public Class Cis500
 
     ''' <summary>
     ''' Runs on every layout pass of the page, so it reads SondereinstellungenF again and may change
-    ''' WahlTyp and the form size each time. The five flags pick exactly one assignment control. For
-    ''' MT_HPE with an empty Variante none is set, and all five are hidden.
+    ''' WahlTyp each time, and the form size while the page is shown. The five flags pick exactly one
+    ''' assignment control. For MT_HPE with an empty Variante none is set, and all five are hidden.
     ''' </summary>
     Private Sub Wahlzuordnung_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles Wahlzuordnung.Layout
         Try
@@ -942,30 +942,30 @@ Partial Public Class Cis500
 
             If MachTyp = MACHTYPE_DEF.MT_CVT_KP Then
                 topos(0) = True
-                SizeMe(1005, 750)
+                If Wahlzuordnung.Visible Then SizeMe(1005, 750)
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Then
                 topos(1) = True
-                SizeMe(1000, 730)
+                If Wahlzuordnung.Visible Then SizeMe(1000, 730)
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_HPE Then
                 If Variante.m_strValue <> Nothing Then
                     If Variante.m_strValue = "BARISTA_UNO" Or Variante.m_strValue = "BARISTA_IN" Then
                         topos(1) = True
-                        SizeMe(1000, 730)
+                        If Wahlzuordnung.Visible Then SizeMe(1000, 730)
                     Else
                         'Kontrollieren ob Datei INI entdeckt wurde
                         If iniDatei <> String.Empty Then
                             Mod_Declare.WahlTyp = Mod_Declare.Wahl_Typen.Touch
                         End If
                         topos(2) = True
-                        SizeMe(960, 750)
+                        If Wahlzuordnung.Visible Then SizeMe(960, 750)
                     End If
                 End If
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_SiCu Then
                 topos(2) = True
-                SizeMe(960, 750)
+                If Wahlzuordnung.Visible Then SizeMe(960, 750)
 
             Else
                 ' Bit 8 of SondereinstellungenF forces 21 selections: "12" (8 + 4) does, "4" does
@@ -977,11 +977,11 @@ Partial Public Class Cis500
 
                 If WahlTyp = Mod_Declare.Wahl_Typen.Wahl_21 Then
                     topos(4) = True
-                    SizeMe(1090, 775)
+                    If Wahlzuordnung.Visible Then SizeMe(1090, 775)
 
                 ElseIf WahlTyp = Mod_Declare.Wahl_Typen.Wahl_32 Then
                     topos(2) = True
-                    SizeMe(1030, 750)
+                    If Wahlzuordnung.Visible Then SizeMe(1030, 750)
 
                 Else
                     ' Touch is taken from an ini file only for file data, or for new data when the
@@ -1020,13 +1020,13 @@ Partial Public Class Cis500
                     ' wider form.
                     If WahlTyp = Mod_Declare.Wahl_Typen.Touch Then
                         topos(2) = True
-                        SizeMe(960, 750)
+                        If Wahlzuordnung.Visible Then SizeMe(960, 750)
                     ElseIf WahlTyp = Mod_Declare.Wahl_Typen.Touch_3x3 Or WahlTyp = Mod_Declare.Wahl_Typen.Touch_4x4 Then
                         topos(2) = True
-                        SizeMe(1180, 750)
+                        If Wahlzuordnung.Visible Then SizeMe(1180, 750)
                     Else
                         topos(3) = True
-                        SizeMe(960, 685)
+                        If Wahlzuordnung.Visible Then SizeMe(960, 685)
                     End If
                 End If
             End If

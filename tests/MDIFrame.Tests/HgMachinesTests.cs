@@ -139,5 +139,14 @@ namespace MDIFrame.Tests
 			Assert.Equal(1, Field<NumericUpDown>(page, "_dupHeizung1").Value);
 			Assert.Empty(msg.Texts);
 		}
+
+		// Only the shown page sizes the window; hidden pages get Layout too when it is resized.
+		[Fact]
+		public void New_TheShownPageSetsTheWindowSize()
+		{
+			BasisDialog dialog = New("7401");
+			Page(dialog, "Dosierung");
+			Assert.Equal(new System.Drawing.Size(960, 670), dialog.Size);
+		}
 	}
 }
