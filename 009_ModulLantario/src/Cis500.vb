@@ -1220,8 +1220,8 @@ Partial Public Class Cis500
     ''' <summary>
     ''' Loads the short-name data for the current machine and variant into newKurzbezeichner. It
     ''' does so only when none is loaded yet (AnzahlMainSchächte is 0) or Zusatz was changed.
-    ''' b_newKurzbezeichner is cleared first and set again only after a successful load in this
-    ''' call.
+    ''' A load clears b_newKurzbezeichner first and sets it again only if it succeeds; without a
+    ''' load the flag stays, so the page that shows the short names can still rebuild from them.
     ''' </summary>
     Private Sub setKurzBezeichnerDaten()
         'new Kurzbezeichner
@@ -1230,12 +1230,12 @@ Partial Public Class Cis500
             If Not IsNothing(Variante) Then
                 If Variante.m_strValue <> Nothing Then
                     Dim Datenpunktanzahl As Integer
-                    'muss neu gesetzt werden
-                    b_newKurzbezeichner = False
                     If Not IsNothing(newKurzbezeichner) Then
                         Datenpunktanzahl = newKurzbezeichner.MaxAnzMotore
 
                         If newKurzbezeichner.AnzahlMainSchächte = 0 Or b_ZusatzChanged Then
+                            'muss neu gesetzt werden
+                            b_newKurzbezeichner = False
                             Dim machtype As LanveTec.HGPZKurzbezeichner.MACHTYPE_DEF
                             ' Same mapping as in Cis500_Load; change both together.
                             If MachTyp = MACHTYPE_DEF.MT_CIS And WahlTyp = Mod_Declare.Wahl_Typen.Wahl_32 Then

@@ -1,4 +1,6 @@
 using System;
+using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using BasisModul;
@@ -138,6 +140,49 @@ namespace MDIFrame.Tests
 			Assert.Equal("7401", Field<ComboBox>(page, "_cboVariante").Text);
 			Assert.Equal(1, Field<NumericUpDown>(page, "_dupHeizung1").Value);
 			Assert.Empty(msg.Texts);
+		}
+
+		// Issue 18: looking at the machine page changes nothing; a cup unit stores its number (0 none, 1 old, 2 new).
+		[Fact]
+		public void New_MachinePageChangesNothingAndTheCupUnitStoresItsNumber()
+		{
+			BasisDialog dialog = New("7401");
+			Page(dialog, "Installation");
+			Page(dialog, "AutomatenspezifischAutomat");
+			Assert.False(Data.isChanged());
+			Field<RadioButton>(Field<Control>(dialog, "_AutomatenspezifischCis5001"), "_optNeuesBecherwerk").Checked = true;
+			Assert.Equal("2", Data["MitBecherwerk"].m_strChangedValue);
+		}
+
+		// Issue 18: a receive of another variant into the open window rebuilds the selection page from its short names.
+		[Fact]
+		public void Receive_OfAnotherVariantIntoTheOpenWindowShowsItsProducts()
+		{
+			string dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
+			Directory.CreateDirectory(dir);
+			File.WriteAllText(Path.Combine(dir, "machine.dts"), "DXS*HG2540*CF*5*0\r\nID1*5522*CIS*HG2540/CISA0A12\r\nVariante*8401\r\n");
+			try
+			{
+				BasisDialog dialog = New("7401");
+				Page(dialog, "Wahlzuordnung");
+				// FileReceive after its checks, the window open.
+				dialog.OnClearData();
+				dialog.performDG1Layout();
+				dialog.clearData();
+				dialog.updateTreeView();
+				dialog.showData(Data);
+				CTransfer t = dialog.transfer;
+				t.m_strSection = "Protocoll1";
+				t.m_strIniFile = cfg.m_BasePath + "\\Zenmeto.ini";
+				t.m_strDataPath = dir;
+				t.receive(Data, cfg);
+				Until(() => !t.m_bTransmitting);
+				Page(dialog, "Wahlzuordnung");
+				Control products = Field<Control>(Field<Control>(dialog, "_ZuordnungCis500_14Wahlen1"), "_fraProdukte");
+				Assert.Contains("CAF2", products.Controls.Cast<Control>().Select(c => c.Text));
+				Assert.Empty(msg.Texts);
+			}
+			finally { Directory.Delete(dir, true); }
 		}
 	}
 }
