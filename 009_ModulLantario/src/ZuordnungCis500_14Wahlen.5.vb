@@ -82,9 +82,11 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 StrProdukttext(i) = Produkttext(i).m_strValue
             Next
 
-            ' Buttons are rebuilt only on a frame start or when new short names are flagged. The
-            ' flag is cleared first, and the index map is emptied, so keys can be added again.
-            If boolFrameNewStart Or b_newKurzbezeichner Then
+            ' Buttons are rebuilt only on a frame start or when new short names are flagged (also
+            ' after a receive, whose texts are shown at the end). The flag is cleared first, and
+            ' the index map is emptied, so keys can be added again.
+            Dim boolNeueDaten As Boolean = boolFrameNewStart Or b_newKurzbezeichner
+            If boolNeueDaten Then
                 b_newKurzbezeichner = False
                 SelectProduktIndex.Clear()
                 Call WahlReset()
@@ -289,6 +291,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
             Call DefaultDisplayBezeichnungen()
             Call PreiseForWahl()
             Call EinstellungenWahlen()
+            If boolNeueDaten Then Call UmToolTips()
 
         Catch ex As Exception
             ' Any failure is reported as uncritical. Fields and controls already set before the

@@ -163,13 +163,13 @@ namespace MDIFrame.Tests
 			Assert.Equal("2", Data["MitBecherwerk"].m_strChangedValue);
 		}
 
-		// Issue 18: a receive of another variant into the open window rebuilds the selection page from its short names.
+		// Issue 18: a receive of another variant into the open window rebuilds the selection page from its short names and texts.
 		[Fact]
 		public void Receive_OfAnotherVariantIntoTheOpenWindowShowsItsProducts()
 		{
 			string dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
 			Directory.CreateDirectory(dir);
-			File.WriteAllText(Path.Combine(dir, "machine.dts"), "DXS*HG2540*CF*5*0\r\nID1*5522*CIS*HG2540/CISA0A12\r\nVariante*8401\r\n");
+			File.WriteAllText(Path.Combine(dir, "machine.dts"), "DXS*HG2540*CF*5*0\r\nID1*5522*CIS*HG2540/CISA0A12\r\nVariante*8401\r\nWahlBez_1*Kakao Spezial\r\n");
 			try
 			{
 				BasisDialog dialog = New("7401");
@@ -187,8 +187,9 @@ namespace MDIFrame.Tests
 				t.receive(Data, cfg);
 				Until(() => !t.m_bTransmitting);
 				Page(dialog, "Wahlzuordnung");
-				Control products = Field<Control>(Field<Control>(dialog, "_ZuordnungCis500_14Wahlen1"), "_fraProdukte");
-				Assert.Contains("CAF2", products.Controls.Cast<Control>().Select(c => c.Text));
+				Control page = Field<Control>(dialog, "_ZuordnungCis500_14Wahlen1");
+				Assert.Contains("CAF2", Field<Control>(page, "_fraProdukte").Controls.Cast<Control>().Select(c => c.Text));
+				Assert.Equal("Kakao Spezial", Field<TextBox>(page, "_txtWahl1").Text);
 				Assert.Empty(msg.Texts);
 			}
 			finally { Directory.Delete(dir, true); }
