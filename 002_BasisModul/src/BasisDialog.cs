@@ -336,10 +336,12 @@ namespace BasisModul
 			// no switch happens.
 			if (treeView1.Nodes.Count > 1)
 				treeView1.SelectedNode = treeView1.Nodes[1];
+			// An empty tree stays unfocused, as in updateTreeView.
 			if (treeView1.Nodes.Count > 0)
+			{
 				treeView1.SelectedNode = treeView1.Nodes[0];
-
-			treeView1.Focus();
+				treeView1.Focus();
+			}
 		}
 
 		// Daten löschen
@@ -466,18 +468,21 @@ namespace BasisModul
 				// m_IData.
 				index++;
 			}
+			// The tree shows the list now, so it is no longer new.
+			m_IData.m_newList = false;
 
 			treeView1.EndUpdate();
-			// An empty tree throws on Nodes[0], and the catch leaves nothing selected.
+			// An empty tree throws on Nodes[0], and the catch leaves nothing selected and the tree
+			// unfocused: Mono's tree would select on focus a node of the old data.
 			try
 			{
 				treeView1.SelectedNode = treeView1.Nodes[0];
+				treeView1.Focus();
 			}
 			catch
 			{
 				treeView1.SelectedNode = null;
 			}
-			treeView1.Focus();
 		}
 
 		// Für einen Eintrag im Baum alle Felder bis zum nächsten Eintrag

@@ -269,6 +269,33 @@ namespace MDIFrame.Tests
 			Assert.True(Data["Nachkommastellen"].m_bModified);
 		}
 
+		// Under Mono the step from the tree into the grid enters the raw-data page again.
+		[Fact]
+		public void RawDataView_AnEditOnASecondNodeIsSavedIntoItsEntry()
+		{
+			string path = Copy("HG2540.dts");
+			ModulLantario.mod_Declare.ModusExpert = true;	// the grid of an HG is editable in expert mode only
+			try
+			{
+				BasisDialog dialog = Open(path);
+				dialog.tabControl1.SelectedTab = Field<TabPage>(dialog, "PgRohdaten");
+				TreeView tree = Field<TreeView>(dialog, "treeView1");
+				tree.Focus();
+				tree.SelectedNode = tree.Nodes.Cast<TreeNode>().Single(n => n.Text == "Wahlen").Nodes[0];	// Preise
+				dialog.dataGrid1.Focus();
+				dialog.dataGrid1.CurrentCell = new DataGridCell(((IList)dialog.dataGrid1.DataSource).IndexOf(Data["WahlBez_1"]), 1);
+				TextBox cell = ((DataGridTextBoxColumn)dialog.dataGrid1.TableStyles[0].GridColumnStyles[1]).TextBox;
+				cell.SelectAll();
+				foreach (char c in "Ristretto")	// typed: WM_CHAR
+					typeof(Control).GetMethod("WndProc", Any).Invoke(cell, new object[] { Message.Create(cell.Handle, 0x0102, (System.IntPtr)c, System.IntPtr.Zero) });
+				// FileSave after its checks.
+				Active.performDG1Layout();
+				Active.saveData(false, false);
+				Assert.Contains("WahlBez_1*Ristretto\r\n", File.ReadAllText(path));
+			}
+			finally { ModulLantario.mod_Declare.ModusExpert = false; }
+		}
+
 		[Fact]
 		public void Save_WritesToTheOpenedFile()
 		{
