@@ -182,6 +182,9 @@ namespace BasisModul
 						m_IData.resetNotSavedFlag();
 						m_IData.SetHeaders(variante);
 					}
+					// Statistics have no variant; their EVA-DTS version entries take mach_EVA.
+					else if(m_IData.m_fileType == CIData.FileType.eStatistic)
+						m_IData.SetHeaders(0);
 				}
 				m_dialog.updateTreeView();
 				m_dialog.showData(m_IData);
@@ -257,6 +260,8 @@ namespace BasisModul
 							m_IData.resetNotSavedFlag();
 							m_IData.SetHeaders(variante);
 						}
+						else if(m_IData.m_fileType == CIData.FileType.eStatistic)
+							m_IData.SetHeaders(0);
 					}
 					m_dialog.updateTreeView();
 					m_dialog.showData(m_IData);

@@ -941,6 +941,9 @@ namespace MDIFrame
 							m_dataObj.SetDefaults(false,variante);
 							m_dataObj.SetHeaders(variante);
 						}
+						// A statistics file has no variant; its EVA-DTS version entries take mach_EVA.
+						else if(m_dataObj.m_fileType == CIData.FileType.Statistic)
+							m_dataObj.SetHeaders(0);
 						// The child is shown only when bCheckCRC passes; otherwise the program
 						// exits.
 						if(m_config.bCheckCRC())	{

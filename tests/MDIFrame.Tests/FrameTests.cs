@@ -289,6 +289,23 @@ namespace MDIFrame.Tests
 		}
 
 		[Fact]
+		public void ReceivedStatisticsOfEva61ShowItOnTheGeneralTab()
+		{
+			File.WriteAllText(bin + "daten/machine.dts", "DXS*SC20*VA*6*1\r\nID1*7788*SC20*SC20/V1.00\r\nWaehrung*EUR\r\nNachkommastellen*2\r\n");
+			// FileReceive(false) after its checks, no dialog open and statistics chosen in AutomatenAuswahl.
+			BasisDialog dialog = OpenChild(cfg.m_StatisticTyp, new CIData { m_fileType = CIData.FileType.Statistic, mach_EVA = "5.0" });
+			CTransfer t = Transfer();
+			t.receive(dialog.getDataObj(), cfg);
+			Until(() => !t.m_bTransmitting);
+			TabPage page = (TabPage)dialog.GetType().GetProperty("tpStatistik", Any).GetValue(dialog);
+			((TabControl)page.Parent).SelectedTab = page;
+			Until(() => page.Visible);
+			object tab = dialog.GetType().GetProperty("StatEvadts", Any).GetValue(dialog);
+			Assert.Equal("6.1", tab.GetType().GetProperty("TextWert").GetValue(tab));
+			Assert.Equal("Eva6_1", dialog.GetType().Assembly.GetType("ModulLantario.mod_Declare").GetField("EvaState").GetValue(null).ToString());
+		}
+
+		[Fact]
 		public void TransmitOfChangesWithoutChangesSendsNothing()
 		{
 			BasisDialog dialog = OpenRaw();
