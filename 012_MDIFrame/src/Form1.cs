@@ -2142,6 +2142,8 @@ namespace MDIFrame
 		/// <summary>
 		/// Yes saves German and exits, No only saves it, and Cancel changes nothing. The UI culture
 		/// is only applied in the constructor, so the running window keeps its language.
+		/// Yes closes the frame as its close box does, which closes each child first; under Mono,
+		/// Application.Exit disposes the children only inside the frame's Dispose.
 		/// </summary>
 		private void menuItemDeutsch_Click(object sender, System.EventArgs e)
 		{
@@ -2150,7 +2152,7 @@ namespace MDIFrame
 				if(dr == System.Windows.Forms.DialogResult.Yes)
 				{
 					m_config.saveSetting("Sprache","de");
-					Application.Exit();
+					Close();
 				}
 				else  if(dr == System.Windows.Forms.DialogResult.No)
 				{
@@ -2169,7 +2171,7 @@ namespace MDIFrame
 				if(dr == System.Windows.Forms.DialogResult.Yes)
 				{
 					m_config.saveSetting("Sprache","en");
-					Application.Exit();
+					Close();
 				}
 				else  if(dr == System.Windows.Forms.DialogResult.No)
 				{

@@ -2,6 +2,7 @@ using System;
 using System.Globalization;
 using System.IO;
 using System.Threading;
+using System.Windows.Forms;
 using BasisModul;
 using Xunit;
 
@@ -28,6 +29,21 @@ namespace MDIFrame.Tests
 				Thread.CurrentThread.CurrentUICulture = culture;
 				if (kept == null) File.Delete(ini); else File.WriteAllText(ini, kept);
 			}
+		}
+	}
+
+	public partial class FileJobsTests
+	{
+		// Sprache ▸ English ▸ Yes ends the program as the close box does, with no error box for an open window.
+		[Fact]
+		public void LanguageYes_ClosesTheFrameWithoutAnErrorBox()
+		{
+			Open(Copy("PL100.dts"));
+			msg.Texts.Clear();	// the checksum message of the rebuilt exe
+			msg.Answer = f => f.Text == "Zenmeto" && Box(DialogResult.Yes)(f);
+			Call("menuItemEnglish_Click", frame, EventArgs.Empty);
+			Assert.True(frame.IsDisposed);
+			Assert.Empty(msg.Texts);
 		}
 	}
 }
