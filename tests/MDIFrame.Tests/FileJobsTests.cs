@@ -269,7 +269,8 @@ namespace MDIFrame.Tests
 			Assert.True(Data["Nachkommastellen"].m_bModified);
 		}
 
-		// Under Mono the step from the tree into the grid enters the raw-data page again.
+		// Under Mono the step from the tree into the grid enters the raw-data page again; File > Save
+		// takes the cell that is typed in and not yet left (issue 13).
 		[Fact]
 		public void RawDataView_AnEditOnASecondNodeIsSavedIntoItsEntry()
 		{
