@@ -130,6 +130,8 @@ namespace MDIFrame.Tests
 				Data.SetDefaults(false, v);
 				Data.SetHeaders(v);
 			}
+			else if (Data.m_fileType == CIData.FileType.Statistic)
+				Data.SetHeaders(0);
 			Show(dialog, open.FileName);
 			Active.performDG1Layout();
 			Active.OnDataOpened();
