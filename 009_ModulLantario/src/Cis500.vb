@@ -893,7 +893,7 @@ Partial Public Class Cis500
     Private Sub Installation_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles Installation.Layout, Info.Layout, RezeptID.Layout
         Try
             ' The Installation, Info and RezeptID pages share one form size.
-            If sender.Visible Then SizeMe(910, 695)
+            SizeMe(sender, 910, 695)
         Catch ex As Exception
             FehlerMeldung.Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
         End Try
@@ -903,7 +903,7 @@ Partial Public Class Cis500
         Try
             'Wegen Überschreiben der Daten bei Dosierung
             setKurzBezeichnerDaten()
-            If Dosierung.Visible Then SizeMe(960, 670)
+            SizeMe(Dosierung, 960, 670)
         Catch ex As Exception
             FehlerMeldung.Fehler.Meldung(Fehler.Art.ProgrammFehler, , ex.Message, ex.StackTrace)
         End Try
@@ -942,30 +942,30 @@ Partial Public Class Cis500
 
             If MachTyp = MACHTYPE_DEF.MT_CVT_KP Then
                 topos(0) = True
-                If Wahlzuordnung.Visible Then SizeMe(1005, 750)
+                SizeMe(Wahlzuordnung, 1005, 750)
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Then
                 topos(1) = True
-                If Wahlzuordnung.Visible Then SizeMe(1000, 730)
+                SizeMe(Wahlzuordnung, 1000, 730)
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_HPE Then
                 If Variante.m_strValue <> Nothing Then
                     If Variante.m_strValue = "BARISTA_UNO" Or Variante.m_strValue = "BARISTA_IN" Then
                         topos(1) = True
-                        If Wahlzuordnung.Visible Then SizeMe(1000, 730)
+                        SizeMe(Wahlzuordnung, 1000, 730)
                     Else
                         'Kontrollieren ob Datei INI entdeckt wurde
                         If iniDatei <> String.Empty Then
                             Mod_Declare.WahlTyp = Mod_Declare.Wahl_Typen.Touch
                         End If
                         topos(2) = True
-                        If Wahlzuordnung.Visible Then SizeMe(960, 750)
+                        SizeMe(Wahlzuordnung, 960, 750)
                     End If
                 End If
 
             ElseIf MachTyp = MACHTYPE_DEF.MT_SiCu Then
                 topos(2) = True
-                If Wahlzuordnung.Visible Then SizeMe(960, 750)
+                SizeMe(Wahlzuordnung, 960, 750)
 
             Else
                 ' Bit 8 of SondereinstellungenF forces 21 selections: "12" (8 + 4) does, "4" does
@@ -977,11 +977,11 @@ Partial Public Class Cis500
 
                 If WahlTyp = Mod_Declare.Wahl_Typen.Wahl_21 Then
                     topos(4) = True
-                    If Wahlzuordnung.Visible Then SizeMe(1090, 775)
+                    SizeMe(Wahlzuordnung, 1090, 775)
 
                 ElseIf WahlTyp = Mod_Declare.Wahl_Typen.Wahl_32 Then
                     topos(2) = True
-                    If Wahlzuordnung.Visible Then SizeMe(1030, 750)
+                    SizeMe(Wahlzuordnung, 1030, 750)
 
                 Else
                     ' Touch is taken from an ini file only for file data, or for new data when the
@@ -1020,13 +1020,13 @@ Partial Public Class Cis500
                     ' wider form.
                     If WahlTyp = Mod_Declare.Wahl_Typen.Touch Then
                         topos(2) = True
-                        If Wahlzuordnung.Visible Then SizeMe(960, 750)
+                        SizeMe(Wahlzuordnung, 960, 750)
                     ElseIf WahlTyp = Mod_Declare.Wahl_Typen.Touch_3x3 Or WahlTyp = Mod_Declare.Wahl_Typen.Touch_4x4 Then
                         topos(2) = True
-                        If Wahlzuordnung.Visible Then SizeMe(1180, 750)
+                        SizeMe(Wahlzuordnung, 1180, 750)
                     Else
                         topos(3) = True
-                        If Wahlzuordnung.Visible Then SizeMe(960, 685)
+                        SizeMe(Wahlzuordnung, 960, 685)
                     End If
                 End If
             End If
@@ -1177,8 +1177,13 @@ Partial Public Class Cis500
         End Try
     End Sub
 
-    Private Sub SizeMe(ByVal newWidth As Integer, ByVal newHeight As Integer)
+    ''' <summary>
+    ''' Only the shown page sizes the form: under Mono hidden pages get Layout too when the form is
+    ''' resized, and their sizes would chase each other.
+    ''' </summary>
+    Private Sub SizeMe(ByVal page As Control, ByVal newWidth As Integer, ByVal newHeight As Integer)
         Try
+            If Not page.Visible Then Exit Sub
             'An dieser Stelle nicht umrechnen, sondern nur in der Klasse
 
             '* Change Size to newWidth and newHeight
