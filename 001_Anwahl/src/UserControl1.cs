@@ -58,8 +58,11 @@ private void UserControl1_Load(object sender, System.EventArgs e)
 		    r = new System.Drawing.Rectangle(0, 0, this.Width, this.Height);
 		    Path.AddEllipse(r);
 			// Rebuilt on each paint so the elliptic clip follows the current size.
+			Region oldRegion = this.Region;
 			this.Region = new Region(Path);
-			pe.Graphics.DrawEllipse(new Pen(Color.Yellow , 12), r);			
+			Path.Dispose();
+			if (oldRegion != null) oldRegion.Dispose();
+			using (Pen pen = new Pen(Color.Yellow , 12)) pe.Graphics.DrawEllipse(pen, r);			
 			Font f;
 
 			// Fields start at zero, so a new control is Aktiv until CurrentState changes.
@@ -83,6 +86,7 @@ private void UserControl1_Load(object sender, System.EventArgs e)
             float height = (float) this.Height;
 			stringy = checked((int) Math.Round((double) ((height - (pe.Graphics.MeasureString(Caption, f).Height)) / 2)));
 			pe.Graphics.DrawString(Caption, f, Brushes.Red, stringx, stringy);
+			f.Dispose();
 		}
 		public enum State
 		{
