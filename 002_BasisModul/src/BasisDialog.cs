@@ -51,6 +51,8 @@ namespace BasisModul
 		private CTransfer	m_transfer;        
     private System.ComponentModel.IContainer components = null;
 
+		private bool	m_bSaveFailed;			// letzter saveData-Aufruf ist mit Fehler abgebrochen
+
 		// Konstruktor
 		public BasisDialog()
 		{
@@ -320,8 +322,9 @@ namespace BasisModul
 			}
 			catch(Exception e)
 			{
-				// Any failure, including one from the prompt or the file dialog, is only reported,
-				// so the caller cannot tell that the save failed.
+				// Any failure, including one from the prompt or the file dialog, is reported and
+				// noted in m_bSaveFailed.
+				m_bSaveFailed = true;
 				Fehler.Meldung(Fehler.Art.SOFTWAREFEHLER, "DTSSchreibFehler", e.Message, e.StackTrace);
 			}
 		}
@@ -543,10 +546,15 @@ namespace BasisModul
 					{
 						case DialogResult.Yes:
 							// Cleared before saving so that running read and write threads see the
-							// form closing. A failed save is only reported, and the window still
-							// closes.
+							// form closing. A failed save is reported, and the window stays open.
 							m_bActive = false;
+							m_bSaveFailed = false;
 							saveData(false, false);
+							if (m_bSaveFailed)
+							{
+								m_bActive = true;
+								e.Cancel = true;
+							}
 							break;
 						case DialogResult.No:
 							m_bActive = false;
