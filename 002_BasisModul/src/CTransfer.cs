@@ -100,6 +100,11 @@ namespace BasisModul
 			}
 			catch(System.Exception e){
 				FehlerMeldung.Fehler.Meldung (FehlerMeldung.Fehler.Art.ERROR,"EmpfangsFehler", e.Message, e.StackTrace);	
+				try{
+					intfDll.GetType().GetMethod("close").Invoke(intfDll, null);
+				}
+				catch(System.Exception){
+				}
 				// The receive never started: the frame's receive, transmit and interface boxes are free again.
 				m_bTransmitting = false;
 				m_dialog.TransmittingBox.Hide();
@@ -231,7 +236,11 @@ namespace BasisModul
 					m_IData.searchfor_SCPL_FSSUELM_AUSTERD();
 
 					// erkenne den erhaltenen Automaten
-					TestForReceivedAutomat();
+					if ( false == TestForReceivedAutomat() )
+					{
+						m_dialog.Close();
+						return;
+					}
 
 					m_IData.CompileData();
 					if(m_IData.m_typ.Name == "FS/SUE-LM" | m_IData.m_typ.Name == "FS/SUE/Robimat/Robimat XL")
@@ -265,11 +274,10 @@ namespace BasisModul
 					}
 					m_dialog.updateTreeView();
 					m_dialog.showData(m_IData);
-		
-					m_bTransmitting = false;
-					m_dialog.TransmittingBox.Hide();
-					updateMenuState();
 				}
+				m_bTransmitting = false;
+				m_dialog.TransmittingBox.Hide();
+				updateMenuState();
 				m_monitor.CommandLog("Ende - Daten auslesen - OnReceive");
 				m_dialog.OnReceive();
 			}
