@@ -87,7 +87,9 @@ namespace BasisModul
 					else
 					{
 						m_AutomatenTypen.Add(typ);
-						(typ.Typ == "KG" ? m_AutomatenTypenKG : m_AutomatenTypenHG).Add(typ);
+						// Each list holds only its own Typ, so AutomatenAuswahl's combo index is its list index.
+						if (typ.Typ == "KG") m_AutomatenTypenKG.Add(typ);
+						else if (typ.Typ == "HG") m_AutomatenTypenHG.Add(typ);
 					}
 				}
 			}

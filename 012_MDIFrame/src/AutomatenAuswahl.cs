@@ -358,12 +358,11 @@ namespace MDIFrame
 				Variante.Enabled = false;
 
             if (!Statistic.Checked) {
-                if (m_preAuswahlWerteID != null) {
+                if ((m_preAuswahlWerteID != null) && (m_preAuswahlWerteID.Count > 0)) {
                     for (int i = 0; i < m_preAuswahlWerteID.Count; i++) {
                         Identifier.Items.Add(((Identifier)m_preAuswahlWerteID[i]).text);
                     }
-                    // SelectedIndex = 0 throws when IdentifierList is empty; a single identifier
-                    // is preselected and locked.
+                    // The first identifier is preselected; a single identifier is locked.
                     Identifier.SelectedIndex = 0;
                     if (m_preAuswahlWerteID.Count > 1) {
                         Identifier.Enabled = true;
