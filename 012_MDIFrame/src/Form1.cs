@@ -1279,6 +1279,7 @@ namespace MDIFrame
 				BasisDialog dialog = (BasisDialog)this.ActiveMdiChild;
 				if(dialog != null) {
 					dialog.performDG1Layout();
+					m_dataObj = dialog.getDataObj();
 					CTransfer transfer = ((BasisDialog)this.ActiveMdiChild).transfer;
 					transfer.m_strSection = "Protocoll" + (this.InOutInterface.SelectedIndex + 1).ToString();
 					transfer.m_strIniFile = m_config.m_BasePath + "\\Zenmeto.ini";
@@ -1786,13 +1787,13 @@ namespace MDIFrame
 						iVariante = dialog.getTyp().getVariantenIdx(data["Variante"].m_strValue);
 
 					// save data before overwritten
-					string strVariante =  m_dataObj["Variante"].m_strValue;  //Bugfix 37 ram layout
+					string strVariante =  m_dataObj["Variante"] != null ? m_dataObj["Variante"].m_strValue : null;  //Bugfix 37 ram layout
 
 					// SetDefaults overwrites "Variante", so its value is saved before and written
 					// back after, keeping the chosen variant.
 					m_dataObj.SetDefaults(true,iVariante);
 					// restore data befor overwritten
-	                m_dataObj["Variante"].m_strValue = strVariante;	//Bugfix 37 end
+	                if(strVariante != null) m_dataObj["Variante"].m_strValue = strVariante;	//Bugfix 37 end
 
 					// Headers are set after the variant is restored.
 					m_dataObj.SetHeaders(iVariante);   //bug#88 versions problem
