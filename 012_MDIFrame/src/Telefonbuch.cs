@@ -186,10 +186,11 @@ namespace MDIFrame
 			catch(Exception ex)
 			{
 				FehlerMeldung.Fehler.Meldung(Fehler.Art.Fehler, "TBuchLadeFehler",ex.Message, ex.StackTrace);
-				// After a load failure the table gets one column per existing grid style, so the
+				// After a load failure the table gets a column for each grid style not yet present, so the
 				// grid can still be edited and saved with a header.
 				for(int i = 0; i < dataGridTableStyle2.GridColumnStyles.Count; i++)
-					adressTable.Columns.Add(dataGridTableStyle2.GridColumnStyles[i].HeaderText, typeof(string));
+					if(!adressTable.Columns.Contains(dataGridTableStyle2.GridColumnStyles[i].HeaderText))
+						adressTable.Columns.Add(dataGridTableStyle2.GridColumnStyles[i].HeaderText, typeof(string));
 			}
 
 			// Tabelle auf Änderung überwachen
@@ -245,7 +246,8 @@ namespace MDIFrame
 			DataGridCell thiscell = addressList.CurrentCell;
 			// The number is read from the column named TelefonNr; the file header must contain
 			// that name exactly.
-			m_strTelefonNr = adressTable.Rows[thiscell.RowNumber][adressTable.Columns.IndexOf("TelefonNr")].ToString();
+			CurrencyManager cm = (CurrencyManager)addressList.BindingContext[addressList.DataSource, addressList.DataMember];
+			m_strTelefonNr = ((DataRowView)cm.List[thiscell.RowNumber])[adressTable.Columns.IndexOf("TelefonNr")].ToString();
 
 			string zulässigeZeichen = "0123456789";
 			// TrimStart strips leading digits; anything left over means a non-digit, and the
@@ -272,7 +274,14 @@ namespace MDIFrame
 		{
 			DataTable adressTable = ((DataSet)(addressList.DataSource)).Tables["AdressTabelle"];
 			DataGridCell thiscell = addressList.CurrentCell;
-			m_strTelefonNr = adressTable.Rows[thiscell.RowNumber][adressTable.Columns.IndexOf("TelefonNr")].ToString();
+			CurrencyManager cm = (CurrencyManager)addressList.BindingContext[addressList.DataSource, addressList.DataMember];
+			if (thiscell.RowNumber >= cm.Count)
+			{
+				m_strTelefonNr = " ";
+				Close();
+				return;
+			}
+			m_strTelefonNr = ((DataRowView)cm.List[thiscell.RowNumber])[adressTable.Columns.IndexOf("TelefonNr")].ToString();
 
 			string zulässigeZeichen = "0123456789";
 			if(m_strTelefonNr.TrimStart(zulässigeZeichen.ToCharArray()) != "")
