@@ -193,6 +193,7 @@ namespace MDIFrame
 			// index and callers compare it against these constants.
 			listBoxModule.Items.Add( m_uploadRM.GetString( "strModuleRemoteCtrl" ) );
 			listBoxModule.Items.Add( m_uploadRM.GetString( "strModuleCtrl") );
+			listBoxModule.Items.Add( m_uploadRM.GetString( "strModuleDisplay") );
 			listBoxModule.Items.Add( m_uploadRM.GetString( "strModulePrinter") );
 			// Laden des letzen Uploadfile Pfades
 			m_strFileName = m_uploadCfg.getSetting("UploadFile");
