@@ -347,7 +347,7 @@ namespace MDIFrame.Tests
 		}
 
 		[Fact]
-		public void Close_AsksToSaveCancelKeepsTheWindowYesSaves()
+		public void Close_AsksToSaveCancelOrAFailedSaveKeepsTheWindowYesSaves()
 		{
 			string path = Copy("HG2540.dts");
 			Open(path);
@@ -355,7 +355,13 @@ namespace MDIFrame.Tests
 			msg.Answer = Box(DialogResult.Cancel);
 			Call("FileClose");
 			Assert.Single(frame.MdiChildren);
+			// A folder in the file's place: the save fails.
+			File.Delete(path);
+			Directory.CreateDirectory(path);
 			msg.Answer = Box(DialogResult.Yes);
+			Call("FileClose");
+			Assert.Single(frame.MdiChildren);
+			Directory.Delete(path);
 			Call("FileClose");
 			Assert.Empty(frame.MdiChildren);
 			Assert.Contains("WahlBez_1*Espresso\r\n", File.ReadAllText(path));

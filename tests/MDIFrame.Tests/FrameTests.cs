@@ -30,7 +30,7 @@ namespace MDIFrame.Tests
 		public FrameTests()
 		{
 			// The program's files that the jobs change; absent ones are removed again.
-			foreach (string f in new[] { "Settings.ini", "address.csv", "daten/machine.dts", "fw.rem", "daten/fw.rem" })
+			foreach (string f in new[] { "Settings.ini", "address.csv", "daten/machine.dts", "fw.rem", "daten/fw.rem", "fw.prt" })
 				kept[f] = File.Exists(bin + f) ? File.ReadAllText(bin + f) : null;
 			frame = new Form1();
 			frame.Show();
@@ -133,7 +133,9 @@ namespace MDIFrame.Tests
 				table.Rows[0]["Name"] = "Werkstatt Nord";
 				table.Rows.Add("0987654", "Kunde");
 				Click(f, "cSpeichern");
-				grid.CurrentCell = new DataGridCell(1, 0);
+				// Sorted by name, as a click on its header does: Kunde is the grid's first row.
+				((DataView)((CurrencyManager)grid.BindingContext[grid.DataSource, grid.DataMember]).List).Sort = "Name";
+				grid.CurrentCell = new DataGridCell(0, 0);
 				Click(f, "ButtonOK");
 				return true;
 			};
@@ -242,7 +244,8 @@ namespace MDIFrame.Tests
 			msg.Answer = f =>
 			{
 				if (!(f is Upload)) return false;
-				Click(f, "buttonOK");
+				// Later, so that the box of a refused OK is answered too; a refused OK ends in Cancel.
+				f.BeginInvoke((MethodInvoker)delegate { Click(f, "buttonOK"); if (f.DialogResult != DialogResult.OK) f.DialogResult = DialogResult.Cancel; });
 				return true;
 			};
 			// softwareUpdate after its checks, the IntfRemote branch of [Protocoll2].
@@ -250,6 +253,13 @@ namespace MDIFrame.Tests
 			Upload upload = new Upload(cfg, frame.m_rm);
 			Assert.Equal(DialogResult.OK, upload.ShowDialog());
 			Assert.Equal(0, upload.Module);	// strModuleRemoteCtrl, from the extension
+			File.WriteAllText(bin + "fw.prt", "Drucker");
+			cfg.saveSetting("UploadFile", bin + "fw.prt");
+			using (Upload printer = new Upload(cfg, frame.m_rm))
+			{
+				Assert.Equal(DialogResult.OK, printer.ShowDialog());
+				Assert.Equal(3, printer.Module);	// strModulePrinter
+			}
 			AutomatenType typ = new AutomatenType { Name = "Softwareupload", bGeneric = true, ClassDialog = "BasisModul.BasisDialog", AssemblyDialog = "BasisModul",
 				DescriptorFile = ((AutomatenType)cfg.m_AutomatenTypen[0]).DescriptorFile };
 			CIData data = new CIData();
