@@ -346,6 +346,13 @@ namespace BasisModul
 			}
 			catch(System.Exception e){
 				FehlerMeldung.Fehler.Meldung (FehlerMeldung.Fehler.Art.ERROR,"SendeFehler", e.Message, e.StackTrace);	
+				try{
+					intfDll.GetType().GetMethod("close").Invoke(intfDll, null);
+				}
+				catch(System.Exception){
+				}
+				m_bTransmitting = false;
+				updateMenuState();
 				return;
 			}
 		}
