@@ -247,6 +247,9 @@ namespace MDIFrame
 			// The number is read from the column named TelefonNr; the file header must contain
 			// that name exactly.
 			CurrencyManager cm = (CurrencyManager)addressList.BindingContext[addressList.DataSource, addressList.DataMember];
+			// The grid's new-entry row holds no number.
+			if (thiscell.RowNumber >= cm.Count)
+				return;
 			m_strTelefonNr = ((DataRowView)cm.List[thiscell.RowNumber])[adressTable.Columns.IndexOf("TelefonNr")].ToString();
 
 			string zulässigeZeichen = "0123456789";
