@@ -449,7 +449,7 @@ namespace BasisModul
 		}
 
 		/// <summary>
-		/// Bug #67: records of the data that hold no value are deleted, so their entries count as
+		/// Records of the data that hold no value are deleted, so their entries count as
 		/// missing and get their defaults.
 		/// </summary>
 		public void searchfor_emptyWZ()
@@ -458,7 +458,7 @@ namespace BasisModul
 		}
 
 		/// <summary>
-		/// Bug #66: SC/PL, FS/SUE-LM and Auster DE machines name themselves with separators
+		/// SC/PL, FS/SUE-LM and Auster DE machines name themselves with separators
 		/// ("SC/PL", "FS/SUE-LM", "AUSTER DE"); their identifier is written plain.
 		/// </summary>
 		public void searchfor_SCPL_FSSUELM_AUSTERD()

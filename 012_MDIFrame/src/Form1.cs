@@ -899,8 +899,8 @@ namespace MDIFrame
 					// which matches on the file's type string.
 					m_dataObj.mach_EVA = m_dataObj.getEVA();
 					m_dataObj.m_Identifier = m_dataObj.getIdentifier();
-					m_dataObj.searchfor_emptyWZ(); //bug#67 fehlende EZ Eintraege löschen
-					m_dataObj.searchfor_SCPL_FSSUELM_AUSTERD(); //bug#66
+					m_dataObj.searchfor_emptyWZ(); // fehlende EZ Eintraege löschen
+					m_dataObj.searchfor_SCPL_FSSUELM_AUSTERD();
 					// A null type means no configured identifier matches, or a statistic file was
 					// found but no statistic type is configured.
 					AutomatenType typ = searchTyp();
@@ -929,7 +929,7 @@ namespace MDIFrame
 	
 						m_dataObj.CompileData();
 						// Only these two exact type names get the EVA 61 flag check.
-						if(typ.Name == "FS/SUE-LM"|typ.Name == "FS/SUE/Robimat/Robimat XL") m_dataObj.checkEVA61Flag(); //BUG: #22_row 1110 eprom 61
+						if(typ.Name == "FS/SUE-LM"|typ.Name == "FS/SUE/Robimat/Robimat XL") m_dataObj.checkEVA61Flag(); // eprom 61
 						if(m_dataObj.m_fileType == CIData.FileType.Config)	{
 							// A variant of 0 aborts opening a config file; otherwise defaults and
 							// headers are applied for that variant.
@@ -1787,16 +1787,16 @@ namespace MDIFrame
 						iVariante = dialog.getTyp().getVariantenIdx(data["Variante"].m_strValue);
 
 					// save data before overwritten
-					string strVariante =  m_dataObj["Variante"] != null ? m_dataObj["Variante"].m_strValue : null;  //Bugfix 37 ram layout
+					string strVariante =  m_dataObj["Variante"] != null ? m_dataObj["Variante"].m_strValue : null;  // ram layout
 
 					// SetDefaults overwrites "Variante", so its value is saved before and written
 					// back after, keeping the chosen variant.
 					m_dataObj.SetDefaults(true,iVariante);
 					// restore data befor overwritten
-	                if(strVariante != null) m_dataObj["Variante"].m_strValue = strVariante;	//Bugfix 37 end
+	                if(strVariante != null) m_dataObj["Variante"].m_strValue = strVariante;
 
 					// Headers are set after the variant is restored.
-					m_dataObj.SetHeaders(iVariante);   //bug#88 versions problem
+					m_dataObj.SetHeaders(iVariante);   // versions problem
 					dialog.updateTreeView();
 					dialog.showData(m_dataObj);
 					this.PgMonitor.CommandLog("Defaults werden geladen - OnDefault");
@@ -2033,7 +2033,7 @@ namespace MDIFrame
 			cTelefonbuch.Visible = true;
 			// Only the remote interface shows the phone number box and the phone book button.
 			if(protokollname == "IntfRemote") {
-					comboBoxBaud.Visible = false; //bug44 no baud needed
+					comboBoxBaud.Visible = false; // no baud needed
 				cTelefonnr.Visible = true;
 				cTelefonbuch.Visible = true;
 				cTelefonnr.Items.Clear();
@@ -2052,7 +2052,7 @@ namespace MDIFrame
 				else cTelefonnr.Text = "";
 				
 			} else {
-                   comboBoxBaud.Visible = false; //bug44 no baud needed
+                   comboBoxBaud.Visible = false; // no baud needed
 				cTelefonnr.Visible = false;
 				cTelefonbuch.Visible = false;
 			}
