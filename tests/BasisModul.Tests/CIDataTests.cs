@@ -158,7 +158,7 @@ namespace BasisModul.Tests
 		}
 
 		[Fact]
-		public void Bug67_EmptyRecordsAreDeletedSoTheDefaultApplies()
+		public void EmptyRecordsAreDeletedSoTheDefaultApplies()
 		{
 			CIData d = new CIData();
 			d.loadDataMemory("DXS*HG2540*CF*5*0\r\nWahl_1*\r\nWahl_2*0304\r\n");
@@ -172,7 +172,7 @@ namespace BasisModul.Tests
 		}
 
 		[Fact]
-		public void Bug66_SeparatedIdentifiersAreWrittenPlain()
+		public void SeparatedIdentifiersAreWrittenPlain()
 		{
 			CIData d = new CIData();
 			d.loadDataMemory("DXS*FS/SUE-LM*CF*6*1\r\n");

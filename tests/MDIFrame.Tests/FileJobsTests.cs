@@ -404,5 +404,18 @@ namespace MDIFrame.Tests
 			Assert.Equal("RawData - ", Active.Text);
 			Assert.Equal("IntfStandIn.CIntfStandIn", Field<object>(Active.transfer, "intfDll").GetType().FullName);
 		}
+
+		// A receive whose answer the window can't use closes it (CTransfer); the frame is free again.
+		[Fact]
+		public void Receive_WindowClosedByTheTransferFreesTheFrame()
+		{
+			BasisDialog dialog = Open(Copy("HG2540.dts"));
+			dialog.transfer.m_bTransmitting = true;
+			frame.updateMenuState();
+			Assert.False(Field<ToolBarButton>(frame, "receiveButton").Enabled);
+			dialog.Close();
+			Assert.True(Field<ToolBarButton>(frame, "receiveButton").Enabled);
+			Assert.False(Field<ToolBarButton>(frame, "saveButton").Enabled);
+		}
 	}
 }
