@@ -272,7 +272,7 @@ namespace MDIFrame.Tests
 		}
 
 		// Under Mono the step from the tree into the grid enters the raw-data page again; File > Save
-		// takes the cell that is typed in and not yet left (issue 13).
+		// takes the cell that is typed in and not yet left.
 		[Fact]
 		public void RawDataView_AnEditOnASecondNodeIsSavedIntoItsEntry()
 		{

@@ -151,7 +151,7 @@ namespace MDIFrame.Tests
 			Assert.Equal(new System.Drawing.Size(960, 670), dialog.Size);
 		}
 
-		// Issue 18: looking at the machine page changes nothing; a cup unit stores its number (0 none, 1 old, 2 new).
+		// Looking at the machine page changes nothing; a cup unit stores its number (0 none, 1 old, 2 new).
 		[Fact]
 		public void New_MachinePageChangesNothingAndTheCupUnitStoresItsNumber()
 		{
@@ -163,7 +163,7 @@ namespace MDIFrame.Tests
 			Assert.Equal("2", Data["MitBecherwerk"].m_strChangedValue);
 		}
 
-		// Issue 18: a receive of another variant into the open window rebuilds the selection page from its short names and texts.
+		// A receive of another variant into the open window rebuilds the selection page from its short names and texts.
 		[Fact]
 		public void Receive_OfAnotherVariantIntoTheOpenWindowShowsItsProducts()
 		{

@@ -3,7 +3,7 @@ Imports BasisModul
 Imports ModulLantario
 Imports Xunit
 
-' The statistics dialog with a file of other counts, opened as the frame opens it (issue 11).
+' The statistics dialog with a file of other counts, opened as the frame opens it.
 Partial Public Class ScreensTests
 
     ' A statistics file: header and ID1 record (machine number) with the given lines.
