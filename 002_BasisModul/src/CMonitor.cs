@@ -144,13 +144,13 @@ namespace BasisModul
 		{
 			if (m_bShowLog)
 			{
-				DateTime d_buffer = DateTime.Now;
-				string	 t_datum = d_buffer.ToString("dd.MM.yyyy");
-				string	 t_zeit = d_buffer.ToLongTimeString();
+				DateTime dtNow = DateTime.Now;
+				string	 t_datum = dtNow.ToString("dd.MM.yyyy");
+				string	 t_zeit = dtNow.ToLongTimeString();
 
-				string ss_buffer = String.Format("- {0} {1}   {2}\r\n", t_datum, t_zeit, s_buffer);
+				string strLine = String.Format("- {0} {1}   {2}\r\n", t_datum, t_zeit, s_buffer);
 			
-				FileLog(ss_buffer);
+				FileLog(strLine);
 			}
 		}
 
@@ -164,11 +164,11 @@ namespace BasisModul
 			{
 				if (m_bShowLog)
 				{
-					DateTime d_buffer = DateTime.Now;		//Datum 
-					string t_buffer = d_buffer.ToString("yyMMdd");
+					DateTime dtNow = DateTime.Now;		//Datum 
+					string strDay = dtNow.ToString("yyMMdd");
 
-					string u_buffer = t_buffer + ".log";
-					string logfile = LogOrdner + @"\" + u_buffer;
+					string strLogName = strDay + ".log";
+					string logfile = LogOrdner + @"\" + strLogName;
 
 					if (!Directory.Exists(LogOrdner))
 						Directory.CreateDirectory(LogOrdner);
@@ -238,7 +238,7 @@ namespace BasisModul
 			try
 			{
 				Byte[] buffer;
-				string s_buffer,t_buffer;
+				string s_buffer,strListNr;
 
 				switch(m.Msg) 
 				{
@@ -274,7 +274,7 @@ namespace BasisModul
 
 				case(int)message.WMU_STATUS:
 					// For the list states, LParam carries the list number shown in the text.
-					t_buffer = m.LParam.ToString();
+					strListNr = m.LParam.ToString();
 
 					switch((status)m.WParam.ToInt32())
 					{
@@ -356,19 +356,19 @@ namespace BasisModul
 						break;
 					
 					case status.eRECEIVE_LIST_REQUEST:
-						s_buffer = "Lese Liste " + t_buffer;
+						s_buffer = "Lese Liste " + strListNr;
 						break;
 									
 					case status.eLIST_SEND_AUTOMAT:
-						s_buffer = "Empfange Liste " + t_buffer;
+						s_buffer = "Empfange Liste " + strListNr;
 						break;
 					
 					case status.eLIST_RECEIVED:
-						s_buffer = "Liste " + t_buffer + " empfangen";
+						s_buffer = "Liste " + strListNr + " empfangen";
 						break;
 
 					case status.eSEND_LIST_REQUEST:
-						s_buffer = "Sende Liste " + t_buffer;
+						s_buffer = "Sende Liste " + strListNr;
 						break;
 					
 					case status.eLIST_SEND_OLM:

@@ -491,7 +491,7 @@ namespace BasisModul
 			
 				RecIdent = m_IData.m_Identifier;
 				
-				string evaStrTmp;
+				string strIdentText;
 				mach_EVA = m_IData.getEVA();
 				RecEVA = m_IData.mach_EVA;
 
@@ -508,12 +508,12 @@ namespace BasisModul
 							
 							foreach (Identifier strIdent in autoType.IdentifierList)
 							{
-								evaStrTmp = strIdent.text;
-								if(identifier==evaStrTmp)
+								strIdentText = strIdent.text;
+								if(identifier==strIdentText)
 								{
 									TypNameC=autoType.Name;
 								}
-								if(RecIdent == evaStrTmp)
+								if(RecIdent == strIdentText)
 								{
 									TypNameR=autoType.Name;
 								}

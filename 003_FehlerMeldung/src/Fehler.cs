@@ -14,12 +14,12 @@ namespace FehlerMeldung
         private static bool ShowPopUpOnWarning = true;
         private static string FehlerLogPfad = null;
 
-        public static void ParameterInit(bool WE, bool SPUOW, string WurzelPfad)
+        public static void ParameterInit(bool bWriteError, bool bShowPopUpOnWarning, string WurzelPfad)
         {
             try
             {
-                FehlerMeldung.Fehler.WriteError = WE;
-                FehlerMeldung.Fehler.ShowPopUpOnWarning = SPUOW;
+                FehlerMeldung.Fehler.WriteError = bWriteError;
+                FehlerMeldung.Fehler.ShowPopUpOnWarning = bShowPopUpOnWarning;
                 // The log folder is the given root plus "\LogError\"; a null root still yields
                 // "\LogError\", so logging is off only while ParameterInit has never run.
                 FehlerMeldung.Fehler.FehlerLogPfad = WurzelPfad + @"\LogError\";

@@ -1106,9 +1106,9 @@ namespace MDIFrame
         		
         /// <summary>
         /// Receives data over the selected interface, into the active child or into a new one.
-        /// i_bbDelete is passed on to the transfer as m_bDelete.
+        /// i_bDelete is passed on to the transfer as m_bDelete.
         /// </summary>
-        private void FileReceive(bool i_bbDelete)
+        private void FileReceive(bool i_bDelete)
 		{   //configurable receive
 			if(!m_config.bCheckDongleAndVersion()) {
 				Fehler.Meldung(Fehler.Art.Schwer,"DongleFehler");
@@ -1241,7 +1241,7 @@ namespace MDIFrame
 			transfer.m_strSection = "Protocoll" + (this.InOutInterface.SelectedIndex + 1).ToString();
 			transfer.m_strIniFile = m_config.m_BasePath + "\\Zenmeto.ini";
 			transfer.m_strDataPath = m_config.m_BasePath + "\\daten";
-			transfer.m_bDelete = i_bbDelete;
+			transfer.m_bDelete = i_bDelete;
 			// Debug mode uses the same numbers as the Monitor setting: 2 hex, 1 ASCII, 0 off.
 			if(this.menuItemMonHex.Checked)
 				transfer.m_iDebugMode = 2;
@@ -2062,16 +2062,16 @@ namespace MDIFrame
 				comboBoxBaud.Items.Clear();
 				for(int i = 0;i < ((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).baud.Count; i++)
 					comboBoxBaud.Items.Add((string)(((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).baud[i]));
-				string savedSetting1 = this.m_config.getSetting("BaudRate"+InOutInterface.SelectedIndex.ToString());
-				int idx1;
-				if (savedSetting1 == null)
-					idx1 = 0;
+				string savedBaudSetting = this.m_config.getSetting("BaudRate"+InOutInterface.SelectedIndex.ToString());
+				int baudIdx;
+				if (savedBaudSetting == null)
+					baudIdx = 0;
 				else
-					idx1 = Convert.ToInt32(savedSetting1);
-				if (idx1 >= comboBoxBaud.Items.Count)
+					baudIdx = Convert.ToInt32(savedBaudSetting);
+				if (baudIdx >= comboBoxBaud.Items.Count)
 					comboBoxBaud.SelectedIndex = 0;
 				else
-					comboBoxBaud.SelectedIndex = idx1;
+					comboBoxBaud.SelectedIndex = baudIdx;
 				comboBoxBaud.Visible = true;
 			}
 			updateProtokoll();

@@ -286,7 +286,7 @@ namespace MDIFrame
 		{
 			int i, j;
 			int TextNr = 0;
-			int NamerNr = 0;
+			int FreieListNr = 0;
 
 			cbList1.Checked = false;
 			cbList3.Checked = false;
@@ -329,7 +329,7 @@ namespace MDIFrame
 							{
 								// Any other number becomes the free list number; if several
 								// appear, the last one read wins.
-								NamerNr = j;
+								FreieListNr = j;
 							}
 							break;
 					}
@@ -350,17 +350,17 @@ namespace MDIFrame
 					{
 						if((TextNr & (1<<i)) > 0)
 						{
-							NamerNr = 21+i;
+							FreieListNr = 21+i;
 						}
 					}
 				}
 			}
 
-			if(NamerNr > 0)
+			if(FreieListNr > 0)
 			{
 				cbListNr.Checked = true;
 				nupListNr.Enabled = true;
-				nupListNr.Value = NamerNr;
+				nupListNr.Value = FreieListNr;
 			}
 		}
 
