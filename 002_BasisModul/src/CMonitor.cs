@@ -225,12 +225,9 @@ namespace BasisModul
 		/// </summary>
 		public static long DateDiff(DateTime StartDate, DateTime EndDate)
 		{
-			long lngDateDiffValue = 0;
-
 			TimeSpan dtTimeSpan = new TimeSpan(EndDate.Ticks - StartDate.Ticks);
-			lngDateDiffValue = dtTimeSpan.Days;
 
-			return lngDateDiffValue;
+			return dtTimeSpan.Days;
 		}
 
 		protected override void WndProc(ref Message m)

@@ -469,7 +469,6 @@ namespace BasisModul
 		// erkenne den erhaltenen Automaten
 		private bool TestForReceivedAutomat()
 		{
-			CultureInfo ci = new CultureInfo("",false);
 			string identifier = "";
 			string TypNameC = "undefined";
 			string mach_EVA="";

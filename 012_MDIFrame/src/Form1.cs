@@ -2016,7 +2016,7 @@ namespace MDIFrame
 		private void updatePortSelection() {
 			Port.Items.Clear();
 			for(int i = 0;i < ((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).port.Count; i++)
-				Port.Items.Add((string)(((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).port[i]));
+				Port.Items.Add(((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).port[i]);
 			string savedSetting = this.m_config.getSetting("Port"+InOutInterface.SelectedIndex.ToString());
 			int idx;
 			if (savedSetting == null)
@@ -2061,7 +2061,7 @@ namespace MDIFrame
 			if(((Protocoll)m_config.m_Protocolls[InOutInterface.SelectedIndex]).baud.Count > 0)	{
 				comboBoxBaud.Items.Clear();
 				for(int i = 0;i < ((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).baud.Count; i++)
-					comboBoxBaud.Items.Add((string)(((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).baud[i]));
+					comboBoxBaud.Items.Add(((Protocoll)(m_config.m_Protocolls[InOutInterface.SelectedIndex])).baud[i]);
 				string savedBaudSetting = this.m_config.getSetting("BaudRate"+InOutInterface.SelectedIndex.ToString());
 				int baudIdx;
 				if (savedBaudSetting == null)

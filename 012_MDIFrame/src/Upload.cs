@@ -230,8 +230,7 @@ namespace MDIFrame
 			if ( m_strFileName != null )
 			{
 				// The start folder is the folder of the remembered path.
-				string d = Path.GetDirectoryName( m_strFileName );
-				openUploadFileDialog.InitialDirectory = d;
+				openUploadFileDialog.InitialDirectory = Path.GetDirectoryName( m_strFileName );
 			}
 
 			if ( openUploadFileDialog.ShowDialog() == DialogResult.OK )
