@@ -476,7 +476,6 @@ namespace BasisModul
 		// erkenne den erhaltenen Automaten
 		private bool TestForReceivedAutomat()
 		{
-			CultureInfo ci = new CultureInfo("",false);
 			string identifier = "";
 			string TypNameC = "undefined";
 			string mach_EVA="";
@@ -498,7 +497,7 @@ namespace BasisModul
 			
 				RecIdent = m_IData.m_Identifier;
 				
-				string evaStrTmp;
+				string strIdentText;
 				mach_EVA = m_IData.getEVA();
 				RecEVA = m_IData.mach_EVA;
 
@@ -515,12 +514,12 @@ namespace BasisModul
 							
 							foreach (Identifier strIdent in autoType.IdentifierList)
 							{
-								evaStrTmp = strIdent.text;
-								if(identifier==evaStrTmp)
+								strIdentText = strIdent.text;
+								if(identifier==strIdentText)
 								{
 									TypNameC=autoType.Name;
 								}
-								if(RecIdent == evaStrTmp)
+								if(RecIdent == strIdentText)
 								{
 									TypNameR=autoType.Name;
 								}

@@ -272,7 +272,7 @@ namespace MDIFrame.Tests
 		}
 
 		// Under Mono the step from the tree into the grid enters the raw-data page again; File > Save
-		// takes the cell that is typed in and not yet left (issue 13).
+		// takes the cell that is typed in and not yet left.
 		[Fact]
 		public void RawDataView_AnEditOnASecondNodeIsSavedIntoItsEntry()
 		{
@@ -409,6 +409,19 @@ namespace MDIFrame.Tests
 			Assert.Equal(typeof(BasisDialog), Active.GetType());
 			Assert.Equal("RawData - ", Active.Text);
 			Assert.Equal("IntfStandIn.CIntfStandIn", Field<object>(Active.transfer, "intfDll").GetType().FullName);
+		}
+
+		// A receive whose answer the window can't use closes it (CTransfer); the frame is free again.
+		[Fact]
+		public void Receive_WindowClosedByTheTransferFreesTheFrame()
+		{
+			BasisDialog dialog = Open(Copy("HG2540.dts"));
+			dialog.transfer.m_bTransmitting = true;
+			frame.updateMenuState();
+			Assert.False(Field<ToolBarButton>(frame, "receiveButton").Enabled);
+			dialog.Close();
+			Assert.True(Field<ToolBarButton>(frame, "receiveButton").Enabled);
+			Assert.False(Field<ToolBarButton>(frame, "saveButton").Enabled);
 		}
 	}
 }
