@@ -69,7 +69,7 @@ Partial Public Class Diagramm
         Dim txtZusatz As String
         Dim MotNr As Integer
         Dim Flowmeterfaktor As Single
-        Dim txtImMund As String
+        Dim txtEinheit As String
         Dim myex As Exception
         ' Label width decides the font: 8 pt from y2pix (10 seconds) upward, 7 pt from 51 to 59
         ' pixels, and 6 pt at 50 pixels or less.
@@ -131,13 +131,13 @@ Partial Public Class Diagramm
                 End If
             ElseIf Label.Index = 2 Then
                 'Laufzeit
-                txtImMund = ErmittleZusatz(Label.TabIndex)
+                txtEinheit = ErmittleZusatz(Label.TabIndex)
                 ' Example: Menge 35 is shown as 3.5.
                 Label.SetToolTipInfo(Dia_Wartezeit(Label.TabIndex), Dia_Laufzeit(Label.TabIndex), Dia_Menge(Label.TabIndex) / 10, Dia_Drehzahl(Label.TabIndex), 0)
                 If Label.IsMühle Then
-                    Label.lblLaufzeit.Text = String.Format("{0:0.0}", (Dia_Menge(Label.TabIndex) / 10) & txtImMund)
+                    Label.lblLaufzeit.Text = String.Format("{0:0.0}", (Dia_Menge(Label.TabIndex) / 10) & txtEinheit)
                 Else
-                    Label.lblLaufzeit.Text = String.Format("{0:0.0}", (Dia_Menge(Label.TabIndex) / 10) & txtImMund & " / " & Dia_Drehzahl(Label.TabIndex) & "%")
+                    Label.lblLaufzeit.Text = String.Format("{0:0.0}", (Dia_Menge(Label.TabIndex) / 10) & txtEinheit & " / " & Dia_Drehzahl(Label.TabIndex) & "%")
                 End If
             End If
         Catch ex As System.Exception

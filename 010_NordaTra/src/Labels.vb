@@ -47,11 +47,11 @@ Public Class Labels
     Private Schrittelabel As String
     Private Wasserlaufzeitlabel As String
     ''' <summary>
-    ''' allowResize1 drags the Wartezeit edge and allowresize2 the Laufzeit edge. Both are set only
-    ''' by a left-button press.
+    ''' allowResizeWartezeit drags the Wartezeit edge and allowResizeLaufzeit the Laufzeit edge.
+    ''' Both are set only by a left-button press.
     ''' </summary>
-    Private allowResize1 As Boolean
-    Private allowresize2 As Boolean
+    Private allowResizeWartezeit As Boolean
+    Private allowResizeLaufzeit As Boolean
     Private NullWartezeit As Boolean
     Private ToolTipInfo As New ToolTip
 
@@ -116,27 +116,27 @@ Public Class Labels
     Private Sub lblWartezeit_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWartezeit.MouseUp
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                allowResize1 = False
+                allowResizeWartezeit = False
                 RaiseEvent ChangeEnde(Me)
             End If
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausKlickFehler", ex.Message, ex.StackTrace)
-            allowResize1 = False
+            allowResizeWartezeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
     Private Sub lblWartezeit_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWartezeit.MouseDown
         Try
-            If e.Button = Windows.Forms.MouseButtons.Left Then allowResize1 = True
+            If e.Button = Windows.Forms.MouseButtons.Left Then allowResizeWartezeit = True
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausKlickFehler", ex.Message, ex.StackTrace)
-            allowResize1 = False
+            allowResizeWartezeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
     Private Sub lblWartezeit_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblWartezeit.MouseLeave
         Try
-            allowResize1 = False
+            allowResizeWartezeit = False
             If NullWartezeit Then
                 lblWartezeit.Width = 0
                 RaiseEvent ChangeWidth(Me, lblWartezeit, lblWartezeit.Width)
@@ -148,7 +148,7 @@ Public Class Labels
             RaiseEvent ChangeEnde(Me)
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausUeberFehler", ex.Message, ex.StackTrace)
-            allowResize1 = False
+            allowResizeWartezeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
@@ -157,25 +157,25 @@ Public Class Labels
             ' The Wartezeit width is fixed for these step types. Both flags are cleared so that a
             ' drag already running stops as well.
             If IsAnpressen And IsEspressobrüher Then
-                allowResize1 = False
-                allowresize2 = False
+                allowResizeWartezeit = False
+                allowResizeLaufzeit = False
                 Exit Sub
             End If
 
             If IsBrüher And IsFrischbrüher And Not IsVorbrühzeit Then
-                allowResize1 = False
-                allowresize2 = False
+                allowResizeWartezeit = False
+                allowResizeLaufzeit = False
                 Exit Sub
             End If
             If IsMühle Then
-                allowResize1 = False
-                allowresize2 = False
+                allowResizeWartezeit = False
+                allowResizeLaufzeit = False
                 Exit Sub
             End If
             If ProduktIndex = 1 And Index = 1 Then
                 If IsFrischbrüher Then
-                    allowResize1 = False
-                    allowresize2 = False
+                    allowResizeWartezeit = False
+                    allowResizeLaufzeit = False
                     Exit Sub
                 End If
             End If
@@ -186,11 +186,11 @@ Public Class Labels
             If e.X > lblWartezeit.Width - 5 And e.X <= lblWartezeit.Width + 5 Then
                 lblWartezeit.Cursor = Windows.Forms.Cursors.SizeWE
             Else
-                allowResize1 = False
+                allowResizeWartezeit = False
                 lblWartezeit.Cursor = Windows.Forms.Cursors.Default
             End If
 
-            If allowResize1 Then
+            If allowResizeWartezeit Then
                 ' Moves under 2 px are ignored, which limits the number of ChangeWidth events.
                 If Math.Abs(e.X - lblWartezeit.Width) >= 2 Then
                     NullWartezeit = False
@@ -206,8 +206,8 @@ Public Class Labels
             End If
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausUeberFehler", ex.Message, ex.StackTrace)
-            allowResize1 = False
-            allowresize2 = False
+            allowResizeWartezeit = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
 
@@ -219,14 +219,14 @@ Public Class Labels
     Private Sub lblLaufzeit_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblLaufzeit.MouseUp
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                allowresize2 = False
-                allowResize1 = False
+                allowResizeLaufzeit = False
+                allowResizeWartezeit = False
                 RaiseEvent ChangeEnde(Me)
             End If
 
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausKlickFehler", ex.Message, ex.StackTrace)
-            allowresize2 = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
@@ -236,39 +236,39 @@ Public Class Labels
                 ' A Wartezeit bar under 5 px wide is too narrow to grab. A press in the first 5 px
                 ' of the Laufzeit bar then grabs the Wartezeit edge instead.
                 If e.X < 5 And lblWartezeit.Width < 5 Then
-                    allowResize1 = True
+                    allowResizeWartezeit = True
                 Else
 
-                    allowresize2 = True
+                    allowResizeLaufzeit = True
                 End If
             End If
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausKlickFehler", ex.Message, ex.StackTrace)
-            allowresize2 = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
     Private Sub lblLaufzeit_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLaufzeit.MouseLeave
         Try
-            allowresize2 = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausUeberFehler", ex.Message, ex.StackTrace)
-            allowresize2 = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
     End Sub
     Private Sub lblLaufzeit_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblLaufzeit.MouseMove
         Try
             If IsAnpressen And IsEspressobrüher Then
-                allowResize1 = False
-                allowresize2 = False
+                allowResizeWartezeit = False
+                allowResizeLaufzeit = False
                 Exit Sub
             End If
             ' The Auslaufzeit bar has a fixed width.
             If IsAuslaufzeit Then
-                allowResize1 = False
-                allowresize2 = False
+                allowResizeWartezeit = False
+                allowResizeLaufzeit = False
                 Exit Sub
 
             End If
@@ -287,7 +287,7 @@ Public Class Labels
                     ' and further widening needs the Wartezeit bar's own edge.
                     If e.X < 5 And lblWartezeit.Width < 5 Then
                         lblLaufzeit.Cursor = Windows.Forms.Cursors.SizeWE
-                        If allowResize1 Then
+                        If allowResizeWartezeit Then
                             NullWartezeit = False
                             lblWartezeit.Width += 1
                             lblLaufzeit.Location() = New Point(lblWartezeit.Location.X + lblWartezeit.Width, 0)
@@ -300,14 +300,14 @@ Public Class Labels
 
                         ' On the rest of the bar body any drag ends, and ChangeEnde is raised on
                         ' every such MouseMove, not just once.
-                        allowResize1 = False
-                        allowresize2 = False
+                        allowResizeWartezeit = False
+                        allowResizeLaufzeit = False
                         RaiseEvent ChangeEnde(Me)
                     End If
                 End If
             End If
 
-            If allowresize2 Then
+            If allowResizeLaufzeit Then
                 If Math.Abs(e.X - lblLaufzeit.Width) >= 2 Then
                     ' Only the Laufzeit width changes, so its location stays and only the control
                     ' width is recalculated.
@@ -320,8 +320,8 @@ Public Class Labels
 
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "MausUeberFehler", ex.Message, ex.StackTrace)
-            allowResize1 = False
-            allowresize2 = False
+            allowResizeWartezeit = False
+            allowResizeLaufzeit = False
             RaiseEvent ChangeEnde(Me)
         End Try
 
