@@ -70,13 +70,13 @@ Public Class Meldungcodes
         ' other value English.
         CountryCode = newcountryCode
 
-        Dim resemail As CultureInfo
+        Dim kultur As CultureInfo
         If CountryCode = mycountrycode.COUNTRY_GER Then
-            resemail = System.Globalization.CultureInfo.CreateSpecificCulture("de")
+            kultur = System.Globalization.CultureInfo.CreateSpecificCulture("de")
         ElseIf CountryCode = mycountrycode.COUNTRY_ENG Then
-            resemail = System.Globalization.CultureInfo.CreateSpecificCulture("en")
+            kultur = System.Globalization.CultureInfo.CreateSpecificCulture("en")
         Else
-            resemail = System.Globalization.CultureInfo.CreateSpecificCulture("de")
+            kultur = System.Globalization.CultureInfo.CreateSpecificCulture("de")
         End If
     End Sub
 

@@ -122,10 +122,10 @@ Module mod_Declare
         Dim helpobj As Object
         Dim helpstr As String
         Dim site As System.Reflection.MethodBase = myex.TargetSite
-        Dim equip As String = site.Name
+        Dim methodenname As String = site.Name
         Dim typename As String = site.ReflectedType.FullName
 
-        Modulename = typename & " - " & equip
+        Modulename = typename & " - " & methodenname
 
         If Not detailedmessage.IndexOf("vb:line") = -1 Then
             ' Substring(3) drops "vb:", leaving "line N" or, under a German runtime, "Zeile N".
