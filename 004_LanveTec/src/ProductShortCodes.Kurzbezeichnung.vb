@@ -27,7 +27,7 @@ Partial Public Class HGPZKurzbezeichner
             ' An unknown machine type or a variant string with no exact match leaves HauptCfg
             ' as Nothing. The function then returns False with HGKurzbezeichner already emptied.
             Select Case CInt(MachTyp)
-                Case MACHTYPE_DEF.MT_CFS : ZuwahlCfg = FixedSelections.SelectionCodeTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CFS : ZuwahlCfg = FixedSelections.SelectionCodeTable : MaxAnzMotore = FixedSelections.MAXANZMOTORE
                     Select Case Variante
                         Case "8405" : HauptCfg = New FixedSelections.Variante8405
                         Case "8406" : HauptCfg = New FixedSelections.Variante8406
@@ -35,7 +35,7 @@ Partial Public Class HGPZKurzbezeichner
                         Case "7305" : HauptCfg = New FixedSelections.Variante7305
                         Case "8301" : HauptCfg = New FixedSelections.Variante8301
                     End Select
-                Case MACHTYPE_DEF.MT_CFT : ZuwahlCfg = MachineVariants.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CFT : ZuwahlCfg = MachineVariants.WahlFixPZFeld : MaxAnzMotore = MachineVariants.MAXANZMOTORE
                     Select Case Variante
                         Case "7302" : HauptCfg = New MachineVariants.Variante7302
                         Case "6304" : HauptCfg = New MachineVariants.Variante6304
@@ -44,7 +44,7 @@ Partial Public Class HGPZKurzbezeichner
                         Case "7304" : HauptCfg = New MachineVariants.Variante7304
                         Case "6305" : HauptCfg = New MachineVariants.Variante6305
                     End Select
-                Case MACHTYPE_DEF.MT_CIS : ZuwahlCfg = MachineCodeSet.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CIS : ZuwahlCfg = MachineCodeSet.SelectionTable : MaxAnzMotore = MachineCodeSet.MAXANZMOTORE
 
                     Select Case Variante
                         Case "7401" : HauptCfg = New MachineCodeSet.Variante7401
@@ -58,7 +58,7 @@ Partial Public Class HGPZKurzbezeichner
                         Case "6306" : HauptCfg = New MachineCodeSet.Variante6306
                     End Select
 
-                Case MACHTYPE_DEF.MT_CPM : ZuwahlCfg = BeverageCodes32.FixedSelectionCodes : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CPM : ZuwahlCfg = BeverageCodes32.FixedSelectionCodes : MaxAnzMotore = BeverageCodes32.MAXANZMOTORE
                     Select Case Variante
                         Case "7401" : HauptCfg = New BeverageCodes32.Variante7401
                         Case "8401" : HauptCfg = New BeverageCodes32.Variante8401
@@ -70,7 +70,7 @@ Partial Public Class HGPZKurzbezeichner
                         Case "7502" : HauptCfg = New BeverageCodes32.Variante7502
                         Case "6306" : HauptCfg = New BeverageCodes32.Variante6306
                     End Select
-                Case MACHTYPE_DEF.MT_CIT : ZuwahlCfg = CoffeeMachineModels.SelectionFixTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CIT : ZuwahlCfg = CoffeeMachineModels.SelectionFixTable : MaxAnzMotore = CoffeeMachineModels.MAXANZMOTORE
                     Select Case Variante
                         Case "6302" : HauptCfg = New CoffeeMachineModels.Variante6302
                         Case "7301" : HauptCfg = New CoffeeMachineModels.Variante7301
@@ -78,14 +78,14 @@ Partial Public Class HGPZKurzbezeichner
                         Case "7405" : HauptCfg = New CoffeeMachineModels.Variante7405
                     End Select
 
-                Case MACHTYPE_DEF.MT_COOL : ZuwahlCfg = COOL.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_COOL : ZuwahlCfg = COOL.SelectionTable : MaxAnzMotore = COOL.MAXANZMOTORE
                     Select Case Variante
                         Case "7402" : HauptCfg = New COOL.Variante7402
                         Case "8402" : HauptCfg = New COOL.Variante8402
                         Case "8403" : HauptCfg = New COOL.Variante8403
                     End Select
 
-                Case MACHTYPE_DEF.MT_CVS : ZuwahlCfg = MachineModels.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVS : ZuwahlCfg = MachineModels.WahlFixPZFeld : MaxAnzMotore = MachineModels.MAXANZMOTORE
                     Select Case Variante
                         Case "6301" : HauptCfg = New MachineModels.Variante6301
                         Case "6402" : HauptCfg = New MachineModels.Variante6402
@@ -97,14 +97,14 @@ Partial Public Class HGPZKurzbezeichner
                         Case "4301" : HauptCfg = New MachineModels.Variante4301
                     End Select
 
-                Case MACHTYPE_DEF.MT_CVS_TS01 : ZuwahlCfg = CvsTs01Machine.FixedSelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVS_TS01 : ZuwahlCfg = CvsTs01Machine.FixedSelectionTable : MaxAnzMotore = CvsTs01Machine.MAXANZMOTORE
                     Select Case Variante
                         Case "6301" : HauptCfg = New CvsTs01Machine.Variante6301
                         Case "6406" : HauptCfg = New CvsTs01Machine.Variante6406
                         Case "4303" : HauptCfg = New CvsTs01Machine.Variante4303
                     End Select
 
-                Case MACHTYPE_DEF.MT_CVT : ZuwahlCfg = ChoiceCodes.ChoiceFixCodes : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_CVT : ZuwahlCfg = ChoiceCodes.ChoiceFixCodes : MaxAnzMotore = ChoiceCodes.MAXANZMOTORE
                     Select Case Variante
                         Case "4301" : HauptCfg = New ChoiceCodes.Variante4301
                         Case "5303" : HauptCfg = New ChoiceCodes.Variante5303
@@ -114,24 +114,22 @@ Partial Public Class HGPZKurzbezeichner
                         Case "5201" : HauptCfg = New ChoiceCodes.Variante5201
                     End Select
                 ' The only type with 27 motors, which gives 9 motor groups.
-                Case MACHTYPE_DEF.MT_CVT_KP : ZuwahlCfg = CvtKpCatalog.WahlFixPZFeld : MaxAnzMotore = 27
+                Case MACHTYPE_DEF.MT_CVT_KP : ZuwahlCfg = CvtKpCatalog.WahlFixPZFeld : MaxAnzMotore = CvtKpCatalog.MAXANZMOTORE
                     Select Case Variante
                         Case "KP01" : HauptCfg = New CvtKpCatalog.Variante01
                         Case "KP02" : HauptCfg = New CvtKpCatalog.Variante02
                     End Select
 
-                Case MACHTYPE_DEF.MT_EXT : ZuwahlCfg = ExtensionModels.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_EXT : ZuwahlCfg = ExtensionModels.SelectionTable : MaxAnzMotore = ExtensionModels.MAXANZMOTORE
                     Select Case Variante
                         Case "Extended1" : HauptCfg = New ExtensionModels.VarianteXtend
                     End Select
-                Case MACHTYPE_DEF.MT_HBU : ZuwahlCfg = HBU.WahlFixPZFeld : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_HBU : ZuwahlCfg = HBU.WahlFixPZFeld : MaxAnzMotore = HBU.MAXANZMOTORE
                     Select Case Variante
                         Case "BARISTA_UNO" : HauptCfg = New HBU.VarianteUNO
                         Case "BARISTA_IN" : HauptCfg = New HBU.VarianteIN
                     End Select
-                ' Equals Piacere.MAXANZMOTORE but does not read it, so changing one does not
-                ' change the other.
-                Case MACHTYPE_DEF.MT_HPE : ZuwahlCfg = Piacere.SelectionSlotTable : MaxAnzMotore = 30
+                Case MACHTYPE_DEF.MT_HPE : ZuwahlCfg = Piacere.SelectionSlotTable : MaxAnzMotore = Piacere.MAXANZMOTORE
                     Select Case Variante
                         Case "2101" : HauptCfg = New Piacere.Variante2101
                         Case "1101" : HauptCfg = New Piacere.Variante1101
@@ -140,13 +138,13 @@ Partial Public Class HGPZKurzbezeichner
                         Case "BARISTA_UNO" : HauptCfg = New Piacere.VarianteUNO
                         Case "BARISTA_IN" : HauptCfg = New Piacere.VarianteIN
                     End Select
-                Case MACHTYPE_DEF.MT_ESE : ZuwahlCfg = SiamonieSmart.FixedSelectionCodes : MaxAnzMotore = 30
+                Case MACHTYPE_DEF.MT_ESE : ZuwahlCfg = SiamonieSmart.FixedSelectionCodes : MaxAnzMotore = SiamonieSmart.MAXANZMOTORE
                     Select Case Variante
                         Case "3201" : HauptCfg = New SiamonieSmart.Variante3201
                         Case "3202" : HauptCfg = New SiamonieSmart.Variante3202
                         Case "2101" : HauptCfg = New SiamonieSmart.Variante2101
                     End Select
-                Case MACHTYPE_DEF.MT_SiCu : ZuwahlCfg = SielCup.SelectionTable : MaxAnzMotore = 18
+                Case MACHTYPE_DEF.MT_SiCu : ZuwahlCfg = SielCup.SelectionTable : MaxAnzMotore = SielCup.MAXANZMOTORE
                     Select Case Variante
                         Case "2" : HauptCfg = New SielCup.Variante2
                     End Select
