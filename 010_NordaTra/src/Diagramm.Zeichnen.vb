@@ -231,11 +231,11 @@ Partial Public Class Diagramm
     Private Sub DrawKoordinatensystem(ByVal Brühanteil As Boolean)
         Try
             If xSkala > xmaxSkala Then xSkala = xmaxSkala
-            If ySkala > 9 Then ySkala = 9 '120509
-            ' ySkala must be at least 1. 360 / 0 yields Infinity, its conversion to Integer
+            If ySkala > ymaxSkala Then ySkala = ymaxSkala '120509
+            ' ySkala must be at least 1. ypix / 0 yields Infinity, its conversion to Integer
             ' throws, and the Catch leaves the chart undrawn. The limit of 9 rows keeps varify at
             ' 40 pixels or more.
-            varify = 360 / ySkala
+            varify = ypix / ySkala
             varifx = xpix / xSkala
             ' xpix is overwritten here, so the next call scales from this value rather than from
             ' its first value.
@@ -335,9 +335,9 @@ Partial Public Class Diagramm
 
             Dim x As Integer
             For x = 0 To xSkala
-                grafic.DrawLine(penBlack, x * varifx, 360 + 8, x * varifx, ypix)
+                grafic.DrawLine(penBlack, x * varifx, ypix + 8, x * varifx, ypix)
                 ' Half ticks fall between whole ticks, with none after the last one.
-                If Not x = xSkala Then grafic.DrawLine(penBlack, (offset + x) * varifx, 360 + 4, (offset + x) * varifx, 360)
+                If Not x = xSkala Then grafic.DrawLine(penBlack, (offset + x) * varifx, ypix + 4, (offset + x) * varifx, ypix)
                 ' Each tick p = xSkala - x is labelled p * mx. Example: mx 5 makes tick 3 read 15.
                 ' The -6 shifts the text left under its tick.
                 Dim MeasureValue As Integer = (xSkala - x) * mx
