@@ -70,7 +70,6 @@ Partial Public Class Diagramm
         Dim MotNr As Integer
         Dim Flowmeterfaktor As Single
         Dim txtEinheit As String
-        Dim myex As Exception
         ' Label width decides the font: 8 pt from y2pix (10 seconds) upward, 7 pt from 51 to 59
         ' pixels, and 6 pt at 50 pixels or less.
         Try
@@ -99,13 +98,13 @@ Partial Public Class Diagramm
                     If Label.IsVorbrühzeit Then
                         ' Convert.ToInt16 rounds half to even, so 12.5 shows as 12. Values beyond
                         ' 32767 throw, and the catch handles it.
-                        Label.lblWartezeit.Text = String.Format("{0:0}", CType(Convert.ToInt16(Dia_Vordosierwassermenge), Integer) & txtZusatz)
+                        Label.lblWartezeit.Text = String.Format("{0:0}", Convert.ToInt16(Dia_Vordosierwassermenge) & txtZusatz)
                         Label.SetToolTipInfo(Dia_Vordosierlaufzeit, Dia_Laufzeit(Label.TabIndex), CType(Dia_Vordosierwassermenge, Single), Dia_Drehzahl(Label.TabIndex), 0)
                     Else
                         Label.SetToolTipInfo(Dia_Wartezeit(Label.TabIndex), Dia_Laufzeit(Label.TabIndex), Dia_Menge(Label.TabIndex), Dia_Drehzahl(Label.TabIndex), 0)
                     End If
                     If Label.IsEspressobrüher Then
-                        Label.lblLaufzeit.Text = String.Format("{0:0}", CType(Convert.ToInt16(Dia_Menge(Label.TabIndex)), Integer) & txtZusatz)
+                        Label.lblLaufzeit.Text = String.Format("{0:0}", Convert.ToInt16(Dia_Menge(Label.TabIndex)) & txtZusatz)
                     End If
                 Else
                     If Label.IsFlowmeter Then
@@ -120,13 +119,13 @@ Partial Public Class Diagramm
                             Label.SetToolTipInfo(Dia_Wartezeit(Label.TabIndex), Dia_Laufzeit(Label.TabIndex), Dia_Menge(Label.TabIndex), Dia_Drehzahl(Label.TabIndex), 0)
                         End If
                         If Not Label.IsDampf Then
-                            Label.lblLaufzeit.Text = String.Format("{0:0}", CType(Convert.ToInt16(Dia_Menge(Label.TabIndex)), Integer) & txtZusatz)
+                            Label.lblLaufzeit.Text = String.Format("{0:0}", Convert.ToInt16(Dia_Menge(Label.TabIndex)) & txtZusatz)
                         End If
                     ElseIf Label.IsNachblasen Then
                         Label.SetToolTipInfo(Dia_Wartezeit(Label.TabIndex), Dia_Laufzeit(Label.TabIndex), Dia_Menge(Label.TabIndex), Dia_Drehzahl(Label.TabIndex), 0)
                     Else
                         Label.SetToolTipInfo(Dia_Wartezeit(Label.TabIndex), Dia_Laufzeit(Label.TabIndex), Dia_Menge(Label.TabIndex), Dia_Drehzahl(Label.TabIndex), 0)
-                        Label.lblLaufzeit.Text = String.Format("{0:0}", CType(Convert.ToInt16(Dia_Menge(Label.TabIndex)), Integer) & txtZusatz & " / " & Dia_Drehzahl(Label.TabIndex) & "%")
+                        Label.lblLaufzeit.Text = String.Format("{0:0}", Convert.ToInt16(Dia_Menge(Label.TabIndex)) & txtZusatz & " / " & Dia_Drehzahl(Label.TabIndex) & "%")
                     End If
                 End If
             ElseIf Label.Index = 2 Then
@@ -141,15 +140,13 @@ Partial Public Class Diagramm
                 End If
             End If
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Warnung, "SetValueForLabel", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Warnung, "SetValueForLabel", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
     Public Sub ClearLabels()
         Dim Ctrl As Control
         Dim i As Integer
-        Dim myex As Exception
         Try
             ' Runs backwards because Remove shifts the later controls down. A forward loop would
             ' skip the control that follows each removed one.
@@ -160,8 +157,7 @@ Partial Public Class Diagramm
                 End If
             Next
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Warnung, "ClearLabels", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Warnung, "ClearLabels", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -173,7 +169,6 @@ Partial Public Class Diagramm
         Dim Label As Labels
         Dim ProduktZeiten As Single
         Dim MotNr As Integer
-        Dim myex As Exception
         Try
             ' This gives maxGruppen + 1 slots, addressed by ProduktIndex. A larger ProduktIndex
             ' throws, and the catch below then abandons the whole calculation.
@@ -258,8 +253,7 @@ Partial Public Class Diagramm
                 Next
             End If
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Warnung, "CalcSequenzStart", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Warnung, "CalcSequenzStart", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -269,7 +263,6 @@ Partial Public Class Diagramm
     ''' only AnpressStart and Instant1Start, yet LabelsEnde uses Instant3Start.
     ''' </summary>
     Private Sub CalcStartZeiten()
-        Dim myex As Exception
         Try
             If (MachTyp = MACHTYPE_DEF.MT_CVS) Or (MachTyp = MACHTYPE_DEF.MT_CVS_TS01) Or (MachTyp = MACHTYPE_DEF.MT_CVT) Or (MachTyp = MACHTYPE_DEF.MT_CVT_KP) Or (MachTyp = MACHTYPE_DEF.MT_HBU) Or (MachTyp = MACHTYPE_DEF.MT_HPE) Then
                 AnpressStart = CType(Dia_Wartezeit(2) + Dia_Laufzeit(2), Single)
@@ -377,8 +370,7 @@ Partial Public Class Diagramm
             LabelsEnde = Instant3Start + MaxProduktZeit(4)
 
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Wichtig, "DiagrammZeichenFehler", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Wichtig, "DiagrammZeichenFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -391,7 +383,6 @@ Partial Public Class Diagramm
         Dim Zeit As Single
         Dim Index As Integer
         Dim t3 As Single
-        Dim myex As Exception
         Try
             Zeit = 0
             t3 = 0
@@ -409,8 +400,7 @@ Partial Public Class Diagramm
 
             Return Zeit
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Warnung, "MaxProduktZeit", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Warnung, "MaxProduktZeit", ex.Message, ex.StackTrace)
             Return 0
         End Try
     End Function
@@ -424,7 +414,6 @@ Partial Public Class Diagramm
         Dim VentilZeit3 As Single
         Dim index As Integer
         Dim MotNr As Integer
-        Dim myex As Exception
 
         Try
             VentilZeit1 = 0
@@ -463,8 +452,7 @@ Partial Public Class Diagramm
             VentilZeit1 = CType(VentilZeit3 + Dia_Wartezeit(index) + VentilZeit2, Single)
             Return VentilZeit1
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Warnung, "MaxVentilZeit", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Warnung, "MaxVentilZeit", ex.Message, ex.StackTrace)
             Return 0
         End Try
     End Function
@@ -474,7 +462,6 @@ Partial Public Class Diagramm
     ''' function that has no Return.
     ''' </summary>
     Private Function ErmittleStart(ByVal index As Integer) As Single
-        Dim myex As System.Exception
         Try
             Select Case index
                 Case 1
@@ -489,8 +476,7 @@ Partial Public Class Diagramm
                     Return Instant2Start
             End Select
         Catch ex As System.Exception
-            myex = ex
-            Fehler.Meldung(Fehler.Art.Wichtig, "DiagrammZeichenFehler", myex.Message, myex.StackTrace)
+            Fehler.Meldung(Fehler.Art.Wichtig, "DiagrammZeichenFehler", ex.Message, ex.StackTrace)
         End Try
     End Function
 

@@ -133,7 +133,7 @@ Partial Public Class Diagramm
                             ' Flowmeter-driven instant slots are stretched by FLOWMETER_FAKTOR. A
                             ' run time of 10 at varifx 5 gives 1.787 * 10 * 5 = 89.35, which CInt
                             ' rounds to 89. Fresh-milk and steam slots keep the plain run time.
-                            myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                            myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                         Else
                             myLabel.lblLaufzeit.Width = Dia_Laufzeit(myLabel.TabIndex) * varifx
                         End If
@@ -145,7 +145,7 @@ Partial Public Class Diagramm
                                 ' Nothing, which compares equal to 0 here, so it falls back to the
                                 ' flowmeter width.
                                 If Dia_Ventillaufzeiten.Item(tmpMotor) = 0 Then
-                                    myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                                    myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                                 Else
                                     ' Width comes from quantity divided by the valve value in
                                     ' tenths. For example, Menge 100 with a valve value of 50
@@ -154,7 +154,7 @@ Partial Public Class Diagramm
                                     myLabel.lblLaufzeit.Width = Dia_Menge(myLabel.TabIndex) / (Dia_Ventillaufzeiten.Item(tmpMotor) / 10) * varifx
                                 End If
                             Else
-                                myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                                myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                             End If
                         Else
                             myLabel.lblLaufzeit.Width = Dia_Laufzeit(myLabel.TabIndex) * varifx
@@ -266,7 +266,7 @@ Partial Public Class Diagramm
 
                 If MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or MachTyp = MACHTYPE_DEF.MT_HBU Then
                     If ((myLabel.Index = 1) And (myLabel.IsInstant) And (myLabel.IsFrischMilch = False) And (myLabel.IsDampf = False)) Then
-                        myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                        myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                     Else
                         myLabel.lblLaufzeit.Width = Dia_Laufzeit(myLabel.TabIndex) * varifx
                     End If
@@ -275,12 +275,12 @@ Partial Public Class Diagramm
                         If Dia_Ventillaufzeiten.Count > 0 Then
                             Dim tmpMotor As Integer = Dia_Motornummer(myLabel.TabIndex)
                             If Dia_Ventillaufzeiten.Item(tmpMotor) = 0 Then
-                                myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                                myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                             Else
                                 myLabel.lblLaufzeit.Width = Dia_Menge(myLabel.TabIndex) / (Dia_Ventillaufzeiten.Item(tmpMotor) / 10) * varifx
                             End If
                         Else
-                            myLabel.lblLaufzeit.Width = CInt(CDbl(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx))
+                            myLabel.lblLaufzeit.Width = CInt(FLOWMETER_FAKTOR * Dia_Laufzeit(myLabel.TabIndex) * varifx)
                         End If
                     Else
                         myLabel.lblLaufzeit.Width = Dia_Laufzeit(myLabel.TabIndex) * varifx

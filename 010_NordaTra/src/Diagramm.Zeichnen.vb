@@ -295,7 +295,7 @@ Partial Public Class Diagramm
                                 ' A "-" always yields at least two parts, so parts(1) exists. The
                                 ' halves are drawn 20 pixels above and below the row centre, and
                                 ' text after a second "-" is not shown.
-                                Dim parts As String() = Produkt(m).Split(New [Char]() {CType("-", Char)})
+                                Dim parts As String() = Produkt(m).Split(New [Char]() {"-"c})
 
                                 If parts.Length > 0 Then
                                     deltaXprodukt = parts(0).Length * 8
