@@ -67,12 +67,12 @@ Partial Public Class Diagramm
                 wert.StartPosition = FormStartPosition.Manual
 
                 If wert.ShowDialog() = DialogResult.OK Then
-                    Dim newIntTime As Single = Convert.ToSingle(wert.ReturnWert)
+                    Dim neueMenge As Single = Convert.ToSingle(wert.ReturnWert)
 
                     ' The pre-dose water amount is one value for the whole control. It is stored
                     ' as entered, without the tenths scaling.
                     If sender.IsVorbrühzeit = True Then
-                        Dia_Vordosierwassermenge = newIntTime
+                        Dia_Vordosierwassermenge = neueMenge
                         ' The axis is rescaled before the event is raised, so handlers see the
                         ' updated scale.
                         PrüfeMaxWidth()
@@ -80,10 +80,10 @@ Partial Public Class Diagramm
                     Else
                         Select Case sender.index
                             Case 1
-                                Dia_Menge(sender.tabindex) = newIntTime
+                                Dia_Menge(sender.tabindex) = neueMenge
                             Case 2
                                 ' Converts the gram entry back to tenths: 12.5 g is stored as 125.
-                                Dia_Menge(sender.tabindex) = newIntTime * 10
+                                Dia_Menge(sender.tabindex) = neueMenge * 10
                         End Select
                         PrüfeMaxWidth()
                         RaiseEvent MengeChanged(sender.tabindex, sender.index, sender.produktindex, Dia_Menge(sender.tabindex))
@@ -122,9 +122,9 @@ Partial Public Class Diagramm
                 If wert.ShowDialog() = DialogResult.OK Then
                     ' Convert.ToInt16 rounds a fractional entry to the nearest even integer. The
                     ' dialog is set to no decimal places, and 255 fits Int16.
-                    Dim newIntTime As Integer = Convert.ToInt16(wert.ReturnWert)
+                    Dim neueDrehzahl As Integer = Convert.ToInt16(wert.ReturnWert)
 
-                    Dia_Drehzahl(sender.tabindex) = newIntTime
+                    Dia_Drehzahl(sender.tabindex) = neueDrehzahl
                     PrüfeMaxWidth()
                     RaiseEvent DrehzahlChanged(sender.tabindex, sender.index, sender.produktindex, Dia_Drehzahl(sender.tabindex))
                 End If
@@ -153,9 +153,9 @@ Partial Public Class Diagramm
                 wert.StartPosition = FormStartPosition.Manual
 
                 If wert.ShowDialog() = DialogResult.OK Then
-                    Dim newIntTime As Integer = Convert.ToInt16(wert.ReturnWert)
+                    Dim neueSequenz As Integer = Convert.ToInt16(wert.ReturnWert)
 
-                    Dia_Sequenzindex(sender.ProduktIndex) = newIntTime
+                    Dia_Sequenzindex(sender.ProduktIndex) = neueSequenz
                     PrüfeMaxWidth()
                     RaiseEvent SequenzChanged(sender.Tabindex, sender.ProduktIndex, Dia_Sequenzindex(sender.ProduktIndex))
                 End If
