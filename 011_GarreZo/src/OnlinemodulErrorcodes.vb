@@ -316,9 +316,9 @@ Public Class OnlinemodulErrorcodes
             '--- Lade Errorcodes
             Dim countercodes As Integer = OlmCodes.Length / 3
 
-            ' c2 keeps the result of String.Compare: zero means equal, and any other value means
-            ' no match.
-            Dim i, c2 As Integer
+            ' vergleich keeps the result of String.Compare: zero means equal, and any other
+            ' value means no match.
+            Dim i, vergleich As Integer
 
             ' countercodes is the number of rows. Length counts every cell of the 2D array, 265 *
             ' 3 = 795, and 795 / 3 = 265, so i runs from 0 to 264. The divisor must match the
@@ -330,10 +330,10 @@ Public Class OnlinemodulErrorcodes
                 ' Both sides are trimmed, so a code padded with spaces, such as "  EBPI1 ", still
                 ' matches. String.Compare with two arguments is case-sensitive, so "ebpi1" does
                 ' not match "EBPI1". Callers must pass codes in the upper case used in the table.
-                c2 = System.String.Compare(ErrorCode.Trim, OlmCodes(i, 0).Trim)
+                vergleich = System.String.Compare(ErrorCode.Trim, OlmCodes(i, 0).Trim)
 
                 ' Only an exact match counts; there is no prefix or partial matching.
-                If c2 = 0 Then
+                If vergleich = 0 Then
                     ' German only for COUNTRY_GER; every other CountryCode falls through to the
                     ' English column.
                     If CountryCode = mycountrycode.COUNTRY_GER Then
