@@ -73,9 +73,7 @@ Partial Public Class DosierungHeiss
 
     Private HGSelectedPZFeld As New SortedList
 
-    '2010-10-29 Bullet 2, 31, Ave. Weiter finish.
     Public Produktnummer As Integer = -1
-    'Ende 2010-10-29
 
     Public Motor As Integer = -1
 
