@@ -56,8 +56,8 @@ Partial Public Class DosierungHeiss
                     ' values from the group.
                     If lSubindex = 1 Then
                         MotorNames(lVentilIndex).mName = "Brüher NachPress"
-                        MotorNames(lVentilIndex).mNumber = 56
-                        Display_Motornummer(lVentilIndex) = 56
+                        MotorNames(lVentilIndex).mNumber = MTP_Brüher1
+                        Display_Motornummer(lVentilIndex) = MTP_Brüher1
                         Display_Wartezeit(lVentilIndex) = 0
                         Display_Laufzeit(lVentilIndex) = 0
                         Display_Drehzahl(lVentilIndex) = 80
@@ -206,7 +206,7 @@ Partial Public Class DosierungHeiss
                             ' times.
                             For iTemp5 = 3 To 5
                                 If Not Display_Motornummer(iTemp5 * 3 + 2) = WV_DUMMY Then
-                                    If Display_Motornummer(iTemp5 * 3 + 2) = 16 Or Display_Motornummer(iTemp5 * 3 + 2) = MTP_TOPPING Then
+                                    If Display_Motornummer(iTemp5 * 3 + 2) = MTP_WEISSER Or Display_Motornummer(iTemp5 * 3 + 2) = MTP_TOPPING Then
                                         bWartezeit = True
                                         Exit For
                                     End If
@@ -511,7 +511,7 @@ Partial Public Class DosierungHeiss
             If Not (Display_Kalibrierfaktor(Motor + 2) = 0) Or (boolZweipunktKalib And Not lMenge = 0) Then
 
                 'langsamere drehzahl für pumpen
-                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
                     ' Motor 9 on product types 0, 16 and 32 outside CFS/CFT uses a fixed speed of
                     ' 100 instead of its own speed.
                     iTemp1 = 100
@@ -539,7 +539,7 @@ Partial Public Class DosierungHeiss
                     ' nothing is computed, so the previous extra quantities stay.
                     If boolExtraNeu Then
                         'langsamere drehzahl für pumpen
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
 
                         Else
 
@@ -564,7 +564,7 @@ Partial Public Class DosierungHeiss
 
                     Else
 
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
                             'Zeit, die noch nachläuft (letzte Zeit, die der Brüherdruck offen ist, ist kleiner als Kalibriermenge
                             Display_ExtraProduktmenge(Motor \ 3) = CInt(Math.Round(Display_Kalibrierfaktor(Motor + 2), 3) * (Display_Extrazeit(Motor \ 3) + Display_Laufzeit(Motor + 2)) * iTemp1)
                             dupExtraProduktMenge.Value = Display_ExtraProduktmenge(Motor \ 3) / 10

@@ -24,7 +24,7 @@ Partial Public Class DosierungHeiss
                 ' Pump-before-valve case: motor 9 on product types 0, 16 or 32, except on CFS and
                 ' CFT machines. Only motor 9 gets the fixed speed of 100 here; the new-style
                 ' branch below also admits MTP_KAFFEE2, which then runs with its stored speed.
-                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                     motordrehzahl = 100
                 Else
                     motordrehzahl = Display_Drehzahl(Motor + 2)
@@ -34,7 +34,7 @@ Partial Public Class DosierungHeiss
                     ' In this case the extra value is a run time multiplied by the fixed speed; in
                     ' the other branches it acts on the speed axis, replacing the speed (new
                     ' style) or adding to it (old style).
-                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         'pumpe geht an, bevor das ventil aufgeht
                         Display_ExtraProduktmenge(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * motordrehzahl * Display_Extrazeit(Motor \ 3))
                     Else
@@ -56,7 +56,7 @@ Partial Public Class DosierungHeiss
 
                 Else
 
-                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         'pumpe geht an, bevor das ventil aufgeht
                         Display_ExtraProduktmenge(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * motordrehzahl * (Display_Laufzeit(Motor + 2) + Display_Extrazeit(Motor \ 3)))
                     Else
@@ -126,7 +126,7 @@ Partial Public Class DosierungHeiss
 
                     If boolExtraNeu = True Then
 
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                             dZeit = CDbl(dupExtraProduktMenge2.Value * 10) / (Round(Display_Kalibrierfaktor(Motor + 2), 3) * 100)
                             ' 500 is the upper bound for the derived time (shown as 50.0).
                             ' Example: factor 0.1 and requested 600.0 gives 6000 / (0.1 * 100) =
@@ -165,7 +165,7 @@ Partial Public Class DosierungHeiss
                         End If
 
                     Else
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                             ' Old style: the run time needed for the requested quantity minus the
                             ' base Laufzeit gives the extra time, which is then kept between 0 and
                             ' 500.
@@ -271,14 +271,14 @@ Partial Public Class DosierungHeiss
             Display_Extra2Zeit(Motor \ 3) = CInt(dupExtraProduktZeit2.Value * 10)
             If Display_Kalibrierfaktor(Motor + 2) <> 0 Or Display_ZweipunktKalib(Motor + 2) = True Then
 
-                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                     motordrehzahl = 100
                 Else
                     motordrehzahl = Display_Drehzahl(Motor + 2)
                 End If
 
                 If boolExtraNeu = True Then
-                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         'pumpe geht an, bevor das ventil aufgeht
                         Display_ExtraProduktmenge2(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * motordrehzahl * Display_Extra2Zeit(Motor \ 3))
                     Else
@@ -293,7 +293,7 @@ Partial Public Class DosierungHeiss
 
                     End If
                 Else
-                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         'pumpe geht an, bevor das ventil aufgeht
                         Display_ExtraProduktmenge2(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * motordrehzahl * (Display_Laufzeit(Motor + 2) + Display_Extra2Zeit(Motor \ 3)))
                     Else

@@ -97,7 +97,7 @@ Partial Public Class DosierungHeiss
                         Display_Kalibrierfaktor(i) = KalibrierFaktor_ProduktMotor(Pos)
                         If Not IsNothing(KalXMenge_Produkt(Pos - 1)) Then Display_ZweipunktKalib(i) = boolZweipunktKalib And Val(KalXMenge_Produkt(Pos - 1).m_strValue) <> 0
                     End If
-                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(i) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                    If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(i) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         DZ = 100
                     Else
                         DZ = Display_Drehzahl(i)
@@ -139,7 +139,7 @@ Partial Public Class DosierungHeiss
                 Else
                     Menge = CInt(Display_Laufzeit(v) * 2)
                 End If
-            ElseIf (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01) And (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Motor = 3) Then
+            ElseIf (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01) And (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Motor = 3) Then
                 Menge = CInt(Display_Laufzeit(v) * 2)
             Else
                 Menge = calc_Water_Instant(v)

@@ -143,7 +143,7 @@ Partial Class DosierungHeiss
                     lblProdukttyp.ContextMenuStrip = Nothing
 
                     If Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32 Then
-                        If Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
+                        If Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
                             If MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01 Or _
                                         MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
                                         MachTyp = MACHTYPE_DEF.MT_HBU Or MachTyp = MACHTYPE_DEF.MT_HPE Then
@@ -165,7 +165,7 @@ Partial Class DosierungHeiss
                             Else
                                 chkVorspuelen.Visible = True
                             End If
-                            If Motor = 9 Or Motor = 15 Then
+                            If Motor = WASSER2INDEX Or Motor = WASSER4INDEX Then
                                 DIGIT = True
                             Else
                                 ' schaut ob Wasser 3 Einstellung gefordert ist
@@ -196,7 +196,7 @@ Partial Class DosierungHeiss
                                 fraVentil.Visible = False
                             End If
                         Else
-                            If Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
+                            If Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
                                 'Beschriftungsrahmen "Allgemeine Extras" sichtbar
                                 fraAllgemeinExtras.Visible = True
                                 chkDoublePress.Visible = True
@@ -282,7 +282,7 @@ Partial Class DosierungHeiss
                             End If
 
                         Else
-                            If Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
+                            If Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2 Then
                                 DrehzahlVentil.Visible = False
                                 If MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01 Or _
                                         MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
@@ -391,7 +391,7 @@ Partial Class DosierungHeiss
                         End If
 
                     Else
-                        If (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01) And Display_Motornummer(Motor + 2) = 9 Then
+                        If (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Then
                             If CountryCode = "Deutsch" Then
                                 fraWasserlaufzeit.Text = "Impulse:"
                             ElseIf CountryCode = "Englisch" Then
@@ -409,7 +409,7 @@ Partial Class DosierungHeiss
                     End If
 
                     If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And _
-                        (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2)) _
+                        (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2)) _
                         Or MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
                         MachTyp = MACHTYPE_DEF.MT_HBU Or MachTyp = MACHTYPE_DEF.MT_HPE Then
 
@@ -447,7 +447,7 @@ Partial Class DosierungHeiss
                     End If
 
                     If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And _
-                        (Display_Motornummer(Motor + 2) = 9 Or _
+                        (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or _
                         (Display_Motornummer(Motor + 2) = MTP_KAFFEE2 And MachTyp = MACHTYPE_DEF.MT_HPE))) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                         DrehzahlProdukt.Visible = False
                         If Display_Motornummer(Motor + 2) <> WV_DUMMY Then
@@ -596,7 +596,7 @@ Partial Class DosierungHeiss
 
                 dupVentilwartezeit.Text = CStr(Display_Wartezeit(Motor + 1) / 10)
                 dupVentillaufzeit.Text = CStr(Display_Laufzeit(Motor + 1) / 10)
-                If ((Display_ProduktTyp <> 0 And Display_ProduktTyp <> 16 And Display_ProduktTyp <> 32) Or Display_Motornummer(Motor + 2) <> 9) And _
+                If ((Display_ProduktTyp <> 0 And Display_ProduktTyp <> 16 And Display_ProduktTyp <> 32) Or Display_Motornummer(Motor + 2) <> MTP_KAFFEE1) And _
                     (Not (MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or MachTyp = MACHTYPE_DEF.MT_HBU) Or MachTyp = MACHTYPE_DEF.MT_HPE) Then
                     dupVentillaufzeit.Value = CDec(Display_Laufzeit(Motor + 1) / 10)
                 End If
@@ -609,7 +609,7 @@ Partial Class DosierungHeiss
                         dupBrühzeit.Value = CDec(Display_Wartezeit(3) / 10)
                     End If
                 End If
-                If (Display_Motornummer(Motor + 2) = 9 And (MachTyp = MACHTYPE_DEF.MT_CFS Or MachTyp = MACHTYPE_DEF.MT_CFT)) Then
+                If (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And (MachTyp = MACHTYPE_DEF.MT_CFS Or MachTyp = MACHTYPE_DEF.MT_CFT)) Then
                     Display_Mengenwert(1) = 0
                     Mengenwert(1).m_strValue = String.Format("{0:000}", Display_Mengenwert(1))
                     dupVordosierlaufzeit.Value = CDec(Display_Vordosierlaufzeit / 10)
@@ -649,7 +649,7 @@ Partial Class DosierungHeiss
 
                         ElseIf MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01 Then
 
-                            If Display_Motornummer(Motor + 2) = 9 Then
+                            If Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Then
                                 dupVentilMenge.Value = CDec(Display_Laufzeit(Motor + 1) * 2)
                             Else
                                 If Motor = 3 Then
@@ -666,7 +666,7 @@ Partial Class DosierungHeiss
                             End If
                         ElseIf MachTyp = MACHTYPE_DEF.MT_CFS Or MachTyp = MACHTYPE_DEF.MT_CFT Then
 
-                            If Motor = 9 Or Motor = 15 Then
+                            If Motor = WASSER2INDEX Or Motor = WASSER4INDEX Then
                                 dupVentilMenge.Value = CDec(Kalibrierrechnung(Display_Motornummer(1), _
                                                                     Display_Motornummer(Motor + 1), _
                                                                     Display_Drehzahl(Motor + 1), _
@@ -700,7 +700,7 @@ Partial Class DosierungHeiss
                 MINDEX = Motor \ 3
 
                 If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And _
-                    (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And _
+                    (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And _
                     MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                     dupExtraProduktZeit.Value = CDec(Display_Extrazeit(MINDEX) / 10)
 

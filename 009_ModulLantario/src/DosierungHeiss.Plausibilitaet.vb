@@ -458,7 +458,7 @@ Partial Public Class DosierungHeiss
                             ' its valve in slot 10. If that group's product motor is neither 16
                             ' nor MTP_TOPPING, the valve in slot 7 is used instead.
                             outMotor = outMotor * 3
-                            If Display_Motornummer(outMotor + 2) <> 16 And Display_Motornummer(outMotor + 2) <> MTP_TOPPING Then outMotor = 6
+                            If Display_Motornummer(outMotor + 2) <> MTP_WEISSER And Display_Motornummer(outMotor + 2) <> MTP_TOPPING Then outMotor = 6
                             If Display_Wartezeit(outMotor + 1) > Display_Wartezeit(di + 2) Then
                                 Return 0
                             End If
@@ -514,7 +514,7 @@ Partial Public Class DosierungHeiss
                         End If
                     Else
                         outMotor = outMotor * 3
-                        If Display_Motornummer(outMotor + 2) <> 16 And Display_Motornummer(outMotor + 2) <> MTP_TOPPING Then outMotor = 6
+                        If Display_Motornummer(outMotor + 2) <> MTP_WEISSER And Display_Motornummer(outMotor + 2) <> MTP_TOPPING Then outMotor = 6
                         If Display_Wartezeit(outMotor + 1) + Display_Laufzeit(outMotor + 1) * Faktor < Display_Wartezeit(di + 2) + Display_Laufzeit(di + 2) Then
                             Return 0
                         End If

@@ -106,7 +106,7 @@ Partial Public Class DosierungHeiss
 
                 ' Fixed-speed dosing: speed stays 100 and only the run time follows the amount.
                 If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And _
-                Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                     Steps = 100 'Drehzahl bei MWK-Dosierung konstant auf 100
                     ' Uses the box value, so the result is in seconds and compares with the
                     ' run-time box. Setting the amount caps it at what the maximum run time gives,
@@ -260,7 +260,7 @@ Partial Public Class DosierungHeiss
                     ' New mode: the extra value takes the place of the speed. Old mode: it is
                     ' added to the speed, or to the run time for fixed-speed dosing.
                     If boolExtraNeu Then
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And _
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And _
                         MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                             'wird über das ExtraMenge Textfeld errechnet
                         Else
@@ -284,7 +284,7 @@ Partial Public Class DosierungHeiss
                         End If
                     Else
                         If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And _
-                        Display_Motornummer(Motor + 2) = 9 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                        Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                             Display_ExtraProduktmenge(Motor \ 3) = Round(Display_Kalibrierfaktor(Motor + 2), 3) * (Display_Extrazeit(Motor \ 3) + Display_Laufzeit(Motor + 2)) * Steps
                             dupExtraProduktMenge.Value = CType(Display_ExtraProduktmenge(Motor \ 3) / 10, Decimal)
                         Else
@@ -359,7 +359,7 @@ Partial Public Class DosierungHeiss
                 ' And binds tighter than Or: the change counts unless the product type is 0, 16 or
                 ' 32 and the motor is number 9.
                 If Display_ProduktTyp <> 0 And Display_ProduktTyp <> 16 And Display_ProduktTyp <> 32 Or _
-                Display_Motornummer(Motor + 2) <> 9 Then
+                Display_Motornummer(Motor + 2) <> MTP_KAFFEE1 Then
                     ' Difference in tenths; its sign picks the direction of the linked change.
                     tmp = (dupVentilwartezeit.Value * 10) - Display_Wartezeit(Motor + 1)
                 Else

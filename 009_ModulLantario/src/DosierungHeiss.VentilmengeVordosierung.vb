@@ -93,7 +93,7 @@ Partial Public Class DosierungHeiss
                         ' 0 when it is written below.
                         Ventilmenge = 0
                     End If
-                    If Motor = 9 Or Motor = 15 Then
+                    If Motor = WASSER2INDEX Or Motor = WASSER4INDEX Then
                         DZ1Raststufe = Kalibrierrechnung(Display_Motornummer(1), Display_Motornummer(Motor + 1), Display_Drehzahl(Motor + 1), Display_Laufzeit(Motor + 1) / 10)
                         Kalibliter = Ventilmenge
                         Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
@@ -195,7 +195,7 @@ Partial Public Class DosierungHeiss
             System.Windows.Forms.Application.DoEvents()
             ' On leaving, the calculation runs only when the stored runtime differs from half the
             ' entered quantity.
-            If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9) _
+            If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1) _
                   Or MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or MachTyp = MACHTYPE_DEF.MT_HBU Or MachTyp = MACHTYPE_DEF.MT_HPE Then
                 'wenn für Kaffeemotor2 Laufzeit ungleich Halbkaffeemenge
                 If Display_Laufzeit(Motor + 1) <> CDbl(dupVentilMenge.Value / 2) Then
@@ -277,7 +277,7 @@ Partial Public Class DosierungHeiss
             If (Display_Kalibrierfaktor(Motor + 2) <> 0) Or Display_ZweipunktKalib(Motor + 2) Then
                 If Display_Laufzeit(Motor + 2) > 0 Then
                     If boolExtraNeu Then
-                        If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2)) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                        If ((Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2)) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
 
                             ' New mode, where the extra time stands alone. Example: factor 0.25
                             ' gives a divisor of 25, so 150 becomes 1500 / 25 = 60, shown as 6.0.
@@ -313,7 +313,7 @@ Partial Public Class DosierungHeiss
                             DrehzahlExtra1.Value = Display_Extrazeit((Motor) \ 3)
                         End If
                     Else
-                        If ((Display_ProduktTyp = 0) Or (Display_ProduktTyp = 16) Or (Display_ProduktTyp = 32)) And (Display_Motornummer(Motor + 2) = 9 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
+                        If ((Display_ProduktTyp = 0) Or (Display_ProduktTyp = 16) Or (Display_ProduktTyp = 32)) And (Display_Motornummer(Motor + 2) = MTP_KAFFEE1 Or Display_Motornummer(Motor + 2) = MTP_KAFFEE2) And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                             ' Old mode, where the extra time counts on top of the base runtime and
                             ' is kept between 0 and 500. Example: with factor 0.25 and runtime 40,
                             ' entering 150 gives 60 - 40 = 20. Entering 80 gives 32 - 40, which is

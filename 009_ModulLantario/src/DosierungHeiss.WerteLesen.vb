@@ -235,9 +235,9 @@ Partial Public Class DosierungHeiss
                     ((MotorBase(i).mNumber = WV_MILCH) Or (MotorBase(i).mNumber = WV_HWASSER)))) Then
                     MotorGroupBase(j).mName = MotorBase(i).mName
                     MotorGroupBase(j).mPID = MotorBase(i).mPID
-                    If MotorBase(i).mNumber = 15 Then
+                    If MotorBase(i).mNumber = MTP_ZUCKER Then
                         MGB_ZuckerID = j
-                    ElseIf MotorBase(i).mNumber = 16 Then
+                    ElseIf MotorBase(i).mNumber = MTP_WEISSER Then
                         MGB_WeisserID = j
                     ElseIf MotorBase(i).mNumber = MTP_TOPPING Then
                         MGB_ToppingID = j
@@ -248,7 +248,7 @@ Partial Public Class DosierungHeiss
                     ElseIf MotorBase(i).mNumber = WV_DUMMY Then
                         MG_DummyID = i
                         MGB_DummyID = j
-                    ElseIf MotorBase(i).mNumber = 9 And _
+                    ElseIf MotorBase(i).mNumber = MTP_KAFFEE1 And _
                         (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01 Or _
                          MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
                          MachTyp = MACHTYPE_DEF.MT_HBU Or MachTyp = MACHTYPE_DEF.MT_HPE) Then
@@ -361,7 +361,7 @@ Partial Public Class DosierungHeiss
                                 MotorBase(i).mPosition = CInt(Convert.ToInt64(MotorPosition.m_strValue))
                                 MotorBase(i).mAlternativtext = CInt(Convert.ToInt64(TexteDummy.m_strValue))
                             End If
-                        ElseIf MachTyp = MACHTYPE_DEF.MT_CVS And MotorBase(i).mNumber = 9 Then
+                        ElseIf MachTyp = MACHTYPE_DEF.MT_CVS And MotorBase(i).mNumber = MTP_KAFFEE1 Then
                             MotorBase(i).mPosition = 9
                         End If
                     Else
@@ -435,7 +435,7 @@ Partial Public Class DosierungHeiss
             If MachTyp = MACHTYPE_DEF.MT_HPE Then
                 TmpMotor = MTP_KAFFEE2
             Else
-                TmpMotor = 9
+                TmpMotor = MTP_KAFFEE1
             End If
             ' Calibration data is stored 0-based (MotorIndex - 1), but
             ' KalibrierFaktor_ProduktMotor is filled 1-based (MotorIndex), so slot 0 of the factor

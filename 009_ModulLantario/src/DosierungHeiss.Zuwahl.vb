@@ -84,7 +84,7 @@ Partial Public Class DosierungHeiss
                             If ZuwGrp = 3 Or ZuwGrp = 4 Or ZuwGrp = 5 Then
                                 ZuwGrp = ZuwGrp * 3
 
-                                If Display_Motornummer(ZuwGrp + 2) <> 16 Then
+                                If Display_Motornummer(ZuwGrp + 2) <> MTP_WEISSER Then
                                     If Display_Motornummer(ZuwGrp + 2) <> MTP_TOPPING Then
 
                                         AnzPhasen = 6
