@@ -87,7 +87,7 @@ Partial Public Class DosierungHeiss
                         ' it.
                         dupVordosierlaufzeit.Value = CDec((Kalibliter * 9) / i)
                         Display_Vordosierlaufzeit = CInt(dupVordosierlaufzeit.Value * 10)
-                        Display_Vordosierwassermenge = CInt(Ventilmenge)
+                        Display_Vordosierwassermenge = Ventilmenge
                         ' For the pre-dose slot on these machines the quantity is kept in
                         ' Display_Vordosierwassermenge. Zeroing it leaves Display_Mengenwert(1) at
                         ' 0 when it is written below.
@@ -113,7 +113,7 @@ Partial Public Class DosierungHeiss
             End If
             ' Every branch except steam reaches this. For the pre-dose slot on CFS and CFT the
             ' value is 0.
-            Display_Mengenwert(Motor + 1) = CInt(Ventilmenge)
+            Display_Mengenwert(Motor + 1) = Ventilmenge
 
             calc_watersum(False)
         Catch ex As System.Exception
