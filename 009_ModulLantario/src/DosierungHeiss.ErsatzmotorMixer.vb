@@ -324,20 +324,20 @@ Partial Public Class DosierungHeiss
     Private Sub cmdErsetzenMixer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdErsetzenProdukt.Click, cmdErsetzenVentil.Click, cmdErsetzenMixer.Click
 
         Dim strName As String
-        Dim strABC As String, lMotorNr As Integer
+        Dim strEingabe As String, lMotorNr As Integer
 
         Try
             Application.DoEvents()
 
             If sender.TabIndex = 1 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
                 ' Cancel or an empty entry returns an empty string, which VB treats as equal to
                 ' Nothing, so nothing is changed.
-                If Not strABC = Nothing Then
+                If Not strEingabe = Nothing Then
                     ' Non-numeric input throws a FormatException, and a number beyond the Integer
                     ' range overflows on assignment. Both are caught before any slot is written.
-                    lMotorNr = Convert.ToInt64(strABC)
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor, 1) = "(" & strName & ")"
@@ -347,9 +347,9 @@ Partial Public Class DosierungHeiss
                 End If
             ElseIf sender.TabIndex = 2 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 1) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
-                If Not strABC = Nothing Then
-                    lMotorNr = Convert.ToInt64(strABC)
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 1) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                If Not strEingabe = Nothing Then
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor + 1) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor + 1, 1) = "(" & strName & ")"
@@ -361,9 +361,9 @@ Partial Public Class DosierungHeiss
                 End If
             ElseIf sender.TabIndex = 3 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 2) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
-                If Not strABC = Nothing Then
-                    lMotorNr = Convert.ToInt64(strABC)
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 2) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                If Not strEingabe = Nothing Then
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor + 2) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor + 2, 1) = "(" & strName & ")"

@@ -490,25 +490,25 @@ Partial Class DosierungHeiss
 
                     End If
 
-                    Dim Tdummy As Integer = 0
+                    Dim AnzDummyMotoren As Integer = 0
                     If Display_Motornummer(Motor) = WV_DUMMY Then
                         fraMixer.Visible = False
-                        Tdummy = Tdummy + 1
+                        AnzDummyMotoren = AnzDummyMotoren + 1
                     End If
                     If Display_Motornummer(Motor + 1) = WV_DUMMY Then
                         fraVentil.Visible = False
                         fraFrischbrüher.Visible = False
                         fraExtrasAllgemein.Visible = False
-                        Tdummy = Tdummy + 1
+                        AnzDummyMotoren = AnzDummyMotoren + 1
                     End If
                     If Display_Motornummer(Motor + 2) = WV_DUMMY Then
                         fraProdukt.Visible = False
                         boolIsProdukt = False
-                        Tdummy = Tdummy + 1
+                        AnzDummyMotoren = AnzDummyMotoren + 1
                     End If
                     fraExtra.Visible = boolIsProdukt
 
-                    If Tdummy = 3 Then
+                    If AnzDummyMotoren = 3 Then
                         fraMokka.Visible = False
                         fraAllgemeinExtras.Visible = False
                         fraExtrasAllgemein.Visible = False

@@ -224,8 +224,8 @@ Partial Public Class DosierungHeiss
     ''' </summary>
     Private Sub GetChanges()
         Dim Counter As Integer
-        Dim Dummy1 As Integer
-        Dim Dummy2 As Integer
+        Dim LowByte As Integer
+        Dim HighByte As Integer
 
         Try
             mod_Declare.DataCompare(ProduktTyp, String.Format("{0:00}", Display_ProduktTyp))
@@ -235,18 +235,18 @@ Partial Public Class DosierungHeiss
                 ' Wait time is stored as two bytes: the low byte as three digits and the high byte
                 ' unpadded. CInt rounds half to even, so 700.5 becomes 700, which splits into high
                 ' 2 and low 188 ("188" and "2").
-                Dummy1 = CInt(Display_Wartezeit(Counter))
-                Dummy2 = Dummy1 \ 256
-                Dummy1 = Dummy1 - (Dummy2 * 256)
-                mod_Declare.DataCompare(Wartezeit(Counter), String.Format("{0:000}", Dummy1))
-                mod_Declare.DataCompare(WartezeitHigh(Counter), CStr(Dummy2))
+                LowByte = CInt(Display_Wartezeit(Counter))
+                HighByte = LowByte \ 256
+                LowByte = LowByte - (HighByte * 256)
+                mod_Declare.DataCompare(Wartezeit(Counter), String.Format("{0:000}", LowByte))
+                mod_Declare.DataCompare(WartezeitHigh(Counter), CStr(HighByte))
                 ' Run time uses the same two-byte split as the wait time. A value of 65536 or more
                 ' gives a high part above 255.
-                Dummy1 = CInt(Display_Laufzeit(Counter))
-                Dummy2 = Dummy1 \ 256
-                Dummy1 = Dummy1 - (Dummy2 * 256)
-                mod_Declare.DataCompare(Laufzeit(Counter), String.Format("{0:000}", Dummy1))
-                mod_Declare.DataCompare(LaufzeitHigh(Counter), CStr(Dummy2))
+                LowByte = CInt(Display_Laufzeit(Counter))
+                HighByte = LowByte \ 256
+                LowByte = LowByte - (HighByte * 256)
+                mod_Declare.DataCompare(Laufzeit(Counter), String.Format("{0:000}", LowByte))
+                mod_Declare.DataCompare(LaufzeitHigh(Counter), CStr(HighByte))
                 mod_Declare.DataCompare(Drehzahl(Counter), String.Format("{0:000}", Display_Drehzahl(Counter)))
                 mod_Declare.DataCompare(Mengenwert(Counter), String.Format("{0:000}", Display_Mengenwert(Counter)))
                 mod_Declare.DataCompare(ExtraMenge1(Counter), String.Format("{0:000}", Display_ExtraMenge1(Counter)))

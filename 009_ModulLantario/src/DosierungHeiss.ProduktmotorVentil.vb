@@ -371,17 +371,17 @@ Partial Public Class DosierungHeiss
                 ' answer stays in effect.
                 If boolWartezeitänderungStart And Not TSFlag_Warning And tmp <> 0 And Display_ProduktTyp = 1 Then   'bei verändern der Laufzeit und die Laufzeit war einer Warnung, nur einmal nachfragen, ob soll verändert werden
                     If dupMixermotorwartezeit.Visible Then
-                        Dim Irgendwas As MsgBoxResult
+                        Dim Antwort As MsgBoxResult
                         If CountryCode = "Deutsch" Then
-                            Irgendwas = MyMsg("Soll die Produktwartezeit und die Mixerwartezeit im gleichen Step mit verändert werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
-                            If Irgendwas = MsgBoxResult.Yes Then
+                            Antwort = MyMsg("Soll die Produktwartezeit und die Mixerwartezeit im gleichen Step mit verändert werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                            If Antwort = MsgBoxResult.Yes Then
                                 boolWartezeitänderungDurchführen = True
                             Else
                                 boolWartezeitänderungDurchführen = False
                             End If
                         ElseIf CountryCode = "Englisch" Then
-                            Irgendwas = MyMsg("Change the product waiting time and the mixer waiting time in the same step?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
-                            If Irgendwas = MsgBoxResult.Yes Then
+                            Antwort = MyMsg("Change the product waiting time and the mixer waiting time in the same step?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                            If Antwort = MsgBoxResult.Yes Then
                                 boolWartezeitänderungDurchführen = True
                             Else
                                 boolWartezeitänderungDurchführen = False
@@ -468,17 +468,17 @@ Partial Public Class DosierungHeiss
 
                 If boolLaufzeitänderungStart And Not TSFlag_Warning And tmp <> 0 And Display_ProduktTyp = 1 Then    'bei verändern der Laufzeit und die Laufzeit war einer Warnung, nur einmal nachfragen, ob soll verändert werden
                     If dupMixermotorlaufzeit.Visible Then
-                        Dim Irgendwas As MsgBoxResult
+                        Dim Antwort As MsgBoxResult
                         If CountryCode = "Deutsch" Then
-                            Irgendwas = MyMsg("Soll die Mixerlaufzeit im gleichen Step mit verändert werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
-                            If Irgendwas = MsgBoxResult.Yes Then
+                            Antwort = MyMsg("Soll die Mixerlaufzeit im gleichen Step mit verändert werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                            If Antwort = MsgBoxResult.Yes Then
                                 boolLaufzeitänderungDurchführen = True
                             Else
                                 boolLaufzeitänderungDurchführen = False
                             End If
                         ElseIf CountryCode = "Englisch" Then
-                            Irgendwas = MyMsg("Change the mixer waiting time in the same step?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
-                            If Irgendwas = MsgBoxResult.Yes Then
+                            Antwort = MyMsg("Change the mixer waiting time in the same step?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                            If Antwort = MsgBoxResult.Yes Then
                                 boolLaufzeitänderungDurchführen = True
                             Else
                                 boolLaufzeitänderungDurchführen = False

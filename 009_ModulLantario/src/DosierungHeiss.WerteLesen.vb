@@ -12,7 +12,7 @@ Partial Public Class DosierungHeiss
 
             Dim i, j, Zahl, Menge, TeeWartezeit As Integer
             Dim MotorBaseType As Integer = 255
-            Dim TexteDummy As DataObj
+            Dim Textnummer As DataObj
             Dim MotorPosition As DataObj
             Dim case_Motor As Object
             Dim TmpMotor As Integer
@@ -321,7 +321,7 @@ Partial Public Class DosierungHeiss
 
             Dim UseScreen As Boolean
             MotorPosition = Nothing
-            TexteDummy = Nothing
+            Textnummer = Nothing
             If MachTyp <> MACHTYPE_DEF.MT_SiCu Then
                 ' Maschinenoptionen einlesen
                 For i = 0 To MaxMotorBaseNum - 1
@@ -334,19 +334,19 @@ Partial Public Class DosierungHeiss
                         ' 67-74 for KaltVentil_.
                         If MotorBase(i).mNumber <= 7 Then
                             MotorPosition = m_IData.Item("Mixer_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= 9 And _
                                 MotorBase(i).mNumber < WV_DUMMY Then
                             MotorPosition = m_IData.Item("Motor_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= WV_KAFFEE1 And _
                                 MotorBase(i).mNumber < WV_HWASSER Then
                             MotorPosition = m_IData.Item("Ventil_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= 67 And _
                                 MotorBase(i).mNumber < 75 Then
                             MotorPosition = m_IData.Item("KaltVentil_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         Else
                             ' Numbers outside the ranges load nothing, so MotorPosition still
                             ' holds the previous motor's item; UseScreen keeps that value from
@@ -359,7 +359,7 @@ Partial Public Class DosierungHeiss
                                 ' Anything outside the Int32 range throws and ends the whole load
                                 ' through the outer Catch.
                                 MotorBase(i).mPosition = CInt(Convert.ToInt64(MotorPosition.m_strValue))
-                                MotorBase(i).mAlternativtext = CInt(Convert.ToInt64(TexteDummy.m_strValue))
+                                MotorBase(i).mAlternativtext = CInt(Convert.ToInt64(Textnummer.m_strValue))
                             End If
                         ElseIf MachTyp = MACHTYPE_DEF.MT_CVS And MotorBase(i).mNumber = MTP_KAFFEE1 Then
                             MotorBase(i).mPosition = 9
