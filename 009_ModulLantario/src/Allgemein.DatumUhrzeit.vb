@@ -4,7 +4,7 @@ Partial Public Class Allgemein
     ''' Shows the controller's date "YYMMDD" and time "HHMM", the inverse of txtDatum_Click, and
     ''' hands them to the Datum dialog as its preset.
     ''' </summary>
-    Private Sub DateTime(ByVal Datum As String, ByVal Uhrzeit As String)
+    Private Sub DatumUhrzeitAnzeigen(ByVal Datum As String, ByVal Uhrzeit As String)
         Try
             Dim D As Integer = CInt(Datum)
             Dim U As Integer = CInt(Uhrzeit)

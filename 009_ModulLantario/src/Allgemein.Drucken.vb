@@ -159,8 +159,8 @@ Partial Public Class Allgemein
             Else
 
                 ' On cancel nothing is compared; the date and time strings already held are passed
-                ' to DateTime instead of the dialog values.
-                DateTime(strSteuerungsdatum, strSteuerungsuhrzeit)
+                ' to DatumUhrzeitAnzeigen instead of the dialog values.
+                DatumUhrzeitAnzeigen(strSteuerungsdatum, strSteuerungsuhrzeit)
 
             End If
 

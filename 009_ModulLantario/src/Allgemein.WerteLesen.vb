@@ -471,7 +471,7 @@ Partial Public Class Allgemein
                 Steuerungsuhrzeit = m_IData("Uhrzeit")
                 strSteuerungsdatum = Steuerungsdatum.m_strValue
                 strSteuerungsuhrzeit = Steuerungsuhrzeit.m_strValue
-                DateTime(strSteuerungsdatum, strSteuerungsuhrzeit)
+                DatumUhrzeitAnzeigen(strSteuerungsdatum, strSteuerungsuhrzeit)
             End If
 
         Catch ex As Exception
@@ -544,7 +544,7 @@ Partial Public Class Allgemein
             Else
                 Steuerungsdatum.m_bReadOnly = True
                 Steuerungsuhrzeit.m_bReadOnly = True
-                DateTime(Steuerungsdatum.m_strValue, Steuerungsuhrzeit.m_strValue)
+                DatumUhrzeitAnzeigen(Steuerungsdatum.m_strValue, Steuerungsuhrzeit.m_strValue)
             End If
 
         Catch ex As Exception
