@@ -18,7 +18,7 @@ Partial Public Class Statistik
     ''' Runs on every layout pass, so dataGrid1 is made read-only again each time the form relays
     ''' out.
     ''' </summary>
-    Private Sub Statistk_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles MyBase.Layout
+    Private Sub Statistik_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles MyBase.Layout
         dataGrid1.ReadOnly = True
     End Sub
 
