@@ -56,8 +56,8 @@ Partial Public Class DosierungHeiss
                     ' values from the group.
                     If lSubindex = 1 Then
                         MotorNames(lVentilIndex).mName = "Brüher NachPress"
-                        MotorNames(lVentilIndex).mNumber = 56
-                        Display_Motornummer(lVentilIndex) = 56
+                        MotorNames(lVentilIndex).mNumber = MTP_Brüher1
+                        Display_Motornummer(lVentilIndex) = MTP_Brüher1
                         Display_Wartezeit(lVentilIndex) = 0
                         Display_Laufzeit(lVentilIndex) = 0
                         Display_Drehzahl(lVentilIndex) = 80
@@ -206,7 +206,7 @@ Partial Public Class DosierungHeiss
                             ' times.
                             For iTemp5 = 3 To 5
                                 If Not Display_Motornummer(iTemp5 * 3 + 2) = WV_DUMMY Then
-                                    If Display_Motornummer(iTemp5 * 3 + 2) = 16 Or Display_Motornummer(iTemp5 * 3 + 2) = MTP_TOPPING Then
+                                    If Display_Motornummer(iTemp5 * 3 + 2) = MTP_WEISSER Or Display_Motornummer(iTemp5 * 3 + 2) = MTP_TOPPING Then
                                         bWartezeit = True
                                         Exit For
                                     End If
@@ -324,20 +324,20 @@ Partial Public Class DosierungHeiss
     Private Sub cmdErsetzenMixer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdErsetzenProdukt.Click, cmdErsetzenVentil.Click, cmdErsetzenMixer.Click
 
         Dim strName As String
-        Dim strABC As String, lMotorNr As Integer
+        Dim strEingabe As String, lMotorNr As Integer
 
         Try
             Application.DoEvents()
 
             If sender.TabIndex = 1 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
                 ' Cancel or an empty entry returns an empty string, which VB treats as equal to
                 ' Nothing, so nothing is changed.
-                If Not strABC = Nothing Then
+                If Not strEingabe = Nothing Then
                     ' Non-numeric input throws a FormatException, and a number beyond the Integer
                     ' range overflows on assignment. Both are caught before any slot is written.
-                    lMotorNr = Convert.ToInt64(strABC)
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor, 1) = "(" & strName & ")"
@@ -347,9 +347,9 @@ Partial Public Class DosierungHeiss
                 End If
             ElseIf sender.TabIndex = 2 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 1) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
-                If Not strABC = Nothing Then
-                    lMotorNr = Convert.ToInt64(strABC)
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 1) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                If Not strEingabe = Nothing Then
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor + 1) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor + 1, 1) = "(" & strName & ")"
@@ -361,9 +361,9 @@ Partial Public Class DosierungHeiss
                 End If
             ElseIf sender.TabIndex = 3 Then
 
-                strABC = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 2) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
-                If Not strABC = Nothing Then
-                    lMotorNr = Convert.ToInt64(strABC)
+                strEingabe = InputBox("Die Motornummer ist " & Display_Motornummer(Motor + 2) & "! Bitte die neue eingeben:", "Ersetzen der Motornummer!")
+                If Not strEingabe = Nothing Then
+                    lMotorNr = Convert.ToInt64(strEingabe)
                     Display_Motornummer(Motor + 2) = lMotorNr
                     strName = Get_Motorname(lMotorNr)
                     ErsatzmotorNames(Motor + 2, 1) = "(" & strName & ")"
@@ -511,7 +511,7 @@ Partial Public Class DosierungHeiss
             If Not (Display_Kalibrierfaktor(Motor + 2) = 0) Or (boolZweipunktKalib And Not lMenge = 0) Then
 
                 'langsamere drehzahl für pumpen
-                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
                     ' Motor 9 on product types 0, 16 and 32 outside CFS/CFT uses a fixed speed of
                     ' 100 instead of its own speed.
                     iTemp1 = 100
@@ -539,7 +539,7 @@ Partial Public Class DosierungHeiss
                     ' nothing is computed, so the previous extra quantities stay.
                     If boolExtraNeu Then
                         'langsamere drehzahl für pumpen
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
 
                         Else
 
@@ -564,7 +564,7 @@ Partial Public Class DosierungHeiss
 
                     Else
 
-                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = 9 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
+                        If (Display_ProduktTyp = 0 Or Display_ProduktTyp = 16 Or Display_ProduktTyp = 32) And Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And Not (MachTyp = MACHTYPE_DEF.MT_CFS) And Not (MachTyp = MACHTYPE_DEF.MT_CFT) Then
                             'Zeit, die noch nachläuft (letzte Zeit, die der Brüherdruck offen ist, ist kleiner als Kalibriermenge
                             Display_ExtraProduktmenge(Motor \ 3) = CInt(Math.Round(Display_Kalibrierfaktor(Motor + 2), 3) * (Display_Extrazeit(Motor \ 3) + Display_Laufzeit(Motor + 2)) * iTemp1)
                             dupExtraProduktMenge.Value = Display_ExtraProduktmenge(Motor \ 3) / 10

@@ -12,7 +12,7 @@ Partial Public Class DosierungHeiss
 
             Dim i, j, Zahl, Menge, TeeWartezeit As Integer
             Dim MotorBaseType As Integer = 255
-            Dim TexteDummy As DataObj
+            Dim Textnummer As DataObj
             Dim MotorPosition As DataObj
             Dim case_Motor As Object
             Dim TmpMotor As Integer
@@ -235,9 +235,9 @@ Partial Public Class DosierungHeiss
                     ((MotorBase(i).mNumber = WV_MILCH) Or (MotorBase(i).mNumber = WV_HWASSER)))) Then
                     MotorGroupBase(j).mName = MotorBase(i).mName
                     MotorGroupBase(j).mPID = MotorBase(i).mPID
-                    If MotorBase(i).mNumber = 15 Then
+                    If MotorBase(i).mNumber = MTP_ZUCKER Then
                         MGB_ZuckerID = j
-                    ElseIf MotorBase(i).mNumber = 16 Then
+                    ElseIf MotorBase(i).mNumber = MTP_WEISSER Then
                         MGB_WeisserID = j
                     ElseIf MotorBase(i).mNumber = MTP_TOPPING Then
                         MGB_ToppingID = j
@@ -248,7 +248,7 @@ Partial Public Class DosierungHeiss
                     ElseIf MotorBase(i).mNumber = WV_DUMMY Then
                         MG_DummyID = i
                         MGB_DummyID = j
-                    ElseIf MotorBase(i).mNumber = 9 And _
+                    ElseIf MotorBase(i).mNumber = MTP_KAFFEE1 And _
                         (MachTyp = MACHTYPE_DEF.MT_CVS Or MachTyp = MACHTYPE_DEF.MT_CVS_TS01 Or _
                          MachTyp = MACHTYPE_DEF.MT_CVT Or MachTyp = MACHTYPE_DEF.MT_CVT_KP Or _
                          MachTyp = MACHTYPE_DEF.MT_HBU Or MachTyp = MACHTYPE_DEF.MT_HPE) Then
@@ -321,7 +321,7 @@ Partial Public Class DosierungHeiss
 
             Dim UseScreen As Boolean
             MotorPosition = Nothing
-            TexteDummy = Nothing
+            Textnummer = Nothing
             If MachTyp <> MACHTYPE_DEF.MT_SiCu Then
                 ' Maschinenoptionen einlesen
                 For i = 0 To MaxMotorBaseNum - 1
@@ -334,19 +334,19 @@ Partial Public Class DosierungHeiss
                         ' 67-74 for KaltVentil_.
                         If MotorBase(i).mNumber <= 7 Then
                             MotorPosition = m_IData.Item("Mixer_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= 9 And _
                                 MotorBase(i).mNumber < WV_DUMMY Then
                             MotorPosition = m_IData.Item("Motor_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= WV_KAFFEE1 And _
                                 MotorBase(i).mNumber < WV_HWASSER Then
                             MotorPosition = m_IData.Item("Ventil_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         ElseIf MotorBase(i).mNumber >= 67 And _
                                 MotorBase(i).mNumber < 75 Then
                             MotorPosition = m_IData.Item("KaltVentil_" & CStr(MotorBase(i).mNumber + 1))
-                            TexteDummy = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
+                            Textnummer = m_IData.Item("aTextnummer_" & CStr(MotorBase(i).mNumber + 1))
                         Else
                             ' Numbers outside the ranges load nothing, so MotorPosition still
                             ' holds the previous motor's item; UseScreen keeps that value from
@@ -359,9 +359,9 @@ Partial Public Class DosierungHeiss
                                 ' Anything outside the Int32 range throws and ends the whole load
                                 ' through the outer Catch.
                                 MotorBase(i).mPosition = CInt(Convert.ToInt64(MotorPosition.m_strValue))
-                                MotorBase(i).mAlternativtext = CInt(Convert.ToInt64(TexteDummy.m_strValue))
+                                MotorBase(i).mAlternativtext = CInt(Convert.ToInt64(Textnummer.m_strValue))
                             End If
-                        ElseIf MachTyp = MACHTYPE_DEF.MT_CVS And MotorBase(i).mNumber = 9 Then
+                        ElseIf MachTyp = MACHTYPE_DEF.MT_CVS And MotorBase(i).mNumber = MTP_KAFFEE1 Then
                             MotorBase(i).mPosition = 9
                         End If
                     Else
@@ -435,7 +435,7 @@ Partial Public Class DosierungHeiss
             If MachTyp = MACHTYPE_DEF.MT_HPE Then
                 TmpMotor = MTP_KAFFEE2
             Else
-                TmpMotor = 9
+                TmpMotor = MTP_KAFFEE1
             End If
             ' Calibration data is stored 0-based (MotorIndex - 1), but
             ' KalibrierFaktor_ProduktMotor is filled 1-based (MotorIndex), so slot 0 of the factor
