@@ -898,7 +898,7 @@ Partial Public Class Statistik
                         i += 1
                     Loop Until i > 5
                     If mybool = True Then
-                        txtTubeninhalt.Text = FormatausgabeWährung(CInt(Tubeneinzles), IntNachkommastellen, strWährung)
+                        txtTubeninhalt.Text = FormatausgabeWährung(Tubeneinzles, IntNachkommastellen, strWährung)
                     End If
                     fraTuben.Visible = mybool
                 ElseIf DaTp = WerteLesen_DataType.JournalEintritt Then

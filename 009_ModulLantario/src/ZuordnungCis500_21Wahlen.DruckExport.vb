@@ -64,7 +64,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 myheader &= " (Evadts 5.0)"
                 ' These are offsets from the left edge for the number, name, short names, first
                 ' price, second price and status columns.
-                arrxpos = {0, MaxWahl, 210, 410, 485, 560}
+                arrxpos = {0, 60, 210, 410, 485, 560}
             Else
                 ' Version 6.1 has seven columns: a price plus two price lists, where version 5.0
                 ' has two prices. The table therefore moves 10 units left, with offsets for
@@ -130,8 +130,8 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
                                     ' Numbers with no short name are left out rather than shown as
                                     ' empty parts.
-                                    If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(strHGnummer)) = True Then
-                                        Dim Kurzbezeichner As String = newKurzbezeichner.HGKurzbezeichner.Item(Convert.ToString(strHGnummer)).ProduktkurzbezeichnerDE
+                                    If newKurzbezeichner.HGKurzbezeichner.ContainsKey(strHGnummer) = True Then
+                                        Dim Kurzbezeichner As String = newKurzbezeichner.HGKurzbezeichner.Item(strHGnummer).ProduktkurzbezeichnerDE
 
                                         ' vbNullString compares equal to String.Empty in Visual
                                         ' Basic, so the first name gets no leading "+". Further
@@ -277,17 +277,17 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
                         Select Case intColCounter
                             Case 0
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 1
-                                objColum.Width = CInt(2100)
+                                objColum.Width = 2100
                             Case 2
-                                objColum.Width = CInt(3400)
+                                objColum.Width = 3400
                             Case 3
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 4
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 5
-                                objColum.Width = CInt(1800)
+                                objColum.Width = 1800
 
                         End Select
 
@@ -303,19 +303,19 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
                         Select Case intColCounter
                             Case 0
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 1
-                                objColum.Width = CInt(2100)
+                                objColum.Width = 2100
                             Case 2
-                                objColum.Width = CInt(3400)
+                                objColum.Width = 3400
                             Case 3
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 4
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 5
-                                objColum.Width = CInt(1400)
+                                objColum.Width = 1400
                             Case 6
-                                objColum.Width = CInt(1800)
+                                objColum.Width = 1800
 
                         End Select
 
@@ -391,8 +391,8 @@ Partial Public Class ZuordnungCis500_21Wahlen
                             strHGnummer = (Convert.ToInt16(strTempSchachtzuordnung.Substring(l * 2, 2)))
                             If CDbl(strHGnummer) >= 0 Then
 
-                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(strHGnummer)) = True Then
-                                    Dim Kurzbezeichner As String = newKurzbezeichner.HGKurzbezeichner.Item(Convert.ToString(strHGnummer)).ProduktkurzbezeichnerDE
+                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(strHGnummer) = True Then
+                                    Dim Kurzbezeichner As String = newKurzbezeichner.HGKurzbezeichner.Item(strHGnummer).ProduktkurzbezeichnerDE
 
 
                                     If strProduktkurzbeschreibung = String.Empty Then

@@ -207,8 +207,8 @@ Partial Public Class Zuordnung_BaristaUno
                                 ' Codes that have no entry in HGKurzbezeichner are left out
                                 ' without a message. If no code matches, strKurztext stays Nothing
                                 ' and the cell is written empty.
-                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(str)) Then
-                                    strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), LanveTec.HGPZKurzbezeichner.Kurzbezeichnung).ProduktkurzbezeichnerDE
+                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(str) Then
+                                    strText = newKurzbezeichner.HGKurzbezeichner(str).ProduktkurzbezeichnerDE
                                     ' In Visual Basic, comparing a string with Nothing by = is
                                     ' also true for "". The first non-empty name therefore starts
                                     ' the list, and later names are joined with "+", for example
@@ -476,8 +476,8 @@ Partial Public Class Zuordnung_BaristaUno
                                 ' disagree.
                                 str = CStr(Convert.ToInt16(WahlAkt.Substring(i * 2, 2)))
                                 If CDbl(str) >= 0 Then
-                                    If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(str)) Then
-                                        strText = CType(newKurzbezeichner.HGKurzbezeichner(Convert.ToString(str)), LanveTec.HGPZKurzbezeichner.Kurzbezeichnung).ProduktkurzbezeichnerDE
+                                    If newKurzbezeichner.HGKurzbezeichner.ContainsKey(str) Then
+                                        strText = newKurzbezeichner.HGKurzbezeichner(str).ProduktkurzbezeichnerDE
                                         If strKurztext = Nothing Then
                                             strKurztext = strText
                                         Else

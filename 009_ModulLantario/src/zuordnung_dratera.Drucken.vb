@@ -549,8 +549,8 @@ Partial Public Class zuordnung_dratera
               For y = 0 To (intAnzahl - 1)
                 strHexSorte = Convert.ToInt16(StrZuordnung.Substring(y * 2, 2)).ToString
                 If strHexSorte >= 0 Then
-                  If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(strHexSorte)) = True Then
-                    strKurzbezeichner = newKurzbezeichner.HGKurzbezeichner.Item(Convert.ToString(strHexSorte)).ProduktkurzbezeichnerDE
+                  If newKurzbezeichner.HGKurzbezeichner.ContainsKey(strHexSorte) = True Then
+                    strKurzbezeichner = newKurzbezeichner.HGKurzbezeichner.Item(strHexSorte).ProduktkurzbezeichnerDE
                     ' strProduktBezeichnung starts as Nothing, and VB treats Nothing as equal to
                     ' String.Empty, so the first name found is taken without a leading "+".
                     ' Numbers missing from HGKurzbezeichner are skipped.
