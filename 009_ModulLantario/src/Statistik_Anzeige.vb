@@ -21,7 +21,7 @@ Partial Public Class Statistik
         Dim Notenwert_MInit As Integer
         Dim Tokenwert_MRück As Integer
         Dim Tokenwert_MInit As Integer
-        Dim Tubeneinzles As Integer
+        Dim Tubensumme As Integer
         Dim zähler As Integer
         Dim Gesamttestverkäufe_Rück As Integer
         Dim Gesamttestverkäufe_Init As Integer
@@ -77,7 +77,7 @@ Partial Public Class Statistik
             intGesamtverkaeufe = 0
             intVerkaeufe = 0
             intLeeranwahlen = 0
-            Tubeneinzles = 0
+            Tubensumme = 0
 
             ' In was für einem Umfeld läuft das Programm
             Steuerungsbezeichnung = m_IData("Steuerung")
@@ -892,13 +892,13 @@ Partial Public Class Statistik
                                 lsvTubenNeu.SubItems.Add(FormatausgabeWährung(CSng(CDbl(TubeninhaltAutomat(i).m_strValue) * CDbl(TubenwertAutomat(i).m_strValue)), _
                                                             IntNachkommastellen, strWährung))
 
-                                Tubeneinzles += Int(CDbl(TubeninhaltAutomat(i).m_strValue) * CDbl(TubenwertAutomat(i).m_strValue))
+                                Tubensumme += Int(CDbl(TubeninhaltAutomat(i).m_strValue) * CDbl(TubenwertAutomat(i).m_strValue))
                             End If
                         End If
                         i += 1
                     Loop Until i > 5
                     If mybool = True Then
-                        txtTubeninhalt.Text = FormatausgabeWährung(Tubeneinzles, IntNachkommastellen, strWährung)
+                        txtTubeninhalt.Text = FormatausgabeWährung(Tubensumme, IntNachkommastellen, strWährung)
                     End If
                     fraTuben.Visible = mybool
                 ElseIf DaTp = WerteLesen_DataType.JournalEintritt Then

@@ -94,9 +94,9 @@ Partial Public Class ZuordnungCis500_14Wahlen
     '-------------------------------------------------------------------------------------------------
     Private Sub Preisanzeige1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Preisanzeige14.Leave, Preisanzeige13.Leave, Preisanzeige12.Leave, Preisanzeige11.Leave, Preisanzeige10.Leave, Preisanzeige9.Leave, Preisanzeige8.Leave, Preisanzeige7.Leave, Preisanzeige6.Leave, Preisanzeige5.Leave, Preisanzeige4.Leave, Preisanzeige3.Leave, Preisanzeige2.Leave, Preisanzeige1.Leave
         Try
-            Dim LXMsg As Integer
+            Dim PreisIndex As Integer
             Dim Zeile As Integer
-            LXMsg = CType(sender.TabIndex, Integer)
+            PreisIndex = CType(sender.TabIndex, Integer)
             ' Price arrays are flat, with a block of 15 slots per level, so TabIndex 3 on level 2
             ' gives index 33. Levels other than 0 to 3 keep offset 0.
             Select Case ErmittleEbene() ' Etage
@@ -109,26 +109,26 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 Case 3
                     Zeile = 45
             End Select
-            LXMsg = LXMsg + Zeile
+            PreisIndex = PreisIndex + Zeile
             ' Only the first checked price option is written: A, then B, then list 1, then list 2.
             If optPreisA.Checked Then
                 ' On Leave the typed PreisText is stored; PreisChange stores Value instead.
-                StrPreis1(LXMsg) = CType(sender.PreisText, String)
+                StrPreis1(PreisIndex) = CType(sender.PreisText, String)
                 If EvaState = newEvaState.Eva6_1 Then
 
                 End If
                 ' CSng throws on text that is not a number; the Catch below reports it and leaves
                 ' the stored price unchanged.
-                DataCompare(Preis1(LXMsg), DeFormatausgabe(CSng(StrPreis1(LXMsg)), intNachkommastellen))
+                DataCompare(Preis1(PreisIndex), DeFormatausgabe(CSng(StrPreis1(PreisIndex)), intNachkommastellen))
             ElseIf optPreisB.Checked Then
-                StrPreis2(LXMsg) = CType(sender.PreisText, String)
-                DataCompare(Preis2(LXMsg), DeFormatausgabe(CSng(StrPreis2(LXMsg)), intNachkommastellen))
+                StrPreis2(PreisIndex) = CType(sender.PreisText, String)
+                DataCompare(Preis2(PreisIndex), DeFormatausgabe(CSng(StrPreis2(PreisIndex)), intNachkommastellen))
             ElseIf optPreisliste1.Checked Then
-                StrPreisListe1(LXMsg) = CType(sender.PreisText, String)
-                DataCompare(PreisListe1(LXMsg), DeFormatausgabe(CSng(StrPreisListe1(LXMsg)), intNachkommastellen))
+                StrPreisListe1(PreisIndex) = CType(sender.PreisText, String)
+                DataCompare(PreisListe1(PreisIndex), DeFormatausgabe(CSng(StrPreisListe1(PreisIndex)), intNachkommastellen))
             ElseIf optPreisliste2.Checked Then
-                StrPreisListe2(LXMsg) = CType(sender.PreisText, String)
-                DataCompare(PreisListe2(LXMsg), DeFormatausgabe(CSng(StrPreisListe2(LXMsg)), intNachkommastellen))
+                StrPreisListe2(PreisIndex) = CType(sender.PreisText, String)
+                DataCompare(PreisListe2(PreisIndex), DeFormatausgabe(CSng(StrPreisListe2(PreisIndex)), intNachkommastellen))
             End If
         Catch exc As Exception
             Fehler.Meldung(Art.Fehler, "", exc.Message, exc.StackTrace)
@@ -137,9 +137,9 @@ Partial Public Class ZuordnungCis500_14Wahlen
     '-------------------------------------------------------------------------------------------------
     Private Sub Preisanzeige1_PreisChange(ByVal Sender As Object) Handles Preisanzeige14.PreisChange, Preisanzeige13.PreisChange, Preisanzeige12.PreisChange, Preisanzeige11.PreisChange, Preisanzeige10.PreisChange, Preisanzeige9.PreisChange, Preisanzeige8.PreisChange, Preisanzeige7.PreisChange, Preisanzeige6.PreisChange, Preisanzeige5.PreisChange, Preisanzeige4.PreisChange, Preisanzeige3.PreisChange, Preisanzeige2.PreisChange, Preisanzeige1.PreisChange
         Try
-            Dim LXMsg As Integer
+            Dim PreisIndex As Integer
             Dim Zeile As Integer
-            LXMsg = CType(Sender.TabIndex, Integer)
+            PreisIndex = CType(Sender.TabIndex, Integer)
             ' Changes while the control is not Aktiv store nothing, but the display check below
             ' still runs.
             If Sender.Aktiv = True Then
@@ -175,7 +175,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                     Case 3
                         Zeile = 45
                 End Select
-                LXMsg = LXMsg + Zeile
+                PreisIndex = PreisIndex + Zeile
                 ' In this mode every Preisanzeige in the panel is written back, the sender
                 ' included, each at its own TabIndex plus the level offset.
                 If boolAllePreiseÄndern = True Then
@@ -214,24 +214,24 @@ Partial Public Class ZuordnungCis500_14Wahlen
                     Next
                 Else
                     If optPreisA.Checked Then
-                        StrPreis1(LXMsg) = CType(Sender.Value, String)
-                        DataCompare(Preis1(LXMsg), DeFormatausgabe(CSng(StrPreis1(LXMsg)), intNachkommastellen))
+                        StrPreis1(PreisIndex) = CType(Sender.Value, String)
+                        DataCompare(Preis1(PreisIndex), DeFormatausgabe(CSng(StrPreis1(PreisIndex)), intNachkommastellen))
                     ElseIf optPreisB.Checked Then
-                        StrPreis2(LXMsg) = CType(Sender.Value, String)
-                        DataCompare(Preis2(LXMsg), DeFormatausgabe(CSng(StrPreis2(LXMsg)), intNachkommastellen))
+                        StrPreis2(PreisIndex) = CType(Sender.Value, String)
+                        DataCompare(Preis2(PreisIndex), DeFormatausgabe(CSng(StrPreis2(PreisIndex)), intNachkommastellen))
                     ElseIf optPreisliste1.Checked Then
-                        StrPreisListe1(LXMsg) = CType(Sender.Value, String)
-                        DataCompare(PreisListe1(LXMsg), DeFormatausgabe(CSng(StrPreisListe1(LXMsg)), intNachkommastellen))
+                        StrPreisListe1(PreisIndex) = CType(Sender.Value, String)
+                        DataCompare(PreisListe1(PreisIndex), DeFormatausgabe(CSng(StrPreisListe1(PreisIndex)), intNachkommastellen))
                     ElseIf optPreisliste2.Checked Then
-                        StrPreisListe2(LXMsg) = CType(Sender.Value, String)
-                        DataCompare(PreisListe2(LXMsg), DeFormatausgabe(CSng(StrPreisListe2(LXMsg)), intNachkommastellen))
+                        StrPreisListe2(PreisIndex) = CType(Sender.Value, String)
+                        DataCompare(PreisListe2(PreisIndex), DeFormatausgabe(CSng(StrPreisListe2(PreisIndex)), intNachkommastellen))
                     End If
                 End If
             End If
             ' The machine display is refreshed only when a selection is active and its Wahlnummer
             ' is the changed price's offset index.
             If Auswahlbetätigt Then
-                If Wahlnummer = LXMsg Then
+                If Wahlnummer = PreisIndex Then
                     DisplayanzeigeAutomat()
                 End If
             End If
@@ -294,22 +294,22 @@ Partial Public Class ZuordnungCis500_14Wahlen
     '-------------------------------------------------------------------------------------------------
     Private Sub Wahleinstellung1_StateChange(ByVal sender As Object, ByVal State As Byte) Handles Wahleinstellung14.StateChange, Wahleinstellung13.StateChange, Wahleinstellung12.StateChange, Wahleinstellung11.StateChange, Wahleinstellung10.StateChange, Wahleinstellung9.StateChange, Wahleinstellung8.StateChange, Wahleinstellung7.StateChange, Wahleinstellung6.StateChange, Wahleinstellung5.StateChange, Wahleinstellung4.StateChange, Wahleinstellung3.StateChange, Wahleinstellung2.StateChange, Wahleinstellung1.StateChange
         Try
-            Dim lngSchach As Integer
-            Dim LXMsg As Integer
-            LXMsg = CType(sender.TabIndex, Integer)
-            lngSchach = ErmittleEbene()
+            Dim intEbene As Integer
+            Dim WahlIndex As Integer
+            WahlIndex = CType(sender.TabIndex, Integer)
+            intEbene = ErmittleEbene()
             ' Maps the control state to a four-character status: 0 gives "0000", 1 gives "1000", 2
             ' gives "0010", 3 gives "0001". Any other state leaves the entry as it was.
             If State = 0 Then
                 ' Status is indexed by level and TabIndex (0 to 13) directly, without the 15-slot
                 ' offset the price arrays use.
-                WahlStatus(lngSchach, LXMsg) = "0000"
+                WahlStatus(intEbene, WahlIndex) = "0000"
             ElseIf State = 3 Then
-                WahlStatus(lngSchach, LXMsg) = "0001"
+                WahlStatus(intEbene, WahlIndex) = "0001"
             ElseIf State = 2 Then
-                WahlStatus(lngSchach, LXMsg) = "0010"
+                WahlStatus(intEbene, WahlIndex) = "0010"
             ElseIf State = 1 Then
-                WahlStatus(lngSchach, LXMsg) = "1000"
+                WahlStatus(intEbene, WahlIndex) = "1000"
             End If
         Catch exc As Exception
             Fehler.Meldung(Art.Fehler, "", exc.Message, exc.StackTrace)
@@ -318,13 +318,13 @@ Partial Public Class ZuordnungCis500_14Wahlen
     '-------------------------------------------------------------------------------------------------
     Private Sub Wahleinstellung1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Wahleinstellung14.Leave, Wahleinstellung13.Leave, Wahleinstellung12.Leave, Wahleinstellung11.Leave, Wahleinstellung10.Leave, Wahleinstellung9.Leave, Wahleinstellung8.Leave, Wahleinstellung7.Leave, Wahleinstellung6.Leave, Wahleinstellung5.Leave, Wahleinstellung4.Leave, Wahleinstellung3.Leave, Wahleinstellung2.Leave, Wahleinstellung1.Leave
         Try
-            Dim LXMsg As Integer
-            Dim lngSchach As Integer
-            LXMsg = CType(sender.tabindex, Integer)
-            lngSchach = ErmittleEbene()
+            Dim WahlIndex As Integer
+            Dim intEbene As Integer
+            WahlIndex = CType(sender.tabindex, Integer)
+            intEbene = ErmittleEbene()
             ' A state change only updates WahlStatus. The value is handed to SperrenWahl when the
             ' control loses focus.
-            DataCompare(SperrenWahl(lngSchach, LXMsg), WahlStatus(lngSchach, LXMsg))
+            DataCompare(SperrenWahl(intEbene, WahlIndex), WahlStatus(intEbene, WahlIndex))
         Catch exc As Exception
             Fehler.Meldung(Art.Fehler, "", exc.Message, exc.StackTrace)
         End Try

@@ -133,7 +133,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                                         New Point(10, 16 + 8 * intDeltaY), New Point(92, 16 + 8 * intDeltaY), New Point(174, 16 + 8 * intDeltaY), New Point(256, 16 + 8 * intDeltaY), New Point(338, 16 + 8 * intDeltaY), _
                                         New Point(10, 16 + 9 * intDeltaY), New Point(92, 16 + 9 * intDeltaY), New Point(174, 16 + 9 * intDeltaY), New Point(256, 16 + 9 * intDeltaY), New Point(338, 16 + 9 * intDeltaY)}
 
-                Dim ZuwahenPoint As Integer = 0
+                Dim ZuwahlIndex As Integer = 0
                 Dim ProduktPoint As Integer = 0
                 Dim y As Integer
                 Dim z As Integer
@@ -156,13 +156,13 @@ Partial Public Class ZuordnungCis500_14Wahlen
                             ' tooltips switch language.
                             rbtn.Text = newKurzbezeichner.HGKurzbezeichner(CStr(rbtn.TabIndex)).ProduktkurzbezeichnerDE
                             rbtn.Size = New Size(82, 34)
-                            rbtn.Location = PointZuwahl(ZuwahenPoint)
+                            rbtn.Location = PointZuwahl(ZuwahlIndex)
                             ' Buttons start disabled. ToolTipSchächte enables main product buttons
                             ' that have text once Auswahlbetätigt is set.
                             rbtn.Enabled = False
                             fraZuwahl.Controls.Add(rbtn)
                             AddHandler rbtn.Click, AddressOf SchachtClick
-                            ZuwahenPoint += 1
+                            ZuwahlIndex += 1
                             y = rbtn.Location.Y
                         Else
                             Dim rbtn As New CheckBox

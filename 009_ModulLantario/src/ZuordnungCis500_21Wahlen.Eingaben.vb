@@ -91,7 +91,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
     Private Sub SchachtClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim SCV As Control
+            Dim ctlFeld As Control
             Dim sender_Neu As System.Windows.Forms.CheckBox
             Dim Summationsschachtzuordnung, VerallgemeinerterWert As String
             Dim SenderChecked As CheckBox
@@ -100,9 +100,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 sender.Backcolor = SystemColors.Control
             ElseIf sender.TabIndex > 14 And sender.TabIndex < 70 Then
                 If ModusExpert = False Then
-                    For Each SCV In fraProdukte.Controls
-                        If TypeOf SCV Is CheckBox Then
-                            SenderChecked = CType(SCV, CheckBox)
+                    For Each ctlFeld In fraProdukte.Controls
+                        If TypeOf ctlFeld Is CheckBox Then
+                            SenderChecked = CType(ctlFeld, CheckBox)
                             'Anzeige Bedingung
                             If SenderChecked.TabIndex <> sender.TabIndex Then
                                 SenderChecked.Checked = False
@@ -118,9 +118,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
             Schachtzuordnung(ErmittleEbene(), Wahlnummer) = "" 'Null setzen für Neuberechnung wichtig!
             VerallgemeinerterWert = ""
 
-            For Each SCV In fraZuwahl.Controls 'Zuwahl ermitteln
-                If TypeOf SCV Is CheckBox Then
-                    sender_Neu = CType(SCV, CheckBox)
+            For Each ctlFeld In fraZuwahl.Controls 'Zuwahl ermitteln
+                If TypeOf ctlFeld Is CheckBox Then
+                    sender_Neu = CType(ctlFeld, CheckBox)
 
                     If sender_Neu.Checked = True Then
                         Summationsschachtzuordnung = String.Format("{0:00}", sender_Neu.TabIndex)
@@ -134,9 +134,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 End If
             Next
 
-            For Each SCV In fraProdukte.Controls 'Produkte ermitteln, mehrere produkte gleichzeitig erlaubt !!!!
-                If TypeOf SCV Is CheckBox Then
-                    sender_Neu = CType(SCV, CheckBox)
+            For Each ctlFeld In fraProdukte.Controls 'Produkte ermitteln, mehrere produkte gleichzeitig erlaubt !!!!
+                If TypeOf ctlFeld Is CheckBox Then
+                    sender_Neu = CType(ctlFeld, CheckBox)
                     If sender_Neu.Checked = True Then
                         Summationsschachtzuordnung = String.Format("{0:00}", sender_Neu.TabIndex)
                         sender_Neu.BackColor = System.Drawing.Color.Yellow

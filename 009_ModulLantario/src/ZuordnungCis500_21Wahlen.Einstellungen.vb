@@ -260,13 +260,13 @@ Partial Public Class ZuordnungCis500_21Wahlen
             Dim AktuelleWahl(1) As String
             Dim I3 As String
             Dim Schacht As Integer
-            Dim SaW As String
-            Dim sbe As Integer
+            Dim Kurztexte As String
+            Dim AnzahlSchaechte As Integer
             Dim Ebene As Integer
             Dim E As Integer
             Dim PText As String
 
-            SaW = ""
+            Kurztexte = ""
             PText = ""
             E = ErmittleEbene()
             Select Case E
@@ -279,8 +279,8 @@ Partial Public Class ZuordnungCis500_21Wahlen
             I3 = Schachtzuordnung(E, Wahlnummer)
             ' Assignment strings are runs of two-digit shaft numbers. For example "0312" gives 2
             ' shafts, 3 and 12. A shaft of 00 is skipped.
-            sbe = Len(I3) / 2
-            For C = 0 To sbe - 1
+            AnzahlSchaechte = Len(I3) / 2
+            For C = 0 To AnzahlSchaechte - 1
                 Schacht = Convert.ToInt16(I3.Substring(C * 2, 2))
                 If Schacht > 0 Then
                     ' The key is the shaft number as plain decimal text without a leading zero, so
@@ -288,10 +288,10 @@ Partial Public Class ZuordnungCis500_21Wahlen
                     If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(Schacht)) Then
                         ' The German short name is used whatever the country code.
                         PText = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(Schacht)).ProduktkurzbezeichnerDE
-                        If SaW = String.Empty Then
-                            SaW = PText
+                        If Kurztexte = String.Empty Then
+                            Kurztexte = PText
                         Else
-                            SaW += "+" & PText
+                            Kurztexte += "+" & PText
                         End If
                     Else
                         If MsgBox("Schachtnummer " + CStr(Schacht) + " ist bei diesem Automaten nicht zulässig!" + vbCrLf + "Soll dieser Schacht entfernt werden?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
@@ -317,7 +317,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 ' Gives the 1-based selection number with two digits, then price A / price B. On
                 ' level 2, Wahlnummer 4 shows "35".
                 AktuelleWahl(0) = String.Format("{0:00}", Int(Wahlnummer + Ebene + 1)) + ":€                              " + String.Format("{0,4:F}", StrPreis1(Wahlnummer + Ebene)) + "/" + String.Format("{0,4:F}", StrPreis2(Wahlnummer + Ebene))
-                AktuelleWahl(1) = SaW
+                AktuelleWahl(1) = Kurztexte
                 txtDisplay.Lines = AktuelleWahl
             End If
 

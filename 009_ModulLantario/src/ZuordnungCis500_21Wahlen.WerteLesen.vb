@@ -128,42 +128,42 @@ Partial Public Class ZuordnungCis500_21Wahlen
                         ' Numbers below 15 or above 70 become addition buttons in fraZuwahl; 15 to
                         ' 70 become product buttons in fraProdukte.
                         If I < 15 Or I > 70 Then
-                            Dim wk As New CheckBox
-                            wk.Appearance = Appearance.Button
-                            wk.ForeColor = Color.Red
-                            wk.TextAlign = ContentAlignment.MiddleCenter
+                            Dim btnZuwahl As New CheckBox
+                            btnZuwahl.Appearance = Appearance.Button
+                            btnZuwahl.ForeColor = Color.Red
+                            btnZuwahl.TextAlign = ContentAlignment.MiddleCenter
                             ' TabIndex carries the product number and is the key into
                             ' HGKurzbezeichner here and in ToolTipSchächte, so it must not be
                             ' renumbered.
-                            wk.TabIndex = I
-                            wk.Text = newKurzbezeichner.HGKurzbezeichner(wk.TabIndex.ToString).ProduktkurzbezeichnerDE
-                            wk.Size = New Size(82, 36)
-                            wk.Location = Anwahlposition(SpaltenzaehlerZuwahl)
-                            wk.Enabled = False
-                            fraZuwahl.Controls.Add(wk)
-                            AddHandler wk.Click, AddressOf SchachtClick
+                            btnZuwahl.TabIndex = I
+                            btnZuwahl.Text = newKurzbezeichner.HGKurzbezeichner(btnZuwahl.TabIndex.ToString).ProduktkurzbezeichnerDE
+                            btnZuwahl.Size = New Size(82, 36)
+                            btnZuwahl.Location = Anwahlposition(SpaltenzaehlerZuwahl)
+                            btnZuwahl.Enabled = False
+                            fraZuwahl.Controls.Add(btnZuwahl)
+                            AddHandler btnZuwahl.Click, AddressOf SchachtClick
                             SpaltenzaehlerZuwahl += 1
-                            ZusatzCheckZuwahl = wk.Location.Y
+                            ZusatzCheckZuwahl = btnZuwahl.Location.Y
                         Else
-                            Dim wk As New CheckBox
-                            wk.Appearance = Appearance.Button
-                            wk.ForeColor = Color.Red
-                            wk.TextAlign = ContentAlignment.MiddleCenter
-                            wk.TabIndex = I
+                            Dim btnProdukt As New CheckBox
+                            btnProdukt.Appearance = Appearance.Button
+                            btnProdukt.ForeColor = Color.Red
+                            btnProdukt.TextAlign = ContentAlignment.MiddleCenter
+                            btnProdukt.TabIndex = I
                             ' Maps the product number to a consecutive code from 0, assigned in
                             ' ascending product order.
                             SelectProduktIndex.Add(I, intWahlCodierung)
                             intWahlCodierung += 1
-                            wk.Text = newKurzbezeichner.HGKurzbezeichner(wk.TabIndex.ToString).ProduktkurzbezeichnerDE
+                            btnProdukt.Text = newKurzbezeichner.HGKurzbezeichner(btnProdukt.TabIndex.ToString).ProduktkurzbezeichnerDE
                             ' Button height equals the row spacing, so product rows sit without
                             ' gaps.
-                            wk.Size = New Size(82, intOffset)
-                            wk.Location = AnwahlpositionZusatzReihe(SpaltenzaehlerProdukte)
-                            wk.Enabled = False
-                            fraProdukte.Controls.Add(wk)
-                            AddHandler wk.Click, AddressOf SchachtClick
+                            btnProdukt.Size = New Size(82, intOffset)
+                            btnProdukt.Location = AnwahlpositionZusatzReihe(SpaltenzaehlerProdukte)
+                            btnProdukt.Enabled = False
+                            fraProdukte.Controls.Add(btnProdukt)
+                            AddHandler btnProdukt.Click, AddressOf SchachtClick
                             SpaltenzaehlerProdukte += 1
-                            ZusatzCheckProdukte = wk.Location.Y
+                            ZusatzCheckProdukte = btnProdukt.Location.Y
                         End If
                     End If
                 Next

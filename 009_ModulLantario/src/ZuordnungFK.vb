@@ -265,7 +265,7 @@ Partial Public Class ZuordnungFK
             '------------------------------------------------------------------------------
             Zähler = (Zähler - 2) / 2
             Dim strSplitZuordnung(Zähler) As String
-            Dim Rersplitemntry As Integer
+            Dim SchachtIndex As Integer
 
 
             For i = 0 To Zähler
@@ -279,11 +279,11 @@ Partial Public Class ZuordnungFK
                 For Each tmpFramectrl In fraSchacht.Controls
                     If TypeOf tmpFramectrl Is CheckBox Then
                         Dim chkCtrl As CheckBox = CType(tmpFramectrl, CheckBox)
-                        Rersplitemntry = Int(strSplitZuordnung(i)) - 1
+                        SchachtIndex = Int(strSplitZuordnung(i)) - 1
 
                         ' Chute n is always the box whose TabIndex is n - 1. This holds only while
                         ' the chute boxes keep TabIndex 0 to 11.
-                        If Rersplitemntry = chkCtrl.TabIndex Then
+                        If SchachtIndex = chkCtrl.TabIndex Then
                             chkCtrl.Checked = True
                             chkCtrl.BackColor = Color.Yellow
                         End If

@@ -55,16 +55,16 @@ Partial Public Class ZuordnungFSSUE
     Private Function strSperren(ByVal Row As Integer) As String
         Dim strOutput As String = "{0}{1}{2}{3}{4}{5}{6}{7}"
         ' The Object array fills the ParamArray of String.Format one slot per placeholder.
-        Dim stSind(7) As Object
-        stSind(0) = Convert.ToInt16(Me.dgvPriceWahl.Item(6, Row).Value)
-        stSind(1) = Convert.ToInt16(Me.dgvPriceWahl.Item(7, Row).Value)
-        stSind(2) = Convert.ToInt16(Me.dgvPriceWahl.Item(8, Row).Value)
-        stSind(3) = Convert.ToInt16(Me.dgvPriceWahl.Item(9, Row).Value)
-        stSind(4) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG5, Row).Value)
-        stSind(5) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG6, Row).Value)
-        stSind(6) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG7, Row).Value)
-        stSind(7) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG8, Row).Value)
-        Return String.Format(strOutput, stSind)
+        Dim Flagwerte(7) As Object
+        Flagwerte(0) = Convert.ToInt16(Me.dgvPriceWahl.Item(6, Row).Value)
+        Flagwerte(1) = Convert.ToInt16(Me.dgvPriceWahl.Item(7, Row).Value)
+        Flagwerte(2) = Convert.ToInt16(Me.dgvPriceWahl.Item(8, Row).Value)
+        Flagwerte(3) = Convert.ToInt16(Me.dgvPriceWahl.Item(9, Row).Value)
+        Flagwerte(4) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG5, Row).Value)
+        Flagwerte(5) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG6, Row).Value)
+        Flagwerte(6) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG7, Row).Value)
+        Flagwerte(7) = Convert.ToInt16(Me.dgvPriceWahl.Item(COLUMN_FLAG8, Row).Value)
+        Return String.Format(strOutput, Flagwerte)
     End Function
 #End Region
 

@@ -61,7 +61,7 @@ Partial Public Class ZuordnungFSSUE
         Dim Anzahl As String, sec As String
         Dim nof_bytes As Long
         Dim iniPath As String
-        Dim vm As System.IO.FileInfo
+        Dim iniDatei As System.IO.FileInfo
         Dim shortpath As String
         Dim j As Integer
         Dim i1 As Integer
@@ -88,8 +88,8 @@ Partial Public Class ZuordnungFSSUE
                 End If
             End If
 
-            vm = New System.IO.FileInfo(INI_FILE)
-            shortpath = vm.FullName
+            iniDatei = New System.IO.FileInfo(INI_FILE)
+            shortpath = iniDatei.FullName
 
             Nachkommastellen = m_IData("Nachkommastellen")
             Währung = m_IData("Waehrung")
@@ -256,19 +256,19 @@ Partial Public Class ZuordnungFSSUE
                     Next
                 Next
                 If buttonClicked Then
-                    Dim lm As String = Motorliste(k).m_strValue
+                    Dim restMotoren As String = Motorliste(k).m_strValue
                     Dim content As String = CStr(k + 1 + m_IData.m_Offset)
                     ' Each motor entry is read as a run of two-digit motor numbers, so "0304" adds
                     ' this selection to MoWa(3) and MoWa(4). A value of odd length makes Substring
                     ' throw, which ends the whole load in the Catch below.
-                    Do While lm <> "" 'Verteilung der einzelenen Motoren auf mehrere Platznummern
+                    Do While restMotoren <> "" 'Verteilung der einzelenen Motoren auf mehrere Platznummern
                         ' Motor numbers above those on the buttons still get a list, so the index
                         ' below stays in range.
-                        While CDbl(lm.Substring(0, 2)) >= MoWa.Count
+                        While CDbl(restMotoren.Substring(0, 2)) >= MoWa.Count
                             MoWa.Add(New ArrayList) 'Erzeugung einer neuen Motornummer (auch wenn es diese Motornummer im Automaten nicht gibt)
                         End While
-                        MoWa(CInt(lm.Substring(0, 2))).Add(content)
-                        lm = lm.Remove(0, 2)
+                        MoWa(CInt(restMotoren.Substring(0, 2))).Add(content)
+                        restMotoren = restMotoren.Remove(0, 2)
                     Loop
                 End If
 

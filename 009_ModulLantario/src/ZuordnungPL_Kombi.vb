@@ -533,16 +533,16 @@ Partial Public Class ZuordnungPL_Kombi
 
     Private Sub cmdweitere_Click(sender As Object, e As System.EventArgs) Handles cmdweitere.Click
 
-        Dim zustzliche_zeile As String
+        Dim neueBezeichnung As String
         Dim zustzliche_zeile_index As Integer
         Try
-            zustzliche_zeile = InputBox("Neue Bezeichnung für die Wahl" & Wahlnummer + 31 & " eingeben:", "Eingabe der Wahlbezeichnung")
+            neueBezeichnung = InputBox("Neue Bezeichnung für die Wahl" & Wahlnummer + 31 & " eingeben:", "Eingabe der Wahlbezeichnung")
 
             ' InputBox returns an empty string on Cancel as well, so the name stays unchanged in
             ' both cases.
-            If Not (zustzliche_zeile = "") Then                                                    'Textfeld nicht leer 
+            If Not (neueBezeichnung = "") Then                                                    'Textfeld nicht leer 
                 RadioButtonsZurücksetzen()
-                Bezeichnung(Wahlnummer) = zustzliche_zeile
+                Bezeichnung(Wahlnummer) = neueBezeichnung
                 If Not Bezeichnung(Wahlnummer).IndexOf("&"c) = -1 Then
                     zustzliche_zeile_index = Bezeichnung(Wahlnummer).IndexOf("&"c)
                     ' Only the first & is doubled so the label and the button show it literally.

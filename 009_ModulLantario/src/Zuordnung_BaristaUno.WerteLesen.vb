@@ -295,7 +295,7 @@ Partial Public Class Zuordnung_BaristaUno
     End Sub
     Private Sub DefaultDisplayBezeichnungen()
         Try
-            Dim Bytein As String = String.Empty
+            Dim HGBezeichnung As String = String.Empty
             Dim intVon As Integer
             If CountryCode = "Deutsch" Then
                 intVon = 0
@@ -330,9 +330,9 @@ Partial Public Class Zuordnung_BaristaUno
 
                             If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(prodGruppe)) Then
                                 If CountryCode = "Deutsch" Then
-                                    Bytein = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungDE
+                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungDE
                                 Else
-                                    Bytein = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungEN
+                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungEN
                                 End If
                             End If
 
@@ -341,20 +341,20 @@ Partial Public Class Zuordnung_BaristaUno
                             ' needs a yes. Otherwise it is taken without asking.
                             If DataTyp = Data_Type.FILE Or DataTyp = Data_Type.RECEIVED Then
                                 If CountryCode = "Deutsch" Then
-                                    If MsgBox("Für Wahl " & CStr(i + 1) & " ist kein Produkttext enthalten! " & vbCr & "Soll hier der Defaulttext '" & Bytein & "' eingesetzt werden?", _
+                                    If MsgBox("Für Wahl " & CStr(i + 1) & " ist kein Produkttext enthalten! " & vbCr & "Soll hier der Defaulttext '" & HGBezeichnung & "' eingesetzt werden?", _
                                            MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                        StrDisplaybezeichnung(i) = Bytein
+                                        StrDisplaybezeichnung(i) = HGBezeichnung
                                         defaultTexteErsetzt = True
                                     End If
                                 Else
-                                    If MsgBox("For selection " & CStr(i + 1) & " is not product text available!" & vbCr & "Should be used here the Defaulttext '" & Bytein & "'?", _
+                                    If MsgBox("For selection " & CStr(i + 1) & " is not product text available!" & vbCr & "Should be used here the Defaulttext '" & HGBezeichnung & "'?", _
                                            MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                        StrDisplaybezeichnung(i) = Bytein
+                                        StrDisplaybezeichnung(i) = HGBezeichnung
                                         defaultTexteErsetzt = True
                                     End If
                                 End If
                             Else
-                                StrDisplaybezeichnung(i) = Bytein
+                                StrDisplaybezeichnung(i) = HGBezeichnung
                                 defaultTexteErsetzt = True
                             End If
                         Else

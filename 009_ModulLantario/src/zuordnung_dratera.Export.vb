@@ -216,22 +216,22 @@ Partial Public Class zuordnung_dratera
     End Sub
 
     Private Sub Einstellungen_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Einstellungen.VisibleChanged
-        Dim strad As String
+        Dim Antwort As String
         Dim ex As Exception
         Try
-            strad = ""
+            Antwort = ""
             If Einstellungen.Visible Then
                 ' The prompt appears only when blocked times are "0". Any other value leaves the
                 ' page as it is.
                 If SperrzeitenAktiv.m_strValue = "0" Then 'Sperrzeiten abgeschaltet
-                    ' Only German and English get a prompt. For any other CountryCode strad stays
+                    ' Only German and English get a prompt. For any other CountryCode Antwort stays
                     ' empty and nothing is changed.
                     If CountryCode = "Deutsch" Then
-                        strad = MyMsg("Die Einstellungen können nur bearbeitet werden, wenn die Sperrzeiten im Installationsmenü auf 1(ein) gestellt werden!Sollen die Sperrzeiten jetzt auf 1(ein) gestellt werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                        Antwort = MyMsg("Die Einstellungen können nur bearbeitet werden, wenn die Sperrzeiten im Installationsmenü auf 1(ein) gestellt werden!Sollen die Sperrzeiten jetzt auf 1(ein) gestellt werden?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
                     ElseIf CountryCode = "Englisch" Then
-                        strad = MyMsg("The settings can only be processed, if the blocked times in the installation menu are set on 1(on)!Set blocked times to 1(on)?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
+                        Antwort = MyMsg("The settings can only be processed, if the blocked times in the installation menu are set on 1(on)!Set blocked times to 1(on)?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
                     End If
-                    If strad = vbYes Then
+                    If Antwort = vbYes Then
                         ' The modified flag marks the value so it is written back. If the user
                         ' answers No, Enabled is not touched here.
                         SperrzeitenAktiv.m_bModified = True
