@@ -1,7 +1,7 @@
 Imports BasisModul
 Imports Xunit
 
-' Issue 13: a price changed on the SC20 screen reaches the data set in the stored unit.
+' A price changed on the SC20 screen reaches the data set in the stored unit.
 Partial Public Class DialogsTests
 
     <Fact>
