@@ -1,5 +1,5 @@
 // Stands in for the commercial C1.C1Excel library (C1XLBook and its XL* types), which no
-// package registry serves. It holds only the members that 009_ModulLantario's Excel exports
+// package registry serves. It holds only the members that ModulLantario's Excel exports
 // call and hands the book on to NPOI (HSSF) to write a real .xls file on Save.
 // Sizes (column widths, picture place and size) are in twips, as the callers give them.
 using System;

@@ -1,5 +1,5 @@
 // Stands in for the interface drivers that BasisModul.CTransfer loads by Protocoll.Assembly/Class
-// (serial/modem IntfRemote, the native EOP driver of 005, IrDA, USB) and for the vending machine behind
+// (serial/modem IntfRemote, the native EOP driver of IntfEop, IrDA, USB) and for the vending machine behind
 // them. The machine's data is the .dts text in the file <m_strDataPath>\<DataFile of the ini section,
 // default machine.dts>; the data folder is the line to the machine: while it is missing nothing answers.
 // Like the real drivers it reports only through window messages to CTransfer.m_HWndStatus (the Monitor).
