@@ -51,8 +51,6 @@ namespace BasisModul
 		private CTransfer	m_transfer;        
     private System.ComponentModel.IContainer components = null;
 
-		private bool	m_bSaveFailed;			// letzter saveData-Aufruf ist mit Fehler abgebrochen
-
 		// Konstruktor
 		public BasisDialog()
 		{
@@ -285,7 +283,7 @@ namespace BasisModul
 
 		
 		// Daten in Datei speichern
-        public void saveData(bool i_bOpenDialog, bool i_bModifiedOnly)
+        public bool saveData(bool i_bOpenDialog, bool i_bModifiedOnly)
 		{
 			try
 			{
@@ -323,10 +321,11 @@ namespace BasisModul
 			catch(Exception e)
 			{
 				// Any failure, including one from the prompt or the file dialog, is reported and
-				// noted in m_bSaveFailed.
-				m_bSaveFailed = true;
+				// returns false.
 				Fehler.Meldung(Fehler.Art.SOFTWAREFEHLER, "DTSSchreibFehler", e.Message, e.StackTrace);
+				return false;
 			}
+			return true;
 		}
 
 		// Datenanzeige
@@ -548,9 +547,7 @@ namespace BasisModul
 							// Cleared before saving so that running read and write threads see the
 							// form closing. A failed save is reported, and the window stays open.
 							m_bActive = false;
-							m_bSaveFailed = false;
-							saveData(false, false);
-							if (m_bSaveFailed)
+							if (!saveData(false, false))
 							{
 								m_bActive = true;
 								e.Cancel = true;
