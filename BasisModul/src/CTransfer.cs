@@ -100,15 +100,7 @@ namespace BasisModul
 			}
 			catch(System.Exception e){
 				FehlerMeldung.Fehler.Meldung (FehlerMeldung.Fehler.Art.ERROR,"EmpfangsFehler", e.Message, e.StackTrace);	
-				try{
-					intfDll.GetType().GetMethod("close").Invoke(intfDll, null);
-				}
-				catch(System.Exception){
-				}
-				// The receive never started: the frame's receive, transmit and interface boxes are free again.
-				m_bTransmitting = false;
-				m_dialog.TransmittingBox.Hide();
-				updateMenuState();
+				closeAfterError();
 			}
 		
 		}
@@ -346,13 +338,7 @@ namespace BasisModul
 			}
 			catch(System.Exception e){
 				FehlerMeldung.Fehler.Meldung (FehlerMeldung.Fehler.Art.ERROR,"SendeFehler", e.Message, e.StackTrace);	
-				try{
-					intfDll.GetType().GetMethod("close").Invoke(intfDll, null);
-				}
-				catch(System.Exception){
-				}
-				m_bTransmitting = false;
-				updateMenuState();
+				closeAfterError();
 				return;
 			}
 		}
@@ -453,6 +439,20 @@ namespace BasisModul
 				}
 			}
 		}
+		// A receive or transmit that threw never started: the driver is closed, where it was opened,
+		// and the frame's receive, transmit and interface boxes are free again.
+		private void closeAfterError()
+		{
+			try{
+				intfDll.GetType().GetMethod("close").Invoke(intfDll, null);
+			}
+			catch(System.Exception){
+			}
+			m_bTransmitting = false;
+			m_dialog.TransmittingBox.Hide();
+			updateMenuState();
+		}
+
 		///////////////////////////////////////////////////////////////////
 		public void updateMenuState()
 		{ 
