@@ -64,7 +64,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 myheader &= " (Evadts 5.0)"
                 ' These are offsets from the left edge for the number, name, short names, first
                 ' price, second price and status columns.
-                arrxpos = {0, 60, 210, 410, 485, 560}
+                arrxpos = {0, MaxWahl, 210, 410, 485, 560}
             Else
                 ' Version 6.1 has seven columns: a price plus two price lists, where version 5.0
                 ' has two prices. The table therefore moves 10 units left, with offsets for
