@@ -84,7 +84,7 @@ Partial Public Class HGPZKurzbezeichner
       {"38" , "cCOMg", "EI7l", "ChocoMilk", "ChocoMilk", "38"}, _
       {"39", "TEE1", "TEA1", "Tee", "Tee", "31"}, _
       {"40", "TE1g", "TE1l", "Tee", "Tee", "31"}, _
-      {"41", "cTEE1", "I_TE", "Eistee", "Eistee", "18"}, _
+      {"41", "cTEE1", "I_TE", "Eistee", "Eistee", "28"}, _
       {"42", "cTE1g", "ITEl", "Eistee", "Eistee", "28"}}
       ''' <summary>
       ''' No initializer, so this stays Nothing until assigned. Callers must check for Nothing
