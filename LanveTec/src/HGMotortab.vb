@@ -762,7 +762,7 @@ Public Class HGMotortab
                                        {"MOTORE", "013", "#PT5", "Produkt 5", "Product 5", "010", "060", "029"}, _
                                        {"MOTORE", "014", "#PT6", "Produkt 6", "Product 6", "010", "030", "050"}, _
                                        {"MOTORE", "015", "#PT7", "Produkt 7", "Product 7", "010", "025", "038"}, _
-                                       {"MOTORE", "016", "#PT7", "Produkt 8", "Product 8", "010", "020", "072"}, _
+                                       {"MOTORE", "016", "#PT8", "Produkt 8", "Product 8", "010", "020", "072"}, _
                                        {"VENTILE", "020", "#PT1", "Ventil 1", "Valve 1", "000", "114", "100"}, _
                                        {"VENTILE", "021", "#PT2", "Ventil 2", "Valve 2", "000", "114", "100"}, _
                                        {"VENTILE", "022", "#PT3", "Ventil 3", "Valve 3", "000", "114", "100"}, _
