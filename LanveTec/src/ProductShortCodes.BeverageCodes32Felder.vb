@@ -64,9 +64,8 @@ Partial Public Class HGPZKurzbezeichner
         ''' </summary>
         Public Class Variante8404
             ''' <summary>
-            ''' This table has 42 rows. The slot values 23 and 24 occur twice, once for CAP1/CP1g
-            ''' and once for CAP3/CP3g. A lookup by slot that stops at the first match never reaches
-            ''' the second pair.
+            ''' This table has 42 rows. CAP1/CP1g use slots 23 and 24, and CAP3/CP3g use slots 39
+            ''' and 40.
             ''' </summary>
             Public PZFeld(,) As String = {{"15", "CAF1", "COF1", "Kaffee", "Kaffee", "13"}, _
                                            {"16", "CA1g", "CO1l", "Kaffee", "Kaffee", "13"}, _
@@ -92,8 +91,8 @@ Partial Public Class HGPZKurzbezeichner
                                            {"36", "BOUg", "SOUl", "Suppe", "Suppe", "16"}, _
                                            {"37", "BOU2", "SOU2", "Suppe", "Suppe", "16"}, _
                                            {"38", "BO2g", "SO2l", "Suppe", "Suppe", "16"}, _
-                                           {"23", "CAP3", "CAP3", "Cappuccino", "Cappuccino", "20"}, _
-                                           {"24", "CP3g", "CP3l", "Cappuccino", "Cappuccino", "20"}, _
+                                           {"39", "CAP3", "CAP3", "Cappuccino", "Cappuccino", "20"}, _
+                                           {"40", "CP3g", "CP3l", "Cappuccino", "Cappuccino", "20"}, _
                                            {"41", "CAL2", "CAL2", "Cafe au l.", "Cafe au l.", "21"}, _
                                            {"42", "CL2g", "CL2l", "Cafe au l.", "Cafe au l.", "21"}, _
                                            {"43", "ESC2", "EXC2", "Esp.Choc", "Esp.Choc", "39"}, _
