@@ -43,7 +43,7 @@ Partial Public Class HGPZKurzbezeichner
                 PZFeld(20, 0) = "35" : PZFeld(20, 1) = "MIL" : PZFeld(20, 2) = "MIL" : PZFeld(20, 3) = "Milch" : PZFeld(20, 4) = "Milch" : PZFeld(20, 5) = "48"
                 PZFeld(21, 0) = "36" : PZFeld(21, 1) = "MILg" : PZFeld(21, 2) = "MILl" : PZFeld(21, 3) = "Milch" : PZFeld(21, 4) = "Milch" : PZFeld(21, 5) = "48"
                 PZFeld(22, 0) = "37" : PZFeld(22, 1) = "MLT" : PZFeld(22, 2) = "MLT" : PZFeld(22, 3) = "Milch" : PZFeld(22, 4) = "Milch" : PZFeld(22, 5) = "30"
-                PZFeld(23, 0) = "38" : PZFeld(23, 1) = "MILg" : PZFeld(23, 2) = "MILl" : PZFeld(23, 3) = "Milch" : PZFeld(23, 4) = "Milch" : PZFeld(23, 5) = "30"
+                PZFeld(23, 0) = "38" : PZFeld(23, 1) = "MLTg" : PZFeld(23, 2) = "MLTl" : PZFeld(23, 3) = "Milch" : PZFeld(23, 4) = "Milch" : PZFeld(23, 5) = "30"
                 PZFeld(24, 0) = "39" : PZFeld(24, 1) = "AMI" : PZFeld(24, 2) = "AMI" : PZFeld(24, 3) = "Americano" : PZFeld(24, 4) = "Americano" : PZFeld(24, 5) = "47"
                 PZFeld(25, 0) = "40" : PZFeld(25, 1) = "AMIg" : PZFeld(25, 2) = "AMIl" : PZFeld(25, 3) = "Americano" : PZFeld(25, 4) = "Americano" : PZFeld(25, 5) = "47"
                 PZFeld(26, 0) = "41" : PZFeld(26, 1) = "HW" : PZFeld(26, 2) = "HW" : PZFeld(26, 3) = "H.-Wasser" : PZFeld(26, 4) = "H.-Wasser" : PZFeld(26, 5) = "17"
