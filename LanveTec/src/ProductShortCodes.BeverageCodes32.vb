@@ -28,7 +28,7 @@ Partial Public Class HGPZKurzbezeichner
                                                     {"78", "CD2", "CD2", "Becherwerk 2", "Cup dispenser 2", "78"}, _
                                                     {"79", "CD1", "CD1", "Becherwerk 1", "Cup dispenser 1", "79"}, _
                                                     {"80", "UM2", "UM2", "Umschalt 2", "Chr over 2", "49"}, _
-                                                    {"81", "LID", "LID", "Becherdeckelspender", "Becherdeckelspender", "81"}}
+                                                    {"81", "LID", "LID", "Becherdeckelspender", "Cup lid dispenser", "81"}}
 
         ''' <summary>
         ''' Holds the hot and cold drink tables for this variant. Both are built anew in each

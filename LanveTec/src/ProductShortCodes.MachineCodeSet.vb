@@ -112,7 +112,7 @@ Partial Public Class HGPZKurzbezeichner
 			' UM2 on channel 80 has display order 49, not 80 like the other rows from 75 upward.
 			SelectionTable(17, 0) = "80" : SelectionTable(17, 1) = "UM2" : SelectionTable(17, 2) = "UM2" : SelectionTable(17, 3) = "Umschalt 2" : SelectionTable(17, 4) = "Chr over 2" : SelectionTable(17, 5) = "49"
 			' This is row index 18, equal to MAXANZMOTORE, so the table is full.
-			SelectionTable(18, 0) = "81" : SelectionTable(18, 1) = "LID" : SelectionTable(18, 2) = "LID" : SelectionTable(18, 3) = "Becherdeckelspender" : SelectionTable(18, 4) = "Becherdeckelspender" : SelectionTable(18, 5) = "81"
+			SelectionTable(18, 0) = "81" : SelectionTable(18, 1) = "LID" : SelectionTable(18, 2) = "LID" : SelectionTable(18, 3) = "Becherdeckelspender" : SelectionTable(18, 4) = "Cup lid dispenser" : SelectionTable(18, 5) = "81"
 		End Sub
 
 		''' <summary>
