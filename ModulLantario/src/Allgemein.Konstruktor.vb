@@ -58,15 +58,15 @@ Partial Public Class Allgemein
     Public Sub New()
         Dim kultur As Globalization.CultureInfo
 
-        ' The UI culture name is usually specific, such as "de-DE", and is then stored unchanged.
+        ' The UI culture name is usually specific, such as "de-DE"; its language decides the mapping.
         kultur = Thread.CurrentThread.CurrentUICulture
         CountryCode = kultur.Name
 
-        ' Only the exact neutral names "de" and "en" are turned into "Deutsch" or "Englisch". Any
-        ' other name, including regional ones, is left in CountryCode as it is.
-        If CountryCode = "de" Then
+        ' Any German or English culture, neutral or regional, is turned into "Deutsch" or "Englisch".
+        ' Any other name is left in CountryCode as it is.
+        If kultur.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf kultur.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 
@@ -80,12 +80,12 @@ Partial Public Class Allgemein
 		If disposing Then
             If Not (Me.ParentForm Is Nothing) Then
                 obj = Me.ParentForm
-                If Not components Is Nothing Then
-                    components.Dispose()
-                End If
             End If
-            MyBase.Dispose(disposing)
+            If Not components Is Nothing Then
+                components.Dispose()
+            End If
         End If
+        MyBase.Dispose(disposing)
 	End Sub
 
     'Allgemein
