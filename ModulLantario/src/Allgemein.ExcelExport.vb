@@ -19,9 +19,10 @@ Partial Public Class Allgemein
   ''' cannot tell whether the export succeeded.
   ''' </summary>
   Public Sub ExportOnExcel()
+    Dim Fortschritt As Status = Nothing
     Try
       Dim lngZeile As Integer
-      Dim Fortschritt As New Status
+      Fortschritt = New Status
       Dim excelBuch As C1XLBook = New C1XLBook()
       Dim styleHeader1 As XLStyle = New XLStyle(excelBuch)
       Dim styleTitel1 As XLStyle = New XLStyle(excelBuch)
@@ -77,10 +78,7 @@ Partial Public Class Allgemein
         Dim xlFileInfo As System.IO.FileInfo = New IO.FileInfo(SaveFileDialog1.FileName)
         Dim path As String = SaveFileDialog1.FileName
         ' The user has already confirmed the overwrite through OverwritePrompt. The old file is
-        ' removed before the new book is written to the same path.
-        If System.IO.File.Exists(path) = True Then
-          Call System.IO.File.Delete(path)
-        End If
+        ' removed only after the new book has been written next to it.
         ' The folder is remembered as soon as a file is chosen, before the sheet is built. A later
         ' failure still changes the folder offered next time.
         ExcelpfadKonfiguration = xlFileInfo.DirectoryName
@@ -286,7 +284,12 @@ Partial Public Class Allgemein
         Fortschritt.prgStatus.Value += 10
         ' Lets the progress window repaint before the blocking save call.
         System.Windows.Forms.Application.DoEvents()
-        excelBuch.Save(path)
+        Dim tmpPath As String = path & ".tmp" & xlFileInfo.Extension
+        excelBuch.Save(tmpPath)
+        If System.IO.File.Exists(path) = True Then
+          Call System.IO.File.Delete(path)
+        End If
+        System.IO.File.Move(tmpPath, path)
         Fortschritt.Close()
         '------------------------------------------------------------------------------
         ' Erfolgsmeldung
@@ -296,6 +299,9 @@ Partial Public Class Allgemein
     Catch ex As Exception
       ' Covers everything from the dialog to the save, including a failed write to the chosen
       ' path.
+      If Fortschritt IsNot Nothing Then
+        Fortschritt.Close()
+      End If
       Fehler.Meldung(Fehler.Art.Produktion, "ExcelFehler", ex.Message, ex.StackTrace)
     End Try
   End Sub
