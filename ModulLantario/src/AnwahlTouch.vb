@@ -51,6 +51,7 @@ Partial Public Class AnwahlTouch
             Select Case _State
                 Case 0
                     Me.txtAnwahl.Visible = True
+                    Me.txtAnwahl.Enabled = True
 
                 Case 1
                     Me.Preisanzeige1.Visible = True
@@ -108,9 +109,9 @@ Partial Public Class AnwahlTouch
             If Me._Checked Then
                 ' Reapply the highlight colour, because hovering may have brightened the text box
                 ' away from the tile colour.
-                Me.txtAnwahl.BackColor = Color.YELLOW
+                Me.txtAnwahl.BackColor = If(_State = 4, Color.GreenYellow, Color.YELLOW)
             Else
-                Me.txtAnwahl.BackColor = System.Drawing.SystemColors.ControlLight
+                Me.txtAnwahl.BackColor = If(_State = 4, SystemColors.Control, System.Drawing.SystemColors.ControlLight)
             End If
         End Set
     End Property
