@@ -22,8 +22,8 @@ Partial Public Class Anwahl_Sigusto32
     Public Event SetReset As newSetReset
     Private _Textanzeige As String
     ''' <summary>
-    ''' Wahl is zero-based. Entry k holds the text for selection k + 1 as long as each button's
-    ''' TabIndex equals its WahlAIndex.
+    ''' Wahl is zero-based. Entry k holds the text for selection k + 1, looked up through each
+    ''' button's WahlAIndex.
     ''' </summary>
     Public Structure newWahltexte
         Dim Wahl() As String
@@ -122,19 +122,17 @@ Partial Public Class Anwahl_Sigusto32
             Return _Wahltexte
         End Get
         Set(ByVal Value As newWahltexte)
-            ' There is no Try here. A Nothing array, or one shorter than 32 entries (33 while
-            ' Wahl16 holds TabIndex 32), throws to the caller after earlier buttons in the loop
-            ' are already updated.
+            ' There is no Try here. A Nothing array, or one shorter than 32 entries, throws to the
+            ' caller after earlier buttons in the loop are already updated.
             _Wahltexte = Value
             For Each C As Control In pnlWahl.Controls
                 If TypeOf C Is Wahl_Sigusto32 Then
                     With CType(C, Wahl_Sigusto32)
-                        ' Texts are taken by the button's current TabIndex, which starts equal to
-                        ' WahlAIndex and is overwritten by the click handlers. With TabIndex 1,
-                        ' Wahl(0) goes to A and Wahl(1) to B; with TabIndex 2 after a B click,
-                        ' Wahl(1) and Wahl(2) are used.
-                        .txtWahlA.Text = _Wahltexte.Wahl(.TabIndex - 1)
-                        .txtWahlB.Text = _Wahltexte.Wahl(.TabIndex)
+                        ' Texts are taken by the button's WahlAIndex, which the click handlers do
+                        ' not change. With WahlAIndex 1, Wahl(0) goes to A and Wahl(1) to B; with
+                        ' 31 on Wahl16, Wahl(30) and Wahl(31) are used.
+                        .txtWahlA.Text = _Wahltexte.Wahl(.WahlAIndex - 1)
+                        .txtWahlB.Text = _Wahltexte.Wahl(.WahlAIndex)
                     End With
                 End If
             Next
@@ -239,6 +237,7 @@ Wahl12.PreisBLeave, Wahl13.PreisBLeave, Wahl14.PreisBLeave, Wahl15.PreisBLeave, 
         Try
             RaiseEvent PreisBLeave(Sender)
         Catch ex As Exception
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Hinweis, "SetPreisChange", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
