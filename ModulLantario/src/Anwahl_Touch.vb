@@ -382,13 +382,14 @@ Partial Public Class Anwahl_Touch
             Return _Wahltexte
         End Get
         Set(ByVal Value As newWahltexte)
-            ' Only buttons on pnlWahlen are updated, each from Wahl(TabIndex - 1). Wahl must hold
-            ' that index for every button there, and no exception is caught here.
+            ' Only buttons on pnlWahlen are updated, each from Wahl(TabIndex); the page-switch button
+            ' in State 4 is skipped. Wahl must hold that index for every other button there, and no
+            ' exception is caught here.
             _Wahltexte = Value
             For Each Ctrl As Control In pnlWahlen.Controls
                 If TypeOf Ctrl Is AnwahlTouch Then
                     Dim MyAnwahl As AnwahlTouch = CType(Ctrl, AnwahlTouch)
-                    MyAnwahl.Anwahltext = _Wahltexte.Wahl(MyAnwahl.TabIndex - 1)
+                    If MyAnwahl.State <> 4 Then MyAnwahl.Anwahltext = _Wahltexte.Wahl(MyAnwahl.TabIndex)
                 End If
             Next
         End Set
@@ -560,7 +561,7 @@ Partial Public Class Anwahl_Touch
     Private Function ReadIniFileBolean(ByVal IniFile As String, ByVal Header As String, ByVal Section As String, ByVal Schlüssel As String) As Boolean
         Try
             Dim result As String = ReadIniFileString(IniFile, Header, Section, Schlüssel)
-            If result = "True" Then
+            If result = "true" Then
                 Return True
             Else
                 Return False
@@ -805,6 +806,14 @@ Partial Public Class Anwahl_Touch
                 ' meanwhile. The button is re-enabled only after this returns.
                 process.WaitForExit()
             End If
+            ' A pipe thread still waiting a second after the editor exited got no second
+            ' connection. Its pipe is taken from the field and closed, which ends the wait
+            ' unreported and frees the pipe instance.
+            If Not nt.Join(1000) AndAlso pipeServer IsNot Nothing Then
+                Dim wartend As System.IO.Pipes.NamedPipeServerStream = pipeServer
+                pipeServer = Nothing
+                wartend.Dispose()
+            End If
             cmdSieDesigner.Enabled = True
             Me.Refresh()
         Catch ex As Exception
@@ -874,7 +883,9 @@ Partial Public Class Anwahl_Touch
             pipeServer.Disconnect()
             pipeServer.Dispose()
         Catch ex As Exception
-            Call FehlerMeldung.Fehler.Meldung(0, "createPipeServer", ex.Message, ex.StackTrace)
+            If pipeServer IsNot Nothing Then Call FehlerMeldung.Fehler.Meldung(0, "createPipeServer", ex.Message, ex.StackTrace)
+        Finally
+            If pipeServer IsNot Nothing Then pipeServer.Dispose()
         End Try
     End Sub
 
