@@ -168,9 +168,10 @@ Partial Public Class AutomatenspezifischCis500
                         ' The section visibility is reset here to a common default before the
                         ' Select Case below. Each machine type then only switches what differs
                         ' from it. Without the reset, a type shown earlier would leave its frames
-                        ' visible or hidden. fraZusatz and fraBecherwerk are not part of this
-                        ' reset and depend on the Case branches alone.
+                        ' visible or hidden. fraZusatz is not part of this
+                        ' reset and depends on the Case branches alone.
                         fraKaltzirkulation.Visible = False
+                        fraBecherwerk.Visible = True
                         pnlVentil.Visible = False
                         fraTemp2.Visible = False
                         Label43.Visible = False
