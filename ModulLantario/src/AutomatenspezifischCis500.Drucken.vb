@@ -43,6 +43,10 @@ Partial Public Class AutomatenspezifischCis500
             ' bottom margin.
             y = topMargin
             ' The fonts are stored in fields and created anew for every page.
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
             printFont = New System.Drawing.Font("Arial", 10)
             ÜberschriftFont = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold Or FontStyle.Underline)
             ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold Or FontStyle.Underline)
