@@ -22,9 +22,10 @@ Partial Public Class AutomatenspezifischCis500
         ' heating times and days) when Automat is visible, otherwise the general settings.
         ' Column 0 holds captions and column 1 the values. Any exception is passed to
         ' Fehler.Meldung with its stack trace and message.
+        Dim FindeStatus As Status = Nothing
         Try
             'Status Fenster anlegen
-            Dim FindeStatus As New Status()
+            FindeStatus = New Status()
 
             ' Book und Sheets erzeugen
             Dim Book As New C1XLBook()
@@ -497,6 +498,9 @@ Partial Public Class AutomatenspezifischCis500
         Catch ex As Exception
             ' Also catches dialog and delete failures, so every error goes to the same message
             ' instead of leaving the method.
+            If FindeStatus IsNot Nothing Then
+                FindeStatus.Close()
+            End If
             Fehler.Meldung(Fehler.Art.FehlerAnzeigen, "ExcelFehler", ex.StackTrace, ex.Message)
         End Try
     End Sub
