@@ -362,10 +362,12 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenA.Items.Count - 1 'bei 8 Bit
                 ' Item i is checked when bit i of the stored number is set. For example, 5 checks
                 ' items 0 and 2. ClearSelected only removes the selection and leaves check marks
-                ' as they are, and this loop only ever sets marks. A non-numeric value makes CLng
+                ' as they are, so this loop sets or clears every mark. A non-numeric value makes CLng
                 ' throw and ends the whole load.
                 If CLng(strSondereinstellungenA) And CLng(2 ^ i) Then
                     clbSondereinstellungenA.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenA.SetItemChecked(i, False)
                 End If
             Next
 
@@ -375,6 +377,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenB.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenB) And CLng(2 ^ i) Then
                     clbSondereinstellungenB.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenB.SetItemChecked(i, False)
                 End If
             Next
 
@@ -384,6 +388,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenC.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenC) And CLng(2 ^ i) Then
                     clbSondereinstellungenC.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenC.SetItemChecked(i, False)
                 End If
             Next
 
@@ -393,6 +399,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenD.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenD) And CLng(2 ^ i) Then
                     clbSondereinstellungenD.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenD.SetItemChecked(i, False)
                 End If
             Next
 
@@ -402,6 +410,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenE.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenE) And CLng(2 ^ i) Then
                     clbSondereinstellungenE.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenE.SetItemChecked(i, False)
                 End If
             Next
 
@@ -411,6 +421,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenF.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenF) And CLng(2 ^ i) Then
                     clbSondereinstellungenF.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenF.SetItemChecked(i, False)
                 End If
             Next
 
@@ -420,6 +432,8 @@ Partial Public Class AutomatenspezifischCis500
             For i = 0 To clbSondereinstellungenG.Items.Count - 1 'bei 8 Bit
                 If CLng(strSondereinstellungenG) And CLng(2 ^ i) Then
                     clbSondereinstellungenG.SetItemChecked(i, True)
+                Else
+                    clbSondereinstellungenG.SetItemChecked(i, False)
                 End If
             Next
 
@@ -430,6 +444,8 @@ Partial Public Class AutomatenspezifischCis500
                 For i = 0 To clbSondereinstellungenH.Items.Count - 1 'bei 8 Bit
                     If CLng(strSondereinstellungenH) And CLng(2 ^ i) Then
                         clbSondereinstellungenH.SetItemChecked(i, True)
+                    Else
+                        clbSondereinstellungenH.SetItemChecked(i, False)
                     End If
                 Next
             End If
@@ -441,6 +457,8 @@ Partial Public Class AutomatenspezifischCis500
                 For i = 0 To clbSondereinstellungenM.Items.Count - 1 'bei 8 Bit
                     If CLng(strSondereinstellungenM) And CLng(2 ^ i) Then
                         clbSondereinstellungenM.SetItemChecked(i, True)
+                    Else
+                        clbSondereinstellungenM.SetItemChecked(i, False)
                     End If
                 Next
             End If
