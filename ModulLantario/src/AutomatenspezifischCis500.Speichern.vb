@@ -245,7 +245,7 @@ Partial Public Class AutomatenspezifischCis500
 
             ProduktSelection = CType(255, Byte)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.UNBEKANNTE_ROUTINE, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.UNBEKANNTE_ROUTINE, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
