@@ -518,6 +518,8 @@ Partial Public Class AutomatenspezifischFSSUE
                     e.Graphics.DrawString(fraE60_Optionen.Text.Trim, ZwischenüberschriftFont, Brushes.Black, leftmargin, lineposition, New StringFormat())
 
                     ' Expects the grid to hold all 32 flag rows, 0 to 31, with 15 units per line.
+                    ' Types without the flag grid print only the heading.
+                    If Not hideE60 Then
                     For i As Integer = 0 To 31
                         lineposition += 15
                         e.Graphics.DrawString(CStr(dgvE60Opt(0, i).Value.Trim()), printFont, Brushes.Black, leftmargin, lineposition, New StringFormat())
@@ -525,6 +527,7 @@ Partial Public Class AutomatenspezifischFSSUE
                         ' (1)".
                         e.Graphics.DrawString(CStr(dgvE60Opt(1, i).Value.Trim & " (" & CStr(getE60FlagValue(i)) & ")"), printFont, Brushes.Black, printposition, lineposition, New StringFormat())
                     Next
+                    End If
 
                     e.HasMorePages = False
 
@@ -541,9 +544,10 @@ Partial Public Class AutomatenspezifischFSSUE
     ' --------------------------------------------------------------------
     Public Sub ExportOnExcel()
 
+        Dim myStatus As Status = Nothing
         Try
             ' Darstellung der Austzugswerte im Progressbar
-            Dim myStatus As New Status
+            myStatus = New Status
 
             Dim book As New C1.C1Excel.C1XLBook()
 
@@ -675,11 +679,13 @@ Partial Public Class AutomatenspezifischFSSUE
                 ' Optionsfelder des E60
                 myStatus.prgStatus.Value = myStatus.prgStatus.Value + 10
                 sheet(23, 0).SetValue(fraE60_Optionen.Text.Trim, Style2)
+                If Not hideE60 Then
                 For i As Integer = 0 To 31
                     ' Flag i goes to sheet row i + 24, so flag 0 is row 24 and flag 31 is row 55.
                     sheet(i + 24, 0).SetValue(dgvE60Opt(0, i).Value.Trim, Style4)
                     sheet(i + 24, 1).SetValue(dgvE60Opt(1, i).Value.Trim, Style5)
                 Next
+                End If
 
                 ' Progressbar erhöhen
                 myStatus.prgStatus.Value = myStatus.prgStatus.Value + 10
@@ -699,6 +705,7 @@ Partial Public Class AutomatenspezifischFSSUE
 
             ' Auf eventuell aufgetretene Fehler reagieren
         Catch ex As Exception
+            If myStatus IsNot Nothing Then myStatus.Close()
             Fehler.Meldung(Fehler.Art.Fehler, "ExcelFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
@@ -993,19 +1000,18 @@ Partial Public Class AutomatenspezifischFSSUE
     End Sub
 
     ''' <summary>
-    ''' Returns 1 only when the cell text equals this flag's "_set" resource text, or "(on)" if that
+    ''' Returns 1 only when the cell text equals this flag's "_set" resource text, or "on" if that
     ''' resource is missing. Any other text, including an empty cell, gives 0. After a caught error
     ''' the function ends without Return, so it yields the Integer default 0.
     ''' </summary>
     Private Function getE60FlagValue(ByVal Flagnummer As Integer) As Integer
         Try
             Dim value As String = CStr(dgvE60Opt(1, Flagnummer).Value)
-            Dim res1 As New ComponentModel.ComponentResourceManager(GetType(AutomatenspezifischFSSUE))
 
 
-            Dim tx_on As String = res1.GetString("E60Flag_" + CStr(Flagnummer) + "_set")
+            Dim tx_on As String = MyResourcetext("E60Flag_" + CStr(Flagnummer) + "_set")
             If tx_on Is Nothing Then
-                tx_on = "(on)"
+                tx_on = "on"
             End If
             If value = tx_on Then
                 Return 1
