@@ -381,11 +381,13 @@ Partial Public Class AutomatenspezifischPL100
         Try
             Application.DoEvents()
             y = topMargin
-            printFont = New System.Drawing.Font("Arial", 10)
-            ÜberschriftFont = New System.Drawing.Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, FontStyle.Underline Or FontStyle.Bold)
-            ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
-            HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            If printFont Is Nothing Then
+                printFont = New System.Drawing.Font("Arial", 10)
+                ÜberschriftFont = New System.Drawing.Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, FontStyle.Underline Or FontStyle.Bold)
+                ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            End If
 
             'Weiterblättern
             PrintPage += 1
@@ -505,10 +507,11 @@ Partial Public Class AutomatenspezifischPL100
     ''' chosen .xls file.
     ''' </summary>
     Public Sub ExportOnExcel()
+        Dim myStatus As Status = Nothing
         Try
 
             ' The status window appears only after a file name has been chosen.
-            Dim myStatus As New Status()
+            myStatus = New Status()
             Dim finfo As System.IO.FileInfo
 
             'excel application der component one wird initialisiert
@@ -684,6 +687,7 @@ Partial Public Class AutomatenspezifischPL100
 
             End If
         Catch ex As Exception
+            If Not myStatus Is Nothing Then myStatus.Close()
             Fehler.Meldung(Fehler.Art.Warnung, "ExcelFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
