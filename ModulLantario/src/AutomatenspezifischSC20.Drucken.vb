@@ -29,9 +29,8 @@ Partial Public Class AutomatenspezifischSC20
                     ' This puts the caret after the single character just written.
                     sender.Select(1, 1)
                 Else
-                    ' Only the last character is dropped. That matches the case where the
-                    ' offending key was typed at the end of the text.
-                    sender.Text = sender.Text.Remove(sender.TextLength - 1, 1)
+                    ' Every character that is not a digit is dropped, wherever it was typed.
+                    sender.Text = System.Text.RegularExpressions.Regex.Replace(CStr(sender.Text), "[^0-9]", "")
                     sender.Select(sender.TextLength, 1)
                 End If
             End If
@@ -124,6 +123,11 @@ Partial Public Class AutomatenspezifischSC20
             Application.DoEvents()
 
             yPos1 = topMargin ' erste Zeile
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             printFont = New System.Drawing.Font("Arial", 10)
             ÜberschriftFont = New System.Drawing.Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
             ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
@@ -209,8 +213,8 @@ Partial Public Class AutomatenspezifischSC20
                     End If
                     yPos1 += 15
                     e.Graphics.DrawString(txtKarte3.Text, printFont, Brushes.Black, leftMargin, yPos1, New StringFormat)
-                    e.Graphics.DrawString(txtKartennummer2.Text, printFont, Brushes.Black, leftMargin + 100, yPos1, New StringFormat)
-                    e.Graphics.DrawString(txtPin2.Text, printFont, Brushes.Black, leftMargin + 300, yPos1, New StringFormat)
+                    e.Graphics.DrawString(txtKartennummer3.Text, printFont, Brushes.Black, leftMargin + 100, yPos1, New StringFormat)
+                    e.Graphics.DrawString(txtPin3.Text, printFont, Brushes.Black, leftMargin + 300, yPos1, New StringFormat)
                     If optTechniker3.Checked Then
                         e.Graphics.DrawString(optTechniker3.Text.Trim, printFont, Brushes.Black, leftMargin + 400, yPos1, New StringFormat)
                     ElseIf optBetreuer3.Checked Then
