@@ -43,13 +43,13 @@ Partial Public Class Cis500
 
         'Anwahl der Sprache
         Dim objCultureInfo As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
-        ' Only the plain names "de" and "en" are mapped. Any other culture name, such as "de-DE",
-        ' is kept as it is, and every branch below that picks a "Deutsch" or "Englisch" text then
+        ' Cultures of the languages "de" and "en" are mapped. Any other culture name is kept as
+        ' it is, and every branch below that picks a "Deutsch" or "Englisch" text then
         ' shows nothing.
         CountryCode = objCultureInfo.Name
-        If (CountryCode = "de") Then
+        If (objCultureInfo.TwoLetterISOLanguageName = "de") Then
             CountryCode = "Deutsch"
-        ElseIf (CountryCode = "en") Then
+        ElseIf (objCultureInfo.TwoLetterISOLanguageName = "en") Then
             CountryCode = "Englisch"
         End If
 
@@ -591,7 +591,7 @@ Partial Public Class Cis500
                 If MachTyp = MACHTYPE_DEF.MT_CVT_KP Then
 
                     Zuordnung_dratera1.ZuordnungWerteLesen()
-                ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Then
+                ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Or PiaTyp = Piacere_Typen.Pia_BaristaUno Then
 
                     Zuordnung_BaristaUno1.ZuordnungWerteLesen()
                 ElseIf MachTyp = MACHTYPE_DEF.MT_HPE Or _
@@ -740,7 +740,7 @@ Partial Public Class Cis500
             ElseIf Wahlzuordnung.Visible Then
                 If MachTyp = MACHTYPE_DEF.MT_CVT_KP Then
                     Zuordnung_dratera1.ZuordnungWerteLesen()
-                ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Then
+                ElseIf MachTyp = MACHTYPE_DEF.MT_HBU Or PiaTyp = Piacere_Typen.Pia_BaristaUno Then
 
                     Zuordnung_BaristaUno1.ZuordnungWerteLesen()
                 ElseIf MachTyp = MACHTYPE_DEF.MT_HPE Or _
@@ -1081,17 +1081,17 @@ Partial Public Class Cis500
                     strJulianDate = String.Format("{0:00}", Asc(strJulianDate.ToUpper) - 55)
                 End If
 
-                ' The parts are joined in the order year, group, date. For "abc7dC07" that is
-                ' "07", "12" and "07", giving "07.12.07". Convert.ToDateTime reads this with the
-                ' current culture, so which part counts as day, month or year follows that
-                ' culture's date order.
-                FileDateTime = Convert.ToDateTime(strYear & "." & strJulianDateGroup & "." & strJulianDate)
+                ' The parts are joined in the order strYear, group, date. For "abc7dC07" that is
+                ' "07", "12" and "07", giving "07.12.07". The text is read as day, month and
+                ' year in that order, whatever the current culture, so "...6s901" gives
+                ' "01.09.06", the 1 September 2006 of EVADTSDATUM.
+                FileDateTime = DateTime.ParseExact(strYear & "." & strJulianDateGroup & "." & strJulianDate, "dd.MM.yy", System.Globalization.CultureInfo.InvariantCulture)
 
-                ' Older versions ask the user before going on. boolExtraNeu is only ever set to
-                ' True in this class and never back to False, so it stays True for the life of the
-                ' form.
+                ' Older versions ask the user before going on, and boolExtraNeu follows the
+                ' version of the data just read.
                 If FileDateTime < EVADTSDATUM Then
                     blnErweiterParam = True
+                    boolExtraNeu = False
                 Else
                     blnErweiterParam = False
                     boolExtraNeu = True
