@@ -116,6 +116,7 @@ Partial Public Class CustomControl1
 
             ' A highlighted tile gets a white border instead of black.
             If m_bHighlighted Then
+                GraphPen.Dispose()
                 GraphPen = New Pen(Color.White)
             End If
 
@@ -134,14 +135,13 @@ Partial Public Class CustomControl1
                 End If
 
                 ' One selection is shown through map.W2P. Two are shown as "12,14". Three or more
-                ' show only the ends, as "12..18". An empty list reaches the last branch, where
-                ' index 0 throws and the catch reports it.
+                ' show only the ends, as "12..18". An empty list leaves the label empty.
                 Dim WahlKonZei As String = ""
                 If m_strSelections.Count = 1 Then
                     WahlKonZei = map.W2P(CInt(m_strSelections(0)))
                 ElseIf m_strSelections.Count = 2 Then
                     WahlKonZei = CStr(m_strSelections(0)) & "," & CStr(m_strSelections(1))
-                Else
+                ElseIf m_strSelections.Count > 2 Then
                     WahlKonZei = CStr(m_strSelections(0)) & ".." & CStr(m_strSelections(m_strSelections.Count - 1))
                 End If
 
@@ -188,6 +188,7 @@ Partial Public Class CustomControl1
                 Dim BoxVaterTop As Integer = Grossvater.MouseDownYPos - Vater.Bounds.Y - Bounds.Y
                 Dim BoxVaterBottom As Integer = Grossvater.MouseActYPos - Vater.Bounds.Y - Bounds.Y
 
+                GraphPen.Dispose()
                 GraphPen = New Pen(Color.Gray)
                 GraphPen.DashStyle = Drawing2D.DashStyle.Dash
 
@@ -196,6 +197,14 @@ Partial Public Class CustomControl1
                 e0.DrawLine(GraphPen, BoxVaterLeft, BoxVaterTop, BoxVaterRight, BoxVaterTop)
                 e0.DrawLine(GraphPen, BoxVaterLeft, BoxVaterBottom, BoxVaterRight, BoxVaterBottom)
             End If
+
+            GraphPen.Dispose()
+            GraphBrush.Dispose()
+            GraphBrushSel.Dispose()
+            GraphHatchBrush.Dispose()
+            FontNormal.Dispose()
+            FontSelected.Dispose()
+            FontFinal.Dispose()
 
         Catch ex As Exception
             ' Errors are reported as recoverable and not rethrown, so a failed paint leaves the
@@ -281,9 +290,8 @@ Partial Public Class CustomControl1
         Dim tmpString As String = ""
 
         ' Builds "07,12" from "07" and "12": every entry gets a leading comma, and the first comma
-        ' is cut off. A tile that is not a promo slot and has an empty list would reach Remove on
-        ' an empty string, which throws.
-        If m_bIsPromo And m_strMotors.Count = 0 Then Return ""
+        ' is cut off. An empty list gives an empty string.
+        If m_strMotors.Count = 0 Then Return ""
 
         For i = 0 To m_strMotors.Count - 1
             tmpString += "," & m_strMotors(i).ToString
