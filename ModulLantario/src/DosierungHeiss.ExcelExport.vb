@@ -16,8 +16,9 @@ Partial Public Class DosierungHeiss
     ''' it.
     ''' </summary>
     Sub ExportOnExcel()
+        Dim st As Status = Nothing
         Try
-            Dim st As New Status
+            st = New Status
             '--- Workbook anlegen
             Dim xlbook As New C1.C1Excel.C1XLBook
 
@@ -195,6 +196,7 @@ Partial Public Class DosierungHeiss
                         row += ValueToExcel(xlsheet.Item(row, 1), styleBlack, dupBrühzeit, dupBrühzeit.Value, Me.Label19.Text.Trim)
                         ValueToExcel(xlsheet.Item(row, 0), styleBoldBlack, Me.fraNachblasen, fraNachblasen.Text.Trim, Nothing)
                         row += ValueToExcel(xlsheet.Item(row, 1), styleBlack, dupNachblasen, dupNachblasen.Value, Me.Label20.Text.Trim)
+                        row = row + 1
                     End If
                     If fraExtra.Visible Then
                         row += ValueToExcel(xlsheet.Item(row, 0), styleBoldBlackUnderL, Me.fraExtra, fraExtra.Text.Trim, Nothing)
@@ -299,14 +301,15 @@ Partial Public Class DosierungHeiss
                 xlbook.Save(strFile)
 
                 ' The status window is closed before the completion message box appears.
-                st.Close()
                 st.prgStatus.Value += 16
+                st.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
 
         Catch ex As Exception
             ' Fehler
             Fehler.Meldung(Fehler.Art.StandardFehler, "ExcelFehler", ex.Message, ex.StackTrace)
+            If st IsNot Nothing Then st.Dispose()
         End Try
 
     End Sub
