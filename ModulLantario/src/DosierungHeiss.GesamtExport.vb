@@ -20,6 +20,7 @@ Partial Public Class DosierungHeiss
     Public Sub ExportOnExcelGesamt()
         ' Writes one block per displayed product into a single sheet and saves it to the file the
         ' user picks. The block layout depends on machTyp.
+        Dim Status As Status = Nothing
         Try
 
             Dim myExportProduct As New ExportProduct
@@ -34,7 +35,7 @@ Partial Public Class DosierungHeiss
             ' Version ermitteln
             Dim strversion As String = m_IData.m_typ.Name
 
-            Dim Status As New Status
+            Status = New Status
             Dim sb As New C1XLBook
             Dim styleBold As New XLStyle(sb)
             styleBold.Font = New Font("Arial", 11, FontStyle.Bold Or FontStyle.Underline)
@@ -270,6 +271,10 @@ Partial Public Class DosierungHeiss
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            If Status IsNot Nothing Then
+                Status.Close()
+                Status.Dispose()
+            End If
             ' Any exception from the dialog, the deletion, filling the sheet or saving ends up as
             ' a warning with message and stack trace. Nothing is rethrown.
             Fehler.Meldung(Fehler.Art.Warnung, "ExcelFehler", ex.Message, ex.StackTrace)
@@ -283,6 +288,7 @@ Partial Public Class DosierungHeiss
     Public Sub ExportOnExcelProdukt()
         ' Writes the block for product Produktnummer only, using the same row and column layout as
         ' ExportOnExcelGesamt. A layout change has to be made in both methods.
+        Dim Status As Status = Nothing
         Try
             Dim myExportProduct As New ExportProduct
 
@@ -296,7 +302,7 @@ Partial Public Class DosierungHeiss
             ' Version ermitteln
             Dim strversion As String = m_IData.m_typ.Name
 
-            Dim Status As New Status
+            Status = New Status
             Dim sb As New C1XLBook
             Dim styleBold As New XLStyle(sb)
             styleBold.Font = New Font("Arial", 11, FontStyle.Bold Or FontStyle.Underline)
@@ -504,6 +510,10 @@ Partial Public Class DosierungHeiss
             End If
 
         Catch ex As Exception
+            If Status IsNot Nothing Then
+                Status.Close()
+                Status.Dispose()
+            End If
             Fehler.Meldung(Fehler.Art.Warnung, "ExcelFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
