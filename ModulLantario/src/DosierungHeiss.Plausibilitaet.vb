@@ -60,6 +60,8 @@ Partial Public Class DosierungHeiss
                                 ' Display_Drehzahl, so the next pass of the loop finds this speed
                                 ' in range and moves on to the time checks.
                                 TestStatus = TS_Def.OK
+                            Else
+                                TestStatus = TS_Def.OK
                             End If
 
                         Case TS_Def.WZLZ
@@ -469,7 +471,7 @@ Partial Public Class DosierungHeiss
                     If di >= 6 Then
                         If Display_Motornummer(di + 1) <> WV_DUMMY And Display_Motornummer(di + 2) <> WV_DUMMY Then
                             If Display_Wartezeit(di + 1) > Display_Wartezeit(di + 2) Then
-
+                                Return 0
                             End If
                         End If
                     End If
@@ -508,8 +510,8 @@ Partial Public Class DosierungHeiss
                 If outMotor <> -1 And outMotor <> 6 Then
                     If outMotor = 8 Then
                         outMotor = 6
-                        ' In this case the flowmeter factor is not applied to the valve run time.
-                        If Display_Wartezeit(outMotor + 1) + Display_Laufzeit(outMotor + 1) < Display_Wartezeit(di + 2) + Display_Laufzeit(di + 2) Then
+                        ' In this case the flowmeter factor is applied to the valve run time as well.
+                        If Display_Wartezeit(outMotor + 1) + Display_Laufzeit(outMotor + 1) * Faktor < Display_Wartezeit(di + 2) + Display_Laufzeit(di + 2) Then
                             Return 0
                         End If
                     Else
