@@ -318,7 +318,7 @@ Partial Public Class DosierungHeiss
                                 End If
 
                             Else
-                                clbZuwahlen.SetItemChecked(k, CBool(Display_Zuwahlerlaubnis And Werte(k)))
+                                clbZuwahlen.SetItemChecked(Count, CBool(Display_Zuwahlerlaubnis And Werte(k)))
                             End If
                             Count += 1
                         End If
