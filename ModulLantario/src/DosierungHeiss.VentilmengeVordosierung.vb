@@ -69,9 +69,9 @@ Partial Public Class DosierungHeiss
                     End If
                 ElseIf MachTyp = MACHTYPE_DEF.MT_CFS Or MachTyp = MACHTYPE_DEF.MT_CFT Then 'MT_CFS, MT_CFT
                     If Motor = 0 Then
-                        ' The offset is held as an unsigned byte string. Values below 127 are used
+                        ' The offset is held as an unsigned byte string. Values up to 127 are used
                         ' as they are, and others are shifted down by 256, e.g. 250 gives -6.
-                        If CDbl(HeissYAchse.m_strValue) < 127 Then
+                        If CDbl(HeissYAchse.m_strValue) <= 127 Then
                             Comp = HeissYAchse.m_strValue
                         Else
                             Comp = CDbl(HeissYAchse.m_strValue) - 256
@@ -124,7 +124,7 @@ Partial Public Class DosierungHeiss
     Private Sub calc_dupVordosierlaufzeit()
         Try
             Dim Comp, i As Integer
-            If CDbl(HeissYAchse.m_strValue) < 127 Then
+            If CDbl(HeissYAchse.m_strValue) <= 127 Then
                 Comp = HeissYAchse.m_strValue
             Else
                 Comp = CDbl(HeissYAchse.m_strValue) - 256

@@ -68,11 +68,11 @@ Partial Public Class DosierungHeiss
                             Next
                         Next
                         For i = 0 To AnzMotorgruppen
-                            ' merker is an Integer, so the sum is rounded to a whole number after
-                            ' each group, before the doubling below.
-                            merker = merker + m_Gruppen(i)
+                            ' The group sums are added as Double and rounded to a whole number
+                            ' once, after the doubling below.
+                            dTemp += m_Gruppen(i)
                         Next
-                        merker *= 2
+                        merker = dTemp * 2
                     End If
                 Else
                     merker = calc_Water_Instant()
@@ -80,11 +80,11 @@ Partial Public Class DosierungHeiss
             ElseIf (Display_ProduktTyp = 0) Or (Display_ProduktTyp = 16) Or (Display_ProduktTyp = 32) Then
                 If (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT) Or (mod_Declare.MachTyp = MACHTYPE_DEF.MT_HBU) Then
                     For i = 1 To AnzMotoren - 1 Step 3
-                        ' merker is an Integer, so each addition is rounded. Run times 1.2 and 2.0
-                        ' give 1, then 3, then 6 after doubling.
-                        merker += (Display_Laufzeit(i))
+                        ' The run times are added as Double and rounded once after doubling. Run
+                        ' times 1.2 and 2.0 give 3.2, then 6 after doubling.
+                        dTemp += (Display_Laufzeit(i))
                     Next
-                    merker *= 2
+                    merker = dTemp * 2
                 ElseIf (mod_Declare.MachTyp = MACHTYPE_DEF.MT_CVT_KP) Or (mod_Declare.MachTyp = MACHTYPE_DEF.MT_HPE) Then
                     Dim soinc As Double
                     Dim so1, so2, so3, sogr As Integer
@@ -184,9 +184,9 @@ Partial Public Class DosierungHeiss
                     kalibriertemp = Kalibrierrechnung(Display_Motornummer(MTP_UNI), Display_Motornummer(MTP_UNI), Display_Drehzahl(MTP_UNI), Display_Laufzeit(MTP_UNI) / 10)
                     Produkt_Wasser = calc_Water_Instant()
                     freigabe = 0
-                    ' The Y-axis value is read as a signed byte: below 127 it is used as is,
+                    ' The Y-axis value is read as a signed byte: up to 127 it is used as is,
                     ' otherwise 256 is subtracted, e.g. 200 gives -56.
-                    If CDbl(HeissYAchse.m_strValue) < &H7F Then
+                    If CDbl(HeissYAchse.m_strValue) <= &H7F Then
                         Norm = CInt(HeissYAchse.m_strValue)
                     Else
                         Norm = CInt(CDbl(HeissYAchse.m_strValue) - &H100)
@@ -224,10 +224,9 @@ Partial Public Class DosierungHeiss
                     Dim dDifferenz As Double
                     Dim sMsg As String
 
-                    ' IEEERemainder returns merker minus the nearest whole multiple of the stored
-                    ' total. For example, 104 against 100 gives 4 and warns, 103 gives 3 and does
-                    ' not, and 200 against 100 gives 0.
-                    dDifferenz = Math.IEEERemainder(CDbl(merker), CDbl(Display_Gesamtwassermenge))
+                    ' dDifferenz is merker minus the stored total. For example, 104 against 100
+                    ' gives 4 and warns, 103 gives 3 and does not, and 200 against 100 gives 100.
+                    dDifferenz = CDbl(merker) - CDbl(Display_Gesamtwassermenge)
                     If dDifferenz > 3 Or dDifferenz < -3 Then
 
                         If mod_Declare.CountryCode = "Deutsch" Then
@@ -440,10 +439,10 @@ Partial Public Class DosierungHeiss
                 End If
                 start = 0
                 For j = 0 To k Step 0.01
-                    If j > WZ(MTP_KAFFEE2) And j <= WZ(MTP_KAFFEE2) + LZ(MTP_KAFFEE2) Then  ' Kaffee 2
+                    If j > WZ(MTP_KAFFEE2) And j <= WZ(MTP_KAFFEE2) + LZ(MTP_KAFFEE2) And (((Display_Zuwahlerlaubnis And HGF_ADDFRISCH And CInt(Motornummer(MTP_KAFFEE2) = WV_WEISSER)) Or CInt(Motornummer(MTP_KAFFEE2) = WV_MILCH) Or CInt(Motornummer(MTP_KAFFEE2) = WV_DAMPF)) = 0) Then  ' Kaffee 2
                         If start = 0 Then start = DZ(MTP_KAFFEE2)
                         m_wasser += 0.01
-                    ElseIf j > WZ(16) And j <= WZ(16) + LZ(16) Then   ' Kakao
+                    ElseIf j > WZ(16) And j <= WZ(16) + LZ(16) And (((Display_Zuwahlerlaubnis And HGF_ADDFRISCH And CInt(Motornummer(16) = WV_WEISSER)) Or CInt(Motornummer(16) = WV_MILCH) Or CInt(Motornummer(16) = WV_DAMPF)) = 0) Then   ' Kakao
                         If start = 0 Then start = DZ(16)
                         m_wasser += 0.01
                     End If
