@@ -94,9 +94,9 @@ Partial Public Class DosierungHeiss
         'UICulture = Ressourcendatei.
 
         Dim aktuelleCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
-        Countrycode = aktuelleCulture.Name
-        ' Only the bare names "de" and "en" are mapped; a specific culture such as "de-DE" keeps
-        ' its raw name.
+        Countrycode = aktuelleCulture.TwoLetterISOLanguageName
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"); any other
+        ' language keeps its two-letter name.
         If Countrycode = "de" Then
             Countrycode = "Deutsch"
         ElseIf Countrycode = "en" Then
@@ -113,6 +113,7 @@ Partial Public Class DosierungHeiss
     'UserControl Überschreibungen löschen Komponenten.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             ' components can be Nothing, so it is checked before Dispose.
             If Not (components Is Nothing) Then
                 components.Dispose()
