@@ -271,11 +271,11 @@ Partial Public Class DosierungHeiss
 
                 countOfHGs = HGSelectedPZFeld.Count - 1
                 For intIndex = 0 To countOfHGs   'jedes Produkt umrechnen
-                    ' SortedList.Item looks up by key, here the shaft index. An absent key
-                    ' yields Nothing, which CInt turns into 0, and the check below skips it.
+                    ' SortedList.GetByIndex reads the entries by position in key order, so
+                    ' every stored shaft is visited even when shaft keys have gaps.
                     ' Produktnummer is overwritten here and holds the last converted product
                     ' afterwards.
-                    Produktnummer = CInt(HGSelectedPZFeld.Item(intIndex))    ' aktuell - gemerkte Produktnummer
+                    Produktnummer = CInt(HGSelectedPZFeld.GetByIndex(intIndex))    ' aktuell - gemerkte Produktnummer
                     If Produktnummer <> 0 Then
                         Produkt_Wertelesen(Produktnummer, True)
                         If MachTyp <> MACHTYPE_DEF.MT_SiCu Then       'Umrechnung beim SiCup entfällt
