@@ -301,9 +301,9 @@ Partial Public Class DosierungHeiss
                         If boolZweipunktKalib = True And Display_ZweipunktKalib(Motor + 2) = True Then
                             'mehrpunktkalib
                             iMotorPos2 = Get_MotorPosition(Display_Motornummer(Motor + 2))
-                            Display_ExtraProduktmenge2(Motor \ 3) = Produkt_CalcZweipunktMenge(iMotorPos2 - 1, Display_Laufzeit(Motor + 2), motordrehzahl + Display_Extra2Zeit(Motor \ 3))
+                            Display_ExtraProduktmenge2(Motor \ 3) = Produkt_CalcZweipunktMenge(iMotorPos2 - 1, Display_Laufzeit(Motor + 2), Display_Drehzahl(Motor + 2) + Display_Extra2Zeit(Motor \ 3))
                         Else
-                            Display_ExtraProduktmenge2(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * (motordrehzahl + Display_Extra2Zeit(Motor \ 3)) * Display_Laufzeit(Motor + 2))
+                            Display_ExtraProduktmenge2(Motor \ 3) = Round(Round(Display_Kalibrierfaktor(Motor + 2), 3) * (Display_Drehzahl(Motor + 2) + Display_Extra2Zeit(Motor \ 3)) * Display_Laufzeit(Motor + 2))
                         End If
 
                     End If
@@ -433,8 +433,8 @@ Partial Public Class DosierungHeiss
 
         ' KalibZiel stays 0 when there is no entry, which turns off the two-point part of the
         ' condition below.
-        If Not IsNothing(KalXMenge_Produkt(iMotorPos - 1)) Then
-            If iMotorPos > 0 And iMotorPos < KalXMenge_Produkt.Length Then
+        If iMotorPos > 0 And iMotorPos <= KalXMenge_Produkt.Length Then
+            If Not IsNothing(KalXMenge_Produkt(iMotorPos - 1)) Then
                 KalibZiel = CInt(KalXMenge_Produkt(iMotorPos - 1).m_strValue)
             End If
         End If
