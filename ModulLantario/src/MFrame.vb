@@ -88,19 +88,19 @@ Partial Public Class MFrame
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
 
-        Dim p As Pen
-        Dim b, b2 As SolidBrush
-        Dim f1, f2 As Font
+        Dim p As Pen = Nothing
+        Dim b As SolidBrush = Nothing, b2 As SolidBrush = Nothing
+        Dim f1 As Font = Nothing, f2 As Font = Nothing
 
         Try
 
             MyBase.OnPaint(e)
             p = New Pen(Color.Black)
             b = New SolidBrush(Color.FromArgb(m_ColorBack(0), m_ColorBack(1), m_ColorBack(2)))
-            ' The header is the body colour with green and blue lowered by 10. Colour components
-            ' must be 0..255 and green and blue at least 10, or FromArgb throws and the rest of
+            ' The header is the body colour with green and blue lowered by 10, but not below 0.
+            ' Colour components must be 0..255, or FromArgb throws and the rest of
             ' the paint is skipped.
-            b2 = New SolidBrush(Color.FromArgb(m_ColorBack(0), m_ColorBack(1) - 10, m_ColorBack(2) - 10))
+            b2 = New SolidBrush(Color.FromArgb(m_ColorBack(0), Math.Max(m_ColorBack(1) - 10, 0), Math.Max(m_ColorBack(2) - 10, 0)))
 
             f1 = New Font("Arial", 12, FontStyle.Bold)
             f2 = New Font("Arial", 9, FontStyle.Bold)
@@ -152,10 +152,17 @@ Partial Public Class MFrame
                 'Senkrechte-Position des Auswahlrechteckes zeichnen
                 e.Graphics.DrawLine(h, h0, h7, h1, h7)
                 e.Graphics.DrawLine(h, h0, h8, h1, h8)
+                h.Dispose()
             End If
 
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Extern, "", ex.Message, ex.StackTrace)
+        Finally
+            If p IsNot Nothing Then p.Dispose()
+            If b IsNot Nothing Then b.Dispose()
+            If b2 IsNot Nothing Then b2.Dispose()
+            If f1 IsNot Nothing Then f1.Dispose()
+            If f2 IsNot Nothing Then f2.Dispose()
         End Try 'Zeichnen des Shiftframes
     End Sub
 
@@ -431,11 +438,12 @@ Partial Public Class MFrame
                         'Button in FrameArray einfügen
                         '--------------------------------------------
 
+                        Dim iTyp As Integer = CInt(strTyp)
                         btn = New CustomControl1   ' Button erzeugen
                         Controls.Add(btn)         ' und in Panel eintragen
                         ' The frame number is passed 0-based. The type must parse as an integer or
                         ' the entry is skipped.
-                        btn.init(bnr, m_iFrameNo - 1, bx, by, splitMatrixButton(4), inr, CInt(strTyp), False)
+                        btn.init(bnr, m_iFrameNo - 1, bx, by, splitMatrixButton(4), inr, iTyp, False)
 
                         bnr = bnr + 1
 
@@ -626,9 +634,10 @@ Partial Public Class MFrame
                         'Button in FrameArray einfügen
                         '--------------------------------------------
 
+                        Dim iTyp As Integer = CInt(strTyp)
                         btn = New CustomControl1   ' Button erzeugen
                         Controls.Add(btn)         ' und in Panel eintragen
-                        btn.init(bnr, m_iFrameNo - 1, bx, by, splitMatrixButton(4), inr, CInt(strTyp), True)
+                        btn.init(bnr, m_iFrameNo - 1, bx, by, splitMatrixButton(4), inr, iTyp, True)
 
                         bnr = bnr + 1
 
