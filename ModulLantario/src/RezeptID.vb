@@ -114,11 +114,13 @@ Partial Public Class RezeptID
             'Start Y position
             ypos1 = marginTop
 
-            ' The fonts are created again on every page.
-            printFont = New Font("Arial", 10)
-            ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont1 = New Font("Arial", 10, FontStyle.Bold)
+            ' The fonts are created once and reused for later pages and print runs.
+            If printFont Is Nothing Then
+                printFont = New Font("Arial", 10)
+                ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont1 = New Font("Arial", 10, FontStyle.Bold)
+            End If
 
             Me.PrintPage = Me.PrintPage + 1
             '***********************************************************
@@ -178,6 +180,7 @@ Partial Public Class RezeptID
                 ' The status window appears only after a file name is confirmed. Cancel exits
                 ' without touching any file.
                 StatusMeld.Show()
+                Try
                 Dim m_obj As FileInfo = New FileInfo(SaveFileDialog1.FileName)
                 Dim str_saveFileName As String = SaveFileDialog1.FileName
                 ' Any existing file is deleted before saving. OverwritePrompt has already asked
@@ -229,6 +232,10 @@ Partial Public Class RezeptID
                 StatusMeld.Close()
                 StatusMeld.prgStatus.Value += 10
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
+                Catch
+                    StatusMeld.Close()
+                    Throw
+                End Try
 
             End If
 
