@@ -22,9 +22,9 @@ Partial Public Class Sortiergrid
     Public Sub New()
         'Mehrsprachigkeit ermitteln
         Dim Kultur As CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
-        ' Only the exact names "de" and "en" are mapped; a name such as "de-DE" is kept as is, and
-        ' Load then sets no tooltip.
-        CountryCode = Kultur.Name
+        ' Only the languages "de" and "en" are mapped, whatever the region (e.g. "de-DE"); any other
+        ' language code is kept as is, and Load then sets no tooltip.
+        CountryCode = Kultur.TwoLetterISOLanguageName
         If CountryCode = "de" Then
             CountryCode = "Deutsch"
         ElseIf CountryCode = "en" Then
