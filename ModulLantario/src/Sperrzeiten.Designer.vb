@@ -24,8 +24,8 @@ Partial Class Sperrzeiten
                     components.Dispose()
                 End If
             End If
-            MyBase.Dispose(disposing)
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Wird vom Windows Form-Designer benötigt.
