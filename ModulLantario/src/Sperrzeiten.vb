@@ -57,10 +57,10 @@ Partial Public Class Sperrzeiten
 
         ' The UI culture decides the language, not the formatting culture.
         Dim myCurrentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
-        ' Only the culture names "de" and "en" are mapped. A name such as "de-DE" leaves
-        ' CountryCode as the raw culture name, and then neither tooltips nor the on/off entries
-        ' are set. GoTo Sprache only jumps to the next line.
-        CountryCode = myCurrentCulture.Name
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Any other
+        ' language leaves CountryCode as its two-letter name, and then neither tooltips nor the
+        ' on/off entries are set. GoTo Sprache only jumps to the next line.
+        CountryCode = myCurrentCulture.TwoLetterISOLanguageName
         If CountryCode = "de" Then CountryCode = "Deutsch" : GoTo Sprache
         If CountryCode = "en" Then CountryCode = "Englisch" : GoTo Sprache
 Sprache:
@@ -417,6 +417,10 @@ Sprache:
             yo = ypos1
 
             'Define fonts for printing
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
             printFont = New Font("Arial", 10)
             ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
             ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
@@ -598,8 +602,8 @@ Sprache:
     ''' as the printout.
     ''' </summary>
     Public Sub ExportOnExcel()
+        Dim Status As New Status
         Try
-            Dim Status As New Status
             Dim objExcelBuch As New C1XLBook
             Dim objHeader As New XLStyle(objExcelBuch)
             objHeader.Font = New System.Drawing.Font("Arial", 12, FontStyle.Underline Or FontStyle.Bold)
@@ -770,11 +774,12 @@ Sprache:
                 Status.prgStatus.Value += 10
                 ' Nothing is written to disk before this call.
                 objExcelBuch.Save(filePath)
-                Status.Close()
                 Status.prgStatus.Value += 10
+                Status.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            Status.Close()
             Fehler.Meldung(Fehler.Art.Fehler, "ExcelFehler", ex.Message, ex.StackTrace)
             Exit Sub
         End Try
