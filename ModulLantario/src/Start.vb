@@ -13,9 +13,9 @@ Partial Public Class Start
         Try
             If Exists(fileName) And CountryCode = Nothing Then ReadIniFile()
             culture = Thread.CurrentThread.CurrentUICulture
-            CountryCode = culture.Name
-            ' Only the neutral names "de" and "en" are mapped; a specific culture such as "de-DE"
-            ' keeps its raw name.
+            CountryCode = culture.TwoLetterISOLanguageName
+            ' The two-letter language names "de" and "en" are mapped; any other language
+            ' keeps its two-letter name.
             If CountryCode = "de" Then
                 CountryCode = "Deutsch"
             ElseIf CountryCode = "en" Then
