@@ -1065,14 +1065,19 @@ Partial Public Class Statistik
 
                 Dim intTemp As Integer
                 intTemp = ProgressForm.prgStatus.Value
+                ProgressForm.Close()
 
                 ' After reporting, whatever was built so far is saved to the chosen file. A
-                ' failure partway through therefore still leaves a partly filled workbook.
+                ' failure partway through therefore still leaves a partly filled workbook. If this
+                ' save fails as well, for example on a locked file, it is skipped silently.
                 FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.TypeExcel, "ExcelFehler", ex.Message, ex.StackTrace)
 
 
                 'Workbook speichern
-                objMappe.Save(SaveFileDialog1.FileName)
+                Try
+                    objMappe.Save(SaveFileDialog1.FileName)
+                Catch exSave As Exception
+                End Try
 
             End Try
 
