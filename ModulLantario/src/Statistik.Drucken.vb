@@ -46,7 +46,7 @@ Partial Public Class Statistik
         Dim ay, XGeld As Single
         Dim SeitenNummer As Integer
         Dim XMuenze1, XMuenze2, XSeite As Single
-        Dim MyCustomPen As Pen
+        Dim MyCustomPen As Pen = Nothing
         Dim YSteuerung, YSeite As Single
         Dim IntZeile As Integer
         Dim ax As Single
@@ -94,15 +94,23 @@ Partial Public Class Statistik
 
             '##############################################################################################
             'neuen Font erstellen
+            If printFont IsNot Nothing Then printFont.Dispose()
             printFont = New Font("Arial", 10)
             ' The fonts are rebuilt on every call. A font that one branch enlarges therefore does
             ' not carry over to the next page or to another tab.
+            If BoldFont IsNot Nothing Then BoldFont.Dispose()
             BoldFont = New Font("Arial", 10, FontStyle.Bold)
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
             ÜberschriftFont = New Font("Arial", 12, FontStyle.Underline)
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
             ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Underline)
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             HeaderFont = New Font("Arial", 10, FontStyle.Bold)
+            If HeaderFontKlein IsNot Nothing Then HeaderFontKlein.Dispose()
             HeaderFontKlein = New Font("Arial", 8, FontStyle.Bold)
+            If printFontKlein IsNot Nothing Then printFontKlein.Dispose()
             printFontKlein = New Font("Arial", 8)
+            If BoldFontKlein IsNot Nothing Then BoldFontKlein.Dispose()
             BoldFontKlein = New Font("Arial", 8, FontStyle.Bold)
             ' PrintPage counts calls to this handler. A value of 1 marks the first page, where
             ' titles are drawn and the resume rows are set back to 0. It is raised before any
@@ -118,7 +126,9 @@ Partial Public Class Statistik
                 KopfTyppos(2) = 460
                 KopfTyppos(3) = 620
                 Kopfposition = KopfTyppos
+                ÜberschriftFont.Dispose()
                 ÜberschriftFont = New Font("Arial", 14, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont.Dispose()
                 ZwischenüberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
                 KopfzeileStatistik = tpStatistik.Text.Trim() & " - " & Automatennummer.m_strValue & " - " & "Evadts: " & m_IData.mach_EVA
                 e.Graphics.DrawString(KopfzeileStatistik, ÜberschriftFont, Brushes.Black, ax, YSeite, New StringFormat())
@@ -641,6 +651,8 @@ Partial Public Class Statistik
             ' read, is shown as a warning. The page ends as drawn so far, and e.HasMorePages keeps
             ' its last value.
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Warnung, "DruckFehler", expErr.Message, expErr.StackTrace)
+        Finally
+            If MyCustomPen IsNot Nothing Then MyCustomPen.Dispose()
         End Try
     End Sub
 
