@@ -15,7 +15,7 @@ Partial Public Class Statistik
 
         Dim strArr2(3) As String
         Dim i As Integer = 0
-        Dim strArr(256) As String
+        Dim strArr(m_IData.Count) As String
         Dim strArr1(1) As String
         Dim IData As Collection = Nothing
         Dim strZeile As String
@@ -124,6 +124,11 @@ Partial Public Class Statistik
                     intHalt2 = Convert.ToInt32(strArr1(1)) + 1
                 End If
             Next
+            If intHalt2 <> -1 Then
+                For k As Integer = intHalt2 + 1 To i - 1
+                    lsvi.SubItems.Add("---")
+                Next
+            End If
         End If
 
     End Sub
