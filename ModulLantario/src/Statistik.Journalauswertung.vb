@@ -332,7 +332,7 @@ Partial Public Class Statistik
             ' The array has Columns.Count + 1 slots because VB array bounds are upper bounds. Slot
             ' k holds the left edge of column k.
             Dim MyColumns(lsvAnwahl.Columns.Count) As Integer
-            If MyColumns(0) Then MyColumns(0) = lsvAnwahl.Left - 8 + lsvAnwahl.Items(0).Bounds.Left
+            If lsvAnwahl.Items.Count > 0 Then MyColumns(0) = lsvAnwahl.Left - 8 + lsvAnwahl.Items(0).Bounds.Left
             Dim intColumn As Integer
             ' Running sum of widths: widths 40, 60, 80 give edges 0, 40, 100, 180, shifted by
             ' MyColumns(0).
