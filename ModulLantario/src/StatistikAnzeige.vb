@@ -16,10 +16,10 @@ Partial Public Class StatistikAnzeige
     Public Sub New()
         MyBase.New()
 
-        ' Only the exact neutral names "de" and "en" are mapped. A specific culture such as
-        ' "de-DE" is kept as it is.
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"); any other
+        ' language keeps its two-letter name.
         Dim culture = Thread.CurrentThread.CurrentUICulture
-        CountryCode = culture.Name
+        CountryCode = culture.TwoLetterISOLanguageName
         If CountryCode = "de" Then
             CountryCode = "Deutsch"
         ElseIf CountryCode = "en" Then
@@ -154,4 +154,8 @@ Partial Public Class StatistikAnzeige
             ToolTipInfo.SetToolTip(Me, _ToolTipText)
         End Set
     End Property
+
+    Private Sub StatistikAnzeige_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
 End Class
