@@ -947,7 +947,7 @@ Partial Public Class Statistik
                     i_Cashless1Verkauf = 0
                     i_Cashless2Verkauf = 0
                     i_MischVerkauf = 0
-                    i_Barverkauf = 0
+                    i_TokenVerkauf = 0
                     i_GesamtVerkauf = 0
                     intÖffnungsanzahl = 0
                     intReinigungsanzahl = 0
