@@ -9,9 +9,9 @@ Partial Public Class Status
         System.Windows.Forms.Application.DoEvents()
         Dim culture = Thread.CurrentThread.CurrentUICulture
         CountryCode = culture.Name
-        If CountryCode = "de" Then
+        If culture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf culture.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
         InitializeComponent()
