@@ -32,8 +32,12 @@ Partial Public Class Userwahl
 
             gpEllipse.AddEllipse(rcItem)
             Me.Region = New Region(gpEllipse)
+            gpEllipse.Dispose()
 
-            g.DrawEllipse(New Pen(MyColor, PenDicke), rcItem)
+            Using p As New Pen(MyColor, PenDicke)
+                g.DrawEllipse(p, rcItem)
+            End Using
+            g.Dispose()
             Me.BackColor = MyInaktivBackColor
         Catch Ex As Exception
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Warnung, "", Ex.Message, Ex.StackTrace)
@@ -51,6 +55,7 @@ Partial Public Class Userwahl
             ' The region is rebuilt on every paint so the round clip and click area follow the
             ' current Width and Height.
             Me.Region = New Region(gpEllipse)
+            gpEllipse.Dispose()
 
             Dim c As Color
             If CurrentState = State.Aktiv Then
@@ -60,7 +65,9 @@ Partial Public Class Userwahl
             End If
             ' The pen is centred on the ellipse edge, so its outer half falls outside the region
             ' and is clipped; with PenDicke 15 about 7 pixels of ring show.
-            pe.Graphics.DrawEllipse(New Pen(c, PenDicke), rcItem)
+            Using p As New Pen(c, PenDicke)
+                pe.Graphics.DrawEllipse(p, rcItem)
+            End Using
 
 
             Dim f As New Font("Arial", fontSize, FontStyle.Bold)
@@ -72,6 +79,7 @@ Partial Public Class Userwahl
             y = (Height - CInt(pe.Graphics.MeasureString(Caption, f).Height - 3)) / 2
 
             pe.Graphics.DrawString(Caption, f, Brushes.Black, x, y)
+            f.Dispose()
         Catch Ex As Exception
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Warnung, "", Ex.Message, Ex.StackTrace)
         End Try
