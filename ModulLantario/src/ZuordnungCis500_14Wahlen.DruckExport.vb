@@ -52,10 +52,15 @@ Partial Public Class ZuordnungCis500_14Wahlen
             Zusatzzeichen = mheight
 
             'Reset the font
+            If printFont IsNot Nothing Then printFont.Dispose()
             printFont = New System.Drawing.Font("Arial", 10)
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
             ÜberschriftFont = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold Or FontStyle.Underline)
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
             ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold Or FontStyle.Underline)
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
             ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold)
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             HeaderFont = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold)
             Dim HeaderText As String
             Dim SpalteName As String
@@ -222,12 +227,13 @@ Partial Public Class ZuordnungCis500_14Wahlen
     End Sub
 
     Public Sub ExportOnExcel()
+        Dim frmStatus As Status = Nothing
         Try
             ' Row 0 holds the title and row 1 stays empty. Each group then takes a heading row, a
             ' column header row, 14 data rows and an empty row (17 rows), so groups start at rows
             ' 2, 19, 36 and 53.
             Dim iLine As Integer = 2
-            Dim frmStatus As New Status
+            frmStatus = New Status
             Dim iRow As Integer 'Zähler für HG
             Dim Produktkennung As String 'Produktkennung
             Dim StrAuswahlNummer As String 'Auswahlnummer
@@ -290,12 +296,6 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 frmStatus.Show()
                 Dim fiDateiName As New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim fiDateiName1 As String = SaveFileDialog1.FileName
-
-                ' The overwrite has already been confirmed by OverwritePrompt. If the file cannot
-                ' be deleted, the Catch reports it and nothing is saved.
-                If IO.File.Exists(fiDateiName1) Then 'Vorhandene Protokolldatei entfernen
-                    IO.File.Delete(fiDateiName1)
-                End If
 
                 ' The directory is stored in the registry before the book is written, so it is
                 ' remembered even if the save fails.
@@ -458,7 +458,12 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 Application.DoEvents()
                 frmStatus.prgStatus.Value += 14
                 ' The table is written only after all rows are filled. Any exception before this
-                ' leaves no file, since the old file was already deleted.
+                ' leaves the old file as it was.
+                ' The overwrite has already been confirmed by OverwritePrompt. If the file cannot
+                ' be deleted, the Catch reports it and nothing is saved.
+                If IO.File.Exists(fiDateiName1) Then 'Vorhandene Protokolldatei entfernen
+                    IO.File.Delete(fiDateiName1)
+                End If
                 objBook.Save(fiDateiName1)
                 frmStatus.Close()
 
@@ -467,6 +472,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            If frmStatus IsNot Nothing AndAlso frmStatus.Visible Then frmStatus.Close()
             Fehler.Meldung(Fehler.Art.ProgrammFehler, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
             Exit Sub
         End Try
