@@ -237,6 +237,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
 
                         intIndexBezeichnung = -1
                         Änderung = False
+                        strBezeichnung = String.Empty
                         ' Shaft 00 means no shaft, and the text is then left as it is.
                         If schachtNummer <> "00" Then
 
@@ -244,13 +245,13 @@ Partial Public Class ZuordnungCis500_14Wahlen
 
                             If intIndexBezeichnung >= 0 Then
                                 'Flavor ersetzen
-                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(schachtNummer)) Then
+                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(intIndexBezeichnung + 1)) Then
 
                                     If CountryCode = "Deutsch" Then
-                                        strBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(schachtNummer)).BezeichnungDE
+                                        strBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(intIndexBezeichnung + 1)).BezeichnungDE
 
                                     Else
-                                        strBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(schachtNummer)).BezeichnungEN
+                                        strBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(intIndexBezeichnung + 1)).BezeichnungEN
 
                                     End If
                                 End If
@@ -360,7 +361,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                             ' This runs only on Yes. The loop goes on over strTarget, which was
                             ' read before the change, so the later pairs are still checked.
                             temp = String.Format("{0:00}", zeichen)
-                            Schachtzuordnung(ebene, Wahlnummer) = Schachtzuordnung(ebene, Wahlnummer).Replace(String.Format("{0:00}", zeichen), "")
+                            Schachtzuordnung(ebene, Wahlnummer) = EntferneSchacht(Schachtzuordnung(ebene, Wahlnummer), temp)
 
                             DataCompare(WahlZuSchacht(ErmittleEbene(), Wahlnummer), VergleichSchacht(ErmittleEbene(), Wahlnummer), Schachtzuordnung(ErmittleEbene(), Wahlnummer))
                         End If
@@ -393,6 +394,14 @@ Partial Public Class ZuordnungCis500_14Wahlen
         End Try
 
     End Sub
+
+    Private Function EntferneSchacht(ByVal Zuordnung As String, ByVal Schacht As String) As String
+        Dim Ergebnis As String = ""
+        For p As Integer = 0 To Len(Zuordnung) \ 2 - 1
+            If Zuordnung.Substring(p * 2, 2) <> Schacht Then Ergebnis += Zuordnung.Substring(p * 2, 2)
+        Next
+        Return Ergebnis + Zuordnung.Substring((Len(Zuordnung) \ 2) * 2)
+    End Function
 
     Public Sub DataSave()
         Dim a As MsgBoxResult
