@@ -322,7 +322,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 End If
             End If
             If Auswahlbetätigt Then
-                If Wahlnummer = TabIndexControl Then
+                If Wahlnummer = Sender.TabIndex Then
                     DisplayanzeigeAutomat()
                 End If
             End If
