@@ -48,6 +48,11 @@ Partial Public Class ZuordnungCis500_21Wahlen
             myYPos = myXPos
 
             'neu
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             printFont = New Font("Arial", 10)
             ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
             ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
@@ -185,6 +190,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
     ''' group starts at row 26.
     ''' </summary>
     Public Sub ExportOnExcel()
+        Dim objStatus As Status = Nothing
         Try
             ' Lesen des Fensters.
 
@@ -195,7 +201,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
             Dim intAnzahlProdukte As Integer
 
 
-            Dim objStatus As New Status
+            objStatus = New Status
             Dim objBook As New C1XLBook
             Dim objStyleÜberschrift As New XLStyle(objBook)
             Dim objStyleZwischenÜberschrift As New XLStyle(objBook)
@@ -236,9 +242,6 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 objStatus.Show()
                 Dim objExcelDatei As New FileInfo(SaveFileDialog1.FileName)
                 Dim strExcelFile As String = SaveFileDialog1.FileName
-                ' Overwriting was already confirmed in the dialog, so the old file is removed
-                ' before the workbook is saved under the same name.
-                If File.Exists(strExcelFile) Then File.Delete(strExcelFile)
                 ExcelpfadKonfiguration = objExcelDatei.DirectoryName
                 ' Stored in the Visual Basic application settings so the next export opens in this
                 ' folder.
@@ -429,6 +432,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 End With
 
                 ' The file is written only here, after every cell is set.
+                ' Overwriting was already confirmed in the dialog, so the old file is removed
+                ' before the workbook is saved under the same name.
+                If File.Exists(strExcelFile) Then File.Delete(strExcelFile)
                 objBook.Save(strExcelFile)
 
                 ' The window closes before the last progress step and before the confirmation
@@ -445,8 +451,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
             End If
 
         Catch ex As Exception
-            ' Any failure from the dialog onward is only reported. The confirmation message is not
-            ' shown in that case.
+            ' Any failure from the dialog onward is reported and the status window is closed. The
+            ' confirmation message is not shown in that case.
+            If objStatus IsNot Nothing Then objStatus.Close()
             Fehler.Meldung(Fehler.Art.GrundModul, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
         End Try
 
