@@ -194,17 +194,18 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
                         intI = -1
                         bolTextFound = False
+                        ProduktBez = String.Empty
                         If AA <> "00" Then
                             intI = Int(Val(AA)) - 1 'Nach Array-Index gewandelt(-1)
                             If intI >= 0 Then
 
-                                ' The key here is the two-digit text including any leading zero,
-                                ' such as "05".
-                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(AA)) Then
+                                ' The key here is the shaft number as plain decimal text without
+                                ' a leading zero, such as "5".
+                                If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(intI + 1)) Then
                                     If CountryCode = "Deutsch" Then
-                                        ProduktBez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(AA)).BezeichnungDE
+                                        ProduktBez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(intI + 1)).BezeichnungDE
                                     Else
-                                        ProduktBez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(AA)).BezeichnungEN
+                                        ProduktBez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(intI + 1)).BezeichnungEN
                                     End If
                                 End If
                                 ' Data loaded from a file or received from the machine is only
@@ -298,10 +299,10 @@ Partial Public Class ZuordnungCis500_21Wahlen
 
                             ' Automat modell nicht zulässige versteckte Produkte entfernen
                             Dim rmvString As String = String.Format("{0:00}", Schacht)
-                            ' Replace removes every occurrence of the two-digit text in the
+                            ' Removes every two-digit shaft entry equal to this shaft from the
                             ' assignment string. I3 still holds the old string, so the loop goes
                             ' on over all shafts that were read at the start.
-                            Schachtzuordnung(E, Wahlnummer) = Schachtzuordnung(E, Wahlnummer).Replace(String.Format("{0:00}", Schacht), "")
+                            Schachtzuordnung(E, Wahlnummer) = EntferneSchacht(Schachtzuordnung(E, Wahlnummer), rmvString)
                             ' Brings the stored shaft assignment for this selection in line with
                             ' the edited string, so the removal is saved like any other change.
                             DataCompare(WahlZuSchacht(ErmittleEbene(), Wahlnummer), VergleichSchacht(ErmittleEbene(), Wahlnummer), Schachtzuordnung(ErmittleEbene(), Wahlnummer))
@@ -326,6 +327,14 @@ Partial Public Class ZuordnungCis500_21Wahlen
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.mitWarnung, , ex.Message, ex.StackTrace)
         End Try
     End Sub
+
+    Private Function EntferneSchacht(ByVal Zuordnung As String, ByVal Schacht As String) As String
+        Dim Ergebnis As String = ""
+        For p As Integer = 0 To Len(Zuordnung) \ 2 - 1
+            If Zuordnung.Substring(p * 2, 2) <> Schacht Then Ergebnis += Zuordnung.Substring(p * 2, 2)
+        Next
+        Return Ergebnis + Zuordnung.Substring((Len(Zuordnung) \ 2) * 2)
+    End Function
 
     Public Sub DataSave()
         Try
@@ -512,7 +521,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
             Dim Ebene As Integer
             Ebene = ErmittleEbene()
 
-            For i = 0 To 13
+            For i = 0 To 20
                 WahlZuSchacht(Ebene, i).m_strValue = Schachtzuordnung(Ebene, i)
             Next
             Dim Index As String = ""
