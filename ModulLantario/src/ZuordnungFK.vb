@@ -68,11 +68,11 @@ Partial Public Class ZuordnungFK
 
         Dim ci As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = ci.Name
-        ' Only the exact culture names "de" and "en" are mapped. A name such as "de-DE" is kept as
-        ' it is, and ZuordnungFK_VisibleChanged then sets no tooltips.
-        If CountryCode = "de" Then
+        ' German and English cultures, such as "de-DE", are mapped by their language. Other names
+        ' are kept as they are, and ZuordnungFK_VisibleChanged then sets no tooltips.
+        If ci.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf ci.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 
@@ -515,11 +515,13 @@ Partial Public Class ZuordnungFK
             '-----------------------------------------------------------------------------
             'Die Schriftart festelegen
             '-------------------------------------------------------------------------
-            printFont = New Font("Arial", 10)
-            ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont1 = New Font("Arial", 10, FontStyle.Bold)
-            HeaderFont = New Font("Arial", 10, FontStyle.Bold)
+            If printFont Is Nothing Then
+                printFont = New Font("Arial", 10)
+                ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont1 = New Font("Arial", 10, FontStyle.Bold)
+                HeaderFont = New Font("Arial", 10, FontStyle.Bold)
+            End If
 
             PrintPage = PrintPage + 1
 
@@ -652,14 +654,6 @@ Partial Public Class ZuordnungFK
                 Dim datei As String = SaveFileDialog1.FileName
 
 
-
-                ' The dialog has already asked before overwriting. The old file is deleted before
-                ' the new one is saved.
-                If System.IO.File.Exists(datei) Then
-                    System.IO.File.Delete(datei)
-
-                End If
-
                 '---------------------------------------------------------------------------------------
                 ' Das Verzeichnis der Datei wird gemerkt
                 '--------------------------------------------------------------------------------------
@@ -739,6 +733,12 @@ Partial Public Class ZuordnungFK
                 ''''' '' ''' '''''' ''''' '''''. ''' ''''' ''''' '''''' ''' ''''' ''''
                 'Saving excel file
                 ''''' '' ''' '''''' ''''' '''''. ''' ''''' ''''' '''''' ''' ''''' ''''
+                ' The dialog has already asked before overwriting. The old file is deleted only
+                ' here, just before the new one is saved, so a failure above leaves it as it was.
+                If System.IO.File.Exists(datei) Then
+                    System.IO.File.Delete(datei)
+
+                End If
                 xlFile.Save(datei)
 
                 t.Close()
@@ -747,6 +747,7 @@ Partial Public Class ZuordnungFK
 
             End If
         Catch ex As System.Exception
+            If Not t Is Nothing Then t.Close()
             Fehler.Meldung(0, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
