@@ -13,7 +13,7 @@ Partial Public Class ZuordnungFSSUE
     Private Sub dgvPriceWahl_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPriceWahl.CellDoubleClick
         Dim motHgStr As String
         Try
-            If e.ColumnIndex = 5 Then
+            If e.ColumnIndex = 5 And e.RowIndex >= 0 Then
                 motHgStr = dgvPriceWahl(5, e.RowIndex).Value
                 For r As Integer = 0 To m_Frame.Count - 1
                     For c As Integer = 0 To m_Frame(r).btnCount - 1
@@ -317,7 +317,7 @@ Partial Public Class ZuordnungFSSUE
                 ' Only the three price columns are normalised and validated. For every other
                 ' column isValidInput stays False, but it is not read there.
                 If ChangedCell.ColumnIndex = 1 Or ChangedCell.ColumnIndex = 3 Or ChangedCell.ColumnIndex = 4 Then
-                    ChangedCell.Value = myFormatCurrency(ChangedCell.Value)
+                    ChangedCell.Value = myFormatCurrency(Convert.ToString(ChangedCell.Value))
                     isValidInput = CheckPriceInput(ChangedCell.Value)
                 End If
                 ' inputValue entspricht Format und Wertberreich bei Barpreisen
