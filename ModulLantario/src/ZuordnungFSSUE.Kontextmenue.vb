@@ -253,7 +253,7 @@ Partial Public Class ZuordnungFSSUE
     End Sub
 
     Private Sub item4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim offsetDialog As Offset
+        Dim offsetDialog As Offset = Nothing
 
         Try
             offsetDialog = New Offset
@@ -266,6 +266,8 @@ Partial Public Class ZuordnungFSSUE
             End If
         Catch ex As Exception
             Meldung(Fehler.Art.TestFehlerStufe2, , ex.Message, ex.StackTrace)
+        Finally
+            If offsetDialog IsNot Nothing Then offsetDialog.Dispose()
         End Try
     End Sub
 
