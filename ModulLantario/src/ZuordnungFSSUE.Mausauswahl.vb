@@ -200,6 +200,7 @@ Partial Public Class ZuordnungFSSUE
                 statR.DrawLine(myPen, MouseActXPos, MouseDownYPos, MouseActXPos, MouseActYPos)
                 statR.DrawLine(myPen, MouseDownXPos, MouseDownYPos, MouseActXPos, MouseDownYPos)
                 statR.DrawLine(myPen, MouseDownXPos, MouseActYPos, MouseActXPos, MouseActYPos)
+                myPen.Dispose()
             End If
         Catch ex As Exception
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Info, "", ex.Message, ex.StackTrace)
