@@ -372,7 +372,7 @@ Partial Public Class ZuordnungHG
                         End If
 
                         'Becherwerk
-                        If Not IsNothing(StrPreis1(BecherNr)) Or m_IData("MitBecherwerk").m_strValue = 2 Then
+                        If Not IsNothing(StrPreis1(BecherNr - 1)) Or m_IData("MitBecherwerk").m_strValue = 2 Then
                             Startzeile = Startzeile + 1
                             sheet(Startzeile, 0).SetValue(Convert.ToString(BecherNr), stylValue)
                             sheet(Startzeile, 1).SetValue(StrDisplaybezeichnung(BecherNr - 1), stylValue)
