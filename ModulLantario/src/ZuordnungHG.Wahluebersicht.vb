@@ -32,7 +32,7 @@ Partial Public Class ZuordnungHG
                             ElseIf WahlStatus(NewWahlindex(intTabIndex)) = "0001" Then
                                 Wahl.Wahleinstellung1.CheckState = 3
                             End If
-                            Wahl.Wahleinstellung1.SetToolTip(NewWahlindex(intTabIndex + 1))
+                            Wahl.Wahleinstellung1.SetToolTip(intTabIndex + 1)
                         End If
                     Next
 
