@@ -145,6 +145,12 @@ Partial Public Class ZuordnungHG
                 Dim zuwahlIndex As Integer = 0
                 Dim y_produktende As Integer = 0
                 Dim y_zuwahen As Integer = 0
+                For idx As Integer = fraZuwahl.Controls.Count - 1 To 0 Step -1
+                    fraZuwahl.Controls(idx).Dispose()
+                Next
+                For idx As Integer = fraProdukte.Controls.Count - 1 To 0 Step -1
+                    fraProdukte.Controls(idx).Dispose()
+                Next
                 fraZuwahl.Controls.Clear()
                 fraProdukte.Controls.Clear()
 
