@@ -47,12 +47,12 @@ Partial Public Class ZuordnungHG
                     strSchachtZuo = Schachtzuordnung(Wahlnr)
 
                     ' The last two characters of the assignment string are the slot number, and
-                    ' "00" means no slot. A string shorter than two characters makes Mid throw,
-                    ' and the Catch then ends the loop for all later selections.
-                    strSchachtnr = Mid(strSchachtZuo, Len(strSchachtZuo) - 1, 2)
+                    ' "00" means no slot. A string shorter than two characters is taken whole.
+                    strSchachtnr = Microsoft.VisualBasic.Strings.Right(strSchachtZuo, 2)
 
                     Schachtnummer = -1
                     Nullsetzen = False
+                    strKurzbez = String.Empty
 
                     If strSchachtnr <> "00" Then
 
@@ -62,11 +62,11 @@ Partial Public Class ZuordnungHG
 
                         If Schachtnummer >= 0 Then
 
-                            If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(strSchachtnr)) Then
+                            If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(Schachtnummer + 1)) Then
                                 If CountryCode = "Deutsch" Then
-                                    strKurzbez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(strSchachtnr)).BezeichnungDE
+                                    strKurzbez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(Schachtnummer + 1)).BezeichnungDE
                                 Else
-                                    strKurzbez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(strSchachtnr)).BezeichnungEN
+                                    strKurzbez = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(Schachtnummer + 1)).BezeichnungEN
                                 End If
                             End If
 
