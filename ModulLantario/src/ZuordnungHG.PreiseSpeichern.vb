@@ -358,9 +358,9 @@ Partial Public Class ZuordnungHG
                         MyMsg("It can only be shown 20 signs in the display!", MsgBoxStyle.Information)
                     End If
                     sender.Text = sender.Text.Substring(0, 20)
-                    sender.Text.SelectionStart = 0
-                    sender.Text.SelectionLength = Len(sender.Text)
-                    sender.Text.Focus()
+                    sender.SelectionStart = 0
+                    sender.SelectionLength = Len(sender.Text)
+                    sender.Focus()
                 End If
             Else
                 If sender.Text.Length > 16 Then
@@ -370,9 +370,9 @@ Partial Public Class ZuordnungHG
                         MyMsg("It can only be shown 16 signs in the display!", MsgBoxStyle.Information)
                     End If
                     sender.Text = sender.Text.Substring(0, 16)
-                    sender.Text.SelectionStart = 0
-                    sender.Text.SelectionLength = Len(sender.Text)
-                    sender.Text.Focus()
+                    sender.SelectionStart = 0
+                    sender.SelectionLength = Len(sender.Text)
+                    sender.Focus()
                 End If
             End If
         Catch ex As Exception
