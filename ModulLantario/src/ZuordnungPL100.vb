@@ -448,11 +448,12 @@ Partial Public Class ZuordnungPL100
             End If
             ' Turns the display form "&&" back into a single "&" before the text is compared and
             ' stored.
-            If Not Bezeichnung(Wahlnummer).IndexOf("&&") = -1 Then
-                Bezeichnung(Wahlnummer) = Bezeichnung(Wahlnummer).Replace("&&", "&")
+            Dim strProdukt As String = Bezeichnung(Wahlnummer)
+            If Not strProdukt.IndexOf("&&") = -1 Then
+                strProdukt = strProdukt.Replace("&&", "&")
             End If
             ' Product text is padded to at least 16 characters; longer text is passed on as is.
-            DataCompare(Produkttext(Wahlnummer), Bezeichnung(Wahlnummer).PadRight(16))
+            DataCompare(Produkttext(Wahlnummer), strProdukt.PadRight(16))
             DataCompare(Preis(Wahlnummer), DeFormatausgabe(CSng(WahlPreis(Wahlnummer)), intNachkommastellen))
             DataCompare(Einstellung(Wahlnummer), DecToBin_str(intSperrflags(Wahlnummer)))
         Catch ex As Exception
@@ -557,14 +558,21 @@ Partial Public Class ZuordnungPL100
             boolDrucken = False
         Catch ex As Exception
             Meldung(FehlerArt.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
+        Finally
+            If Not printFont Is Nothing Then printFont.Dispose()
+            If Not ÜberschriftFont Is Nothing Then ÜberschriftFont.Dispose()
+            If Not ZwischenüberschriftFont Is Nothing Then ZwischenüberschriftFont.Dispose()
+            If Not ZwischenüberschriftFont1 Is Nothing Then ZwischenüberschriftFont1.Dispose()
+            If Not HeaderFont Is Nothing Then HeaderFont.Dispose()
         End Try
     End Sub
     'Bekommt ein Automat neue Einstellungen sollten diese auf einer Exceldatei als Anhang zur Schlüsselmatrix gehen
     '--------------------------------------------------------------------------------------------------
     Public Sub ExportOnExcel()
+        Dim statusAnzeige As Status = Nothing
         Try
             Dim YPos As Integer = 2
-            Dim statusAnzeige As New Status
+            statusAnzeige = New Status
             Dim book As New C1XLBook()
             Dim sS1 As New XLStyle(book)
             sS1.Font = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
@@ -652,6 +660,7 @@ Partial Public Class ZuordnungPL100
                 MyMsg(MyResourcetext("Excelnachricht"), vbInformation)
             End If
         Catch ex As Exception
+            If Not statusAnzeige Is Nothing Then statusAnzeige.Close()
             Meldung(FehlerArt.Fehler, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
@@ -1034,7 +1043,8 @@ Partial Public Class ZuordnungPL100
             newProvider21.Prov3_Enter, newProvider21.Prov2_Enter, newProvider21.Prov1_Enter, _
             newProvider22.Prov3_Enter, newProvider22.Prov2_Enter, newProvider22.Prov1_Enter, _
             newProvider23.Prov3_Enter, newProvider23.Prov2_Enter, newProvider23.Prov1_Enter, _
-            newProvider24.Prov3_Enter, newProvider24.Prov2_Enter, newProvider24.Prov1_Enter
+            newProvider24.Prov3_Enter, newProvider24.Prov2_Enter, newProvider24.Prov1_Enter, _
+            newProvider25.Prov3_Enter, newProvider25.Prov2_Enter, newProvider25.Prov1_Enter
 
         Try
             ' Late-bound Checked. The product is only applied when the button was not yet checked,
