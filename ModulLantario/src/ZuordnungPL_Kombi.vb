@@ -516,14 +516,15 @@ Partial Public Class ZuordnungPL_Kombi
         Try
             ' An empty name is saved as a single space, because the stored text must not be empty.
             If Bezeichnung(Wahlnummer) = Nothing Then Bezeichnung(Wahlnummer) = " "
+            Dim Speichertext As String = Bezeichnung(Wahlnummer)
             If Not Bezeichnung(Wahlnummer).IndexOf("&&") = -1 Then
                 ' Names are held with doubled & for display. The stored text gets single &.
                 ' Example: "A&&B" is stored as "A&B".
-                Bezeichnung(Wahlnummer) = Bezeichnung(Wahlnummer).Replace("&&", "&")
+                Speichertext = Bezeichnung(Wahlnummer).Replace("&&", "&")
             End If
 
             ' Padded to at least 16 characters. Longer names are not shortened here.
-            DataCompare(Produkttext(Wahlnummer), Bezeichnung(Wahlnummer).PadRight(16))
+            DataCompare(Produkttext(Wahlnummer), Speichertext.PadRight(16))
             DataCompare(Preis(Wahlnummer), DeFormatausgabe(WahlPreis(Wahlnummer), intNachkommastellen))
             DataCompare(Einstellung(Wahlnummer), DecToBin_str(CLng(intSperrflags(Wahlnummer))))
         Catch ex As Exception
@@ -650,6 +651,12 @@ Partial Public Class ZuordnungPL_Kombi
 
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "DruckFehler", ex.Message, ex.StackTrace)
+        Finally
+            If Not printFont Is Nothing Then printFont.Dispose()
+            If Not ÜberschriftFont Is Nothing Then ÜberschriftFont.Dispose()
+            If Not ZwischenüberschriftFont Is Nothing Then ZwischenüberschriftFont.Dispose()
+            If Not ZwischenüberschriftFont1 Is Nothing Then ZwischenüberschriftFont1.Dispose()
+            If Not HeaderFont Is Nothing Then HeaderFont.Dispose()
         End Try
 
     End Sub
@@ -780,6 +787,7 @@ Partial Public Class ZuordnungPL_Kombi
             End If
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
+            If Not Status1 Is Nothing Then Status1.Close()
         End Try
     End Sub
 
@@ -1221,7 +1229,8 @@ Partial Public Class ZuordnungPL_Kombi
                     newProvider17.Prov2_Enter, newProvider18.Prov2_Enter, newProvider19.Prov2_Enter, newProvider20.Prov2_Enter, newProvider21.Prov2_Enter, newProvider22.Prov2_Enter, newProvider23.Prov2_Enter, newProvider24.Prov2_Enter,
                     newProvider1.Prov3_Enter, newProvider2.Prov3_Enter, newProvider3.Prov3_Enter, newProvider4.Prov3_Enter, newProvider5.Prov3_Enter, newProvider6.Prov3_Enter, newProvider7.Prov3_Enter, newProvider8.Prov3_Enter,
                     newProvider9.Prov3_Enter, newProvider10.Prov3_Enter, newProvider11.Prov3_Enter, newProvider12.Prov3_Enter, newProvider13.Prov3_Enter, newProvider14.Prov3_Enter, newProvider15.Prov3_Enter, newProvider16.Prov3_Enter,
-                    newProvider17.Prov3_Enter, newProvider18.Prov3_Enter, newProvider19.Prov3_Enter, newProvider20.Prov3_Enter, newProvider21.Prov3_Enter, newProvider22.Prov3_Enter, newProvider23.Prov3_Enter, newProvider24.Prov3_Enter
+                    newProvider17.Prov3_Enter, newProvider18.Prov3_Enter, newProvider19.Prov3_Enter, newProvider20.Prov3_Enter, newProvider21.Prov3_Enter, newProvider22.Prov3_Enter, newProvider23.Prov3_Enter, newProvider24.Prov3_Enter,
+                    newProvider25.Prov1_Enter, newProvider25.Prov2_Enter, newProvider25.Prov3_Enter
 
 
         Dim JsAktiv As Boolean
