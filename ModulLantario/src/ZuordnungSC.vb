@@ -120,7 +120,7 @@ Partial Public Class ZuordnungSC
                             Dim y As Integer
                             y = Chk1.TabIndex
 
-                            ToolTipInfo.SetToolTip(Chk1, "Schacht " & CStr(y + 1))
+                            ToolTipInfo.SetToolTip(Chk1, "Schacht " & CStr(y))
                         End If
                     Next ctl
 
@@ -149,7 +149,7 @@ Partial Public Class ZuordnungSC
                             Dim y As Integer
                             y = Chk1.TabIndex
 
-                            ToolTipInfo.SetToolTip(Chk1, "Chute " & CStr(y + 1))
+                            ToolTipInfo.SetToolTip(Chk1, "Chute " & CStr(y))
                         End If
                     Next ctl
 
@@ -224,11 +224,6 @@ Partial Public Class ZuordnungSC
             LetzterIndex = Wahlnummer
             sender.Backcolor = Color.Yellow
             Dim strSchachtZuordnung As String = Schachtzuordnung(Wahlnummer)
-            ' Wahlnummer must be set before this line. Assigning Value raises
-            ' dupPreis_ValueChanged, which writes the price back into WahlPreis(Wahlnummer); done
-            ' earlier, it would copy this price into the previous selection. A stored price
-            ' outside 0 to 100000 throws here and is only logged.
-            dupPreis.Value = WahlPreis(Wahlnummer)
             ' Setting the text raises TextChanged, which relabels the checked radio button with
             ' this name.
             txtBezeichnung.Text = Bezeichnung(Wahlnummer)
@@ -276,6 +271,12 @@ Partial Public Class ZuordnungSC
                 Next ctl
                 i = i + 2
             Next n
+
+            ' Wahlnummer must be set before this line. Assigning Value raises
+            ' dupPreis_ValueChanged, which writes the price back into WahlPreis(Wahlnummer); done
+            ' earlier, it would copy this price into the previous selection. A stored price
+            ' outside 0 to 100000 throws here and is only logged.
+            dupPreis.Value = WahlPreis(Wahlnummer)
 
             Displayanzeige()
 
@@ -512,11 +513,13 @@ Partial Public Class ZuordnungSC
             'Druckschriftart-makros
             ILastPos = DPosY
 
-            printFont = New System.Drawing.Font("Arial", 10)
-            ÜberschriftFont = New System.Drawing.Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
-            ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
-            HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            If printFont Is Nothing Then
+                printFont = New System.Drawing.Font("Arial", 10)
+                ÜberschriftFont = New System.Drawing.Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)
+                ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            End If
 
             ' Counts pages within one run. Only page 1 has content.
             PrintPage = PrintPage + 1
@@ -567,11 +570,12 @@ Partial Public Class ZuordnungSC
     ''' </summary>
     Public Sub ExportOnExcel() 'Für Ausgabe Excel-Tabelle 
 
+        Dim MeldungStatus As Status = Nothing
         Try
 
             'Declare Variables
             Dim Zeile As Integer = 2              'Deklaration: Zeilenzähler f.d.Verkaufsdaten 
-            Dim MeldungStatus As New Status
+            MeldungStatus = New Status
             Dim book As New C1XLBook
 
             'Style-Eigenschaften belegen (Format der Formularwerte) !!!!!
@@ -687,6 +691,7 @@ Partial Public Class ZuordnungSC
 
         Catch exp As Exception
             FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.NurLogPars, "ExcelSchreibFehler", exp.Message, exp.StackTrace)
+            If MeldungStatus IsNot Nothing Then MeldungStatus.Close()
         End Try
 
     End Sub
@@ -873,7 +878,7 @@ Partial Public Class ZuordnungSC
 
                             For i = 0 To laenge
                                 s(i) = CStr(Convert.ToInt32(Mid(schacht, z, 2)))
-                                If s(i) - 1 >= 1 And s(i) - 1 <= 32 Then aktiv(Convert.ToInt32(s(i) - 1)) = 1
+                                If s(i) - 1 >= 0 And s(i) - 1 <= 31 Then aktiv(Convert.ToInt32(s(i) - 1)) = 1
                                 z = z + 2
                             Next
 
