@@ -135,7 +135,7 @@ Partial Public Class ZuordnungSC20
                         If TypeOf ctl Is CheckBox Then
                             Dim chk As CheckBox = ctl
                             Dim i As Integer = chk.TabIndex
-                            ToolTipInfo.SetToolTip(chk, "Schacht " & i + 1)
+                            ToolTipInfo.SetToolTip(chk, "Schacht " & i)
                         End If
                     Next
 
@@ -158,7 +158,7 @@ Partial Public Class ZuordnungSC20
                         If TypeOf ctl Is CheckBox Then
                             Dim chk As CheckBox = ctl
                             Dim i As Integer = chk.TabIndex
-                            ToolTipInfo.SetToolTip(chk, "Chute " & i + 1)
+                            ToolTipInfo.SetToolTip(chk, "Chute " & i)
                         End If
                     Next
 
@@ -232,9 +232,6 @@ Partial Public Class ZuordnungSC20
             sender.Backcolor = Color.Yellow
 
             Chute = Schachtzuordnung(Wahlnummer)
-            ' WahlPreis is a string converted to Decimal here. A value outside the range of
-            ' dupPreis throws, and the handler ends in the catch.
-            dupPreis.Value = WahlPreis(Wahlnummer)
             txtBezeichnung.Text = Bezeichnung(Wahlnummer)
 
             If ((intSperrFlags(Wahlnummer) And SPF_Freiverkauf) <> Nothing) Then
@@ -279,6 +276,9 @@ Partial Public Class ZuordnungSC20
                 Next
                 j = j + 2
             Next
+            ' WahlPreis is a string converted to Decimal here. A value outside the range of
+            ' dupPreis throws, and the handler ends in the catch.
+            dupPreis.Value = WahlPreis(Wahlnummer)
             Displayanzeige()
 
         Catch excpt As Exception
@@ -491,11 +491,13 @@ Partial Public Class ZuordnungSC20
             boolDrucken = True
             ZahlY = ypos
 
-            printFont = New System.Drawing.Font("Arial", 10)
-            ÜberschriftFont = New System.Drawing.Font("Arial", 12, (FontStyle.Bold Or FontStyle.Underline))
-            ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, (FontStyle.Bold Or FontStyle.Underline))
-            ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
-            HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            If printFont Is Nothing Then
+                printFont = New System.Drawing.Font("Arial", 10)
+                ÜberschriftFont = New System.Drawing.Font("Arial", 12, (FontStyle.Bold Or FontStyle.Underline))
+                ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, (FontStyle.Bold Or FontStyle.Underline))
+                ZwischenüberschriftFont1 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+                HeaderFont = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+            End If
 
             PrintPage += 1
 
@@ -558,12 +560,13 @@ Partial Public Class ZuordnungSC20
         Dim Zwischenüberschrift As C1.C1Excel.XLStyle
         Dim Rahmenüberschrift As C1.C1Excel.XLStyle
         Dim Inhalt As C1.C1Excel.XLStyle
+        Dim frmStatus As Status = Nothing
 
 
 
         Try
             Dim ZeileNo As Integer = 2
-            Dim frmStatus As Status = New Status()
+            frmStatus = New Status()
 
             'Schriftarteinstellungen------------------------------------------------
             XlBook = New C1.C1Excel.C1XLBook
@@ -682,6 +685,10 @@ Partial Public Class ZuordnungSC20
 
         Catch excpt As Exception
             Fehler.Meldung(Fehler.Art.Warnung, "ExcelSchreibFehler", excpt.Message, excpt.StackTrace)
+        Finally
+            If frmStatus IsNot Nothing Then
+                frmStatus.Dispose()
+            End If
         End Try
 
     End Sub
