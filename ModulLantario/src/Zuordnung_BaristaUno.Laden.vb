@@ -26,8 +26,8 @@ Partial Public Class Zuordnung_BaristaUno
                 al_prices.Add(CDbl(0)) 'Global declared there mod_Declare.vb
 
             Next
-            For Each selectionText As String In s_selectionTexts
-                selectionText = ""
+            For i = 0 To CType(s_selectionTexts, System.Collections.ICollection).Count - 1
+                s_selectionTexts(i) = ""
             Next
 
 
