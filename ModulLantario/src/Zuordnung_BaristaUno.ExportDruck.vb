@@ -10,13 +10,13 @@ Partial Public Class Zuordnung_BaristaUno
     ''' </summary>
     ''' <remarks></remarks>
     Sub ExportOnExcel()
+        Dim statusExcel As New Status
         Try
 
             ' Row 0 holds the title and row 1 stays empty. Each block takes 19 rows: a title, a
             ' column header, 16 data rows and a blank row. The second block therefore starts at
             ' row 21.
             Dim intZeilencounter As Integer = 2
-            Dim statusExcel As New Status
 
             'Deklariere Objekte
             Dim eBook As New C1XLBook
@@ -252,6 +252,7 @@ Partial Public Class Zuordnung_BaristaUno
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            statusExcel.Close()
             Fehler.Meldung(, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
