@@ -38,7 +38,7 @@ Partial Public Class Zuordnung_BaristaUno
                         strSperrzeiten = MyMsg("The settings can only be processed, if the blocked times in the installation menu are set on 1(on)!" & _
                                                "Set blocked times to 1(on)?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
                     End If
-                    If strSperrzeiten = MsgBoxResult.Yes Then
+                    If strSperrzeiten <> "" AndAlso strSperrzeiten = MsgBoxResult.Yes Then
                         ' Sperrzeiten auf 1(Eingeschaltet) setzen
                         SperrzeitenAktiv.m_bModified = True
                         SperrzeitenAktiv.m_strValue = "1"
