@@ -19,9 +19,9 @@ Partial Public Class zuordnung_dratera
                 al_prices.Add(0#)
             Next
 
-            For Each default_price As String In s_selectionTexts
+            For i = 0 To s_selectionTexts.Length - 1
 
-                default_price = ""
+                s_selectionTexts(i) = ""
 
             Next
 
@@ -167,15 +167,21 @@ Partial Public Class zuordnung_dratera
                         If MsgBox("Schachtnummer " & CStr(AktuelleWahl1) & " ist bei diesem Automaten nicht zulässig!" & vbCrLf & "Soll dieser Schacht entfernt werden?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                             Dim b_temp As String = String.Format("{0:00}", AktuelleWahl1)
-                            Schachtzuordnung(0, Wahlnummer) = _
-                                Schachtzuordnung(0, Wahlnummer).Replace(String.Format("{0:00}", AktuelleWahl1), "")
-                            DataCompare(WahlZuSchacht(0, Wahlnummer), VergleichSchacht(0, Wahlnummer), Schachtzuordnung(0, Wahlnummer))
+                            Dim s_alt As String = Schachtzuordnung(ErmittleEbene, Ebene)
+                            Dim s_neu As String = ""
+                            ' Only whole two-digit pairs equal to the shaft are removed.
+                            For zz As Integer = 0 To Len(s_alt) \ 2 - 1
+                                If s_alt.Substring(zz * 2, 2) <> b_temp Then s_neu &= s_alt.Substring(zz * 2, 2)
+                            Next
+                            Schachtzuordnung(ErmittleEbene, Ebene) = s_neu & Mid(s_alt, (Len(s_alt) \ 2) * 2 + 1)
+                            DataCompare(WahlZuSchacht(ErmittleEbene, Ebene), VergleichSchacht(ErmittleEbene, Ebene), Schachtzuordnung(ErmittleEbene, Ebene))
                         End If
                     End If
 
                 End If
             Next
 
+            PreisWahl = i_buttonChecked - 1
             If StrPreis1(PreisWahl) <> "" Then
 
                 Dim P_ZW1 As String = ""
