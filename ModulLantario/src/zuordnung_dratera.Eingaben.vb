@@ -479,8 +479,9 @@ Partial Public Class zuordnung_dratera
             ' aktualisieren des Displays
             If Auswahlbetätigt Then
                 ' s_tabindex already includes the level offset. The display is redrawn only when a
-                ' selection was made and that adjusted position equals Wahlnummer.
-                If Wahlnummer = s_tabindex Then
+                ' selection was made and that adjusted position equals Wahlnummer plus the same
+                ' offset.
+                If Wahlnummer + VariableTabIndex = s_tabindex Then
                     DisplayanzeigeAutomat()
                 End If
             End If
