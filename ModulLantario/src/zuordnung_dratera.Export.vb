@@ -26,12 +26,13 @@ Partial Public Class zuordnung_dratera
         Dim i As Integer
         Dim ii As Integer
         Dim ex As Exception
+        Dim Statusbar As Status = Nothing
 
         Try
             ' Row 0 holds the sheet title and row 1 stays empty. Each level then takes a title
             ' row, a header row, 16 button rows and a blank row, so level 2 starts at row 21.
             Zeile = 2
-            Dim Statusbar As New Status()
+            Statusbar = New Status()
             Dim appexcel As New C1XLBook()
             Dim my100Style As New XLStyle(appexcel)
             my100Style.Font = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
@@ -211,6 +212,7 @@ Partial Public Class zuordnung_dratera
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex
+            If Statusbar IsNot Nothing AndAlso Not Statusbar.IsDisposed Then Statusbar.Close()
             Meldung(Art.Achtung, "ExcelSchreibFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
@@ -231,7 +233,7 @@ Partial Public Class zuordnung_dratera
                     ElseIf CountryCode = "Englisch" Then
                         Antwort = MyMsg("The settings can only be processed, if the blocked times in the installation menu are set on 1(on)!Set blocked times to 1(on)?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
                     End If
-                    If Antwort = vbYes Then
+                    If Antwort <> "" AndAlso Antwort = vbYes Then
                         ' The modified flag marks the value so it is written back. If the user
                         ' answers No, Enabled is not touched here.
                         SperrzeitenAktiv.m_bModified = True
