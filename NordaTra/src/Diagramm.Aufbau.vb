@@ -120,6 +120,7 @@ Partial Public Class Diagramm
 
 	Protected Overrides Sub OnLoad(ByVal e As EventArgs)
 		Try
+			MyBase.OnLoad(e)
 		Catch ex As System.Exception
 			Fehler.Meldung(Fehler.Art.nur_loggen, "", ex.Message, ex.StackTrace)
 		End Try

@@ -104,6 +104,7 @@ Public Class Labels
             Vordosierlabel = MyResourcetext("strToolTip12")
             VordosierMengeLabel = MyResourcetext("strToolTip15")
             Wasserlaufzeitlabel = MyResourcetext("strToolTip16")
+            MyBase.OnLoad(e)
 
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Programmfehler, "", ex.Message, ex.StackTrace)
