@@ -210,6 +210,8 @@ Partial Public Class Diagramm
                             DrawLabels([Label], CType(x0 + SequenzStart(Dia_Sequenzindex(Gr)) * varifx, Integer), ypos3, Dia_Wartezeit(m + 2), Dia_Laufzeit(m + 2), Dia_Menge(m + 2), Height, m + 2, Color.White, Color.Brown)
                         End If
                     End If  ' ---- Ende: Dampfautomat
+                    grafic.Dispose()
+                    drawBrush.Dispose()
 
                     ' ------------------------------------------
                     Gr2 += 1
@@ -251,6 +253,9 @@ Partial Public Class Diagramm
             penGray.DashPattern = dashValues
             penGray.DashStyle = System.Drawing.Drawing2D.DashStyle.Custom
             Dim drawBrush As New SolidBrush(Color.Black) ' Brush for DrawFont()
+            Dim fontProdukt As New Font("Courier New", 9, FontStyle.Regular)
+            Dim fontMotor As New Font("Arial", 8, FontStyle.Bold)
+            Dim fontSkala As New Font("Arial", 8)
             Dim pointsY() As Point = {New Point(0, 0), New Point(0, ypix)}
             Dim pointsX() As Point = {New Point(0, ypix), New Point(xpix, ypix)}
             grafic.DrawLines(penBlack, pointsY)    'Y-Achse
@@ -290,7 +295,7 @@ Partial Public Class Diagramm
                                 Produkt(m) = Produkt(m).PadLeft(15)
                                 deltaXprodukt = Produkt(m).Length * 8
                                 Dim str As String = Produkt(m)
-                                grafic.DrawString(str, New Font("Courier New", 9, FontStyle.Regular), drawBrush, -deltaXprodukt, aktYkoord)
+                                grafic.DrawString(str, fontProdukt, drawBrush, -deltaXprodukt, aktYkoord)
                             Else    ' Trennlinie enthalten
                                 ' A "-" always yields at least two parts, so parts(1) exists. The
                                 ' halves are drawn 20 pixels above and below the row centre, and
@@ -299,9 +304,9 @@ Partial Public Class Diagramm
 
                                 If parts.Length > 0 Then
                                     deltaXprodukt = parts(0).Length * 8
-                                    grafic.DrawString(parts(0), New Font("Courier New", 9, FontStyle.Regular), drawBrush, -deltaXprodukt, aktYkoord - 20)
+                                    grafic.DrawString(parts(0), fontProdukt, drawBrush, -deltaXprodukt, aktYkoord - 20)
                                     deltaXprodukt = parts(1).Length * 8
-                                    grafic.DrawString(parts(1), New Font("Courier New", 9, FontStyle.Regular), drawBrush, -deltaXprodukt, aktYkoord + 20)
+                                    grafic.DrawString(parts(1), fontProdukt, drawBrush, -deltaXprodukt, aktYkoord + 20)
                                 End If
                             End If
 
@@ -314,16 +319,19 @@ Partial Public Class Diagramm
                             ' Names are indexed 3 * m + 0..2, the same triple FillWithNewLabels
                             ' draws for group m, and are placed 10 pixels right of the chart.
                             If (Dia_MotorNames(m * 3).mNumber <> WV_DUMMY) And (Dia_MotorNames(m * 3).mName <> Nothing) Then
-                                grafic.DrawString(Dia_MotorNames(m * 3).mName, New Font("Arial", 8, FontStyle.Bold), brushAnpress1, xpix + 10, motorKoordR1)
+                                grafic.DrawString(Dia_MotorNames(m * 3).mName, fontMotor, brushAnpress1, xpix + 10, motorKoordR1)
                             End If
                             If (Dia_MotorNames(m * 3 + 1).mNumber <> WV_DUMMY) And (Dia_MotorNames(m * 3 + 1).mName <> Nothing) Then
-                                grafic.DrawString(Dia_MotorNames(m * 3 + 1).mName, New Font("Arial", 8, FontStyle.Bold), brushAnpress2, xpix + 10, aktYkoord)
+                                grafic.DrawString(Dia_MotorNames(m * 3 + 1).mName, fontMotor, brushAnpress2, xpix + 10, aktYkoord)
                             End If
                             If (Dia_MotorNames(m * 3 + 2).mNumber <> WV_DUMMY) And (Dia_MotorNames(m * 3 + 2).mName <> Nothing) Then
-                                grafic.DrawString(Dia_MotorNames(m * 3 + 2).mName, New Font("Arial", 8, FontStyle.Bold), brushAnpress3, xpix + 10, motorKoord3)
+                                grafic.DrawString(Dia_MotorNames(m * 3 + 2).mName, fontMotor, brushAnpress3, xpix + 10, motorKoord3)
                             End If
                         End If
 
+                        brushAnpress1.Dispose()
+                        brushAnpress2.Dispose()
+                        brushAnpress3.Dispose()
                         ' ------ Horizontal-Gitternetz --------
                         If Not aktY = ySkala Then grafic.DrawLine(penGray, 0, aktY * varify, xpix, aktY * varify)   '080507
                         aktY += 1
@@ -342,10 +350,17 @@ Partial Public Class Diagramm
                 ' The -6 shifts the text left under its tick.
                 Dim MeasureValue As Integer = (xSkala - x) * mx
                 Dim DrawString As String = MeasureValue.ToString
-                grafic.DrawString(DrawString, New Font("Arial", 8), drawBrush, (xSkala - x) * varifx - 6, ypix + 10)
+                grafic.DrawString(DrawString, fontSkala, drawBrush, (xSkala - x) * varifx - 6, ypix + 10)
                 ' x = 0 is the y axis, so it gets no grid line.
                 If Not x = 0 Then grafic.DrawLine(penGray, x * varifx, 0, x * varifx, ypix)   '080507
             Next
+            fontProdukt.Dispose()
+            fontMotor.Dispose()
+            fontSkala.Dispose()
+            drawBrush.Dispose()
+            penGray.Dispose()
+            penBlack.Dispose()
+            grafic.Dispose()
             ChangeLabelWidth()
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Exception, "DrawKoordinatensystem", ex.StackTrace, ex.Message)
