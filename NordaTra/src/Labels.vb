@@ -278,9 +278,10 @@ Public Class Labels
                 lblLaufzeit.Cursor = Windows.Forms.Cursors.SizeWE
             Else
                 lblLaufzeit.Cursor = Windows.Forms.Cursors.Default
-                ' For these step types the Wartezeit cannot be grown from this bar, so only a
-                ' Laufzeit drag still applies.
+                ' For these step types the Wartezeit cannot be grown from this bar, and outside the
+                ' grip zone a Laufzeit drag ends.
                 If IsMühle Or IsNachblasen Or (IsBrüher And IsFrischbrüher) Then
+                    allowResizeLaufzeit = False
                 Else
                     ' From this bar the Wartezeit grows by one pixel per MouseMove, not by the
                     ' mouse distance. Each step also shifts this bar right, so from width 0 it
