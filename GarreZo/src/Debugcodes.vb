@@ -318,7 +318,7 @@ Public Class Debugcodes
 
     ''' <summary>
     ''' Rows for DebugOnline, which DebugAllgemein and DebugHG also use when their own table has no
-    ''' match. (befehle) is filled in only for id 1000 and (Taste) only for id 1003.
+    ''' match. (befehle) is filled in only for ids 1000 and 1001 and (Taste) only for id 1003.
     ''' </summary>
     Private OnlineDebugCodes(,) As String = {
                                             {"1000", "", "0", "GSM-Daten - Regelanruf", "GSM-data - Regular call"},
@@ -734,8 +734,8 @@ Public Class Debugcodes
 
     ''' <summary>
     ''' Looks up online-module events, ids 1000 to 1009, and decodes the command bits of 1000 and
-    ''' the key bits of 1003. It is called directly and as the fallback of DebugAllgemein and
-    ''' DebugHG. There is no further fallback, so an unknown id returns an empty string.
+    ''' 1001 and the key bits of 1003. It is called directly and as the fallback of DebugAllgemein
+    ''' and DebugHG. There is no further fallback, so an unknown id returns an empty string.
     ''' </summary>
     Public Function DebugOnline(ByVal Wert1 As String, ByVal KennNummer As String, ByVal Wert2 As String) As String
         Try
@@ -771,12 +771,12 @@ Public Class Debugcodes
                         If returnCode.IndexOf("(x5)") <> -1 Then
                             returnCode = returnCode.Replace("(x5)", CDbl(Wert2) / 10)
                         End If
-                        ' "(befehle)" appears only in the row for 1000 with both columns blank.
-                        ' This rewriting therefore changes text only when Wert2 matched none of
-                        ' the rows for 0, 1 and 2. If the high byte is neither 01 nor 02, or under
-                        ' 02 the low byte is not 00 to 03, the placeholder stays in the text as
-                        ' written.
-                        If KennNummer = "1000" Then
+                        ' "(befehle)" appears only in the rows for 1000 and 1001 with both columns
+                        ' blank. This rewriting therefore changes text only when Wert2 matched
+                        ' none of the rows for 0, 1 and 2. If the high byte is neither 01 nor 02,
+                        ' or under 02 the low byte is not 00 to 03, the placeholder stays in the
+                        ' text as written.
+                        If KennNummer = "1000" Or KennNummer = "1001" Then
                             ' Convert.ToInt32 needs an integer string, and decimals or text throw.
                             ' Hex gives uppercase hexadecimal digits without leading zeros.
                             newstring = Hex(Convert.ToInt32(Wert2))
@@ -889,10 +889,9 @@ Public Class Debugcodes
                                 newstring = newstring & "K-"
                             End If
                             ' Drops the hyphen after the last letter. If Wert2 has none of the
-                            ' bits 1 to 4096 set, for example 0, the string is empty and Remove is
-                            ' called with -1. It throws, and the call returns an empty string
-                            ' instead of the row text.
-                            newstring = newstring.Remove(newstring.Length - 1, 1)
+                            ' bits 1 to 4096 set, for example 0, the string is empty and is left
+                            ' as it is, so the placeholder is replaced by nothing.
+                            If newstring.Length > 0 Then newstring = newstring.Remove(newstring.Length - 1, 1)
                             returnCode = returnCode.Replace("(Taste)", newstring)
                         ElseIf KennNummer = "1006" Then
                             returnCode = returnCode.Replace("(Zeit)", Wert2)
@@ -947,7 +946,12 @@ Public Class Debugcodes
                         If returnCode.IndexOf("(x5)") <> -1 Then
                             returnCode = returnCode.Replace("(x5)", CDbl(Wert2) / 10)
                         End If
-                    ElseIf KennNummer = "1000" Then
+                    Else
+                        ' A row of this id whose key does not match is passed over, so the
+                        ' later rows of the id are still compared.
+                        Continue For
+                    End If
+                    If KennNummer = "1000" Then
                         newstring = Hex(Convert.ToInt32(Wert2))
                         newstring = FormatString(newstring, 4)
                         higherbytes = newstring.Substring(0, 2)
@@ -1042,9 +1046,8 @@ Public Class Debugcodes
                             newstring = newstring & "K-"
                         End If
                         ' Removes the hyphen after the last letter. With none of the bits 1 to
-                        ' 4096 set the string is empty, Remove throws, and the call returns an
-                        ' empty string.
-                        newstring = newstring.Remove(newstring.Length - 1, 1)
+                        ' 4096 set the string is empty and is left as it is.
+                        If newstring.Length > 0 Then newstring = newstring.Remove(newstring.Length - 1, 1)
                         returnCode = returnCode.Replace("(Taste)", newstring)
                     End If
                     Exit For
