@@ -78,7 +78,7 @@ Public Class OnlinemodulErrorcodes
                                                     {"GLOG2", "Keine Antwort auf 'Bearer Service'- Befehl", "No answer to 'Bearer Service'-command"}, _
                                                     {"GLOG3", "Keine Antwort auf Clipfreigabe- Befehl", "No answer to Clip release command"}, _
                                                     {"GLOG4", "Momentane Feldstärke", "Instantaneous field strength"}, _
-                                                    {"GMEI1", "Modem kann nicht einschalten", "Timeout"}, _
+                                                    {"GMEI1", "Modem kann nicht einschalten", "Modem cannot switch on"}, _
                                                     {"GSCH1", "Sendetimeout, Modemspannung fehlt", "Sending timeout, no modem voltage"}, _
                                                     {"GSCH2", "Sendetimeout, Modem aber noch aktiv", "Sending timeout, but modem still active"}, _
                                                     {"GWCO0", "Keine vollständige AT-Antwort", "No complete AT-answer"}, _
@@ -248,10 +248,10 @@ Public Class OnlinemodulErrorcodes
                                                     {"SLHS1", "HighCRC1-OK", "HighCRC1-OK"}, _
                                                     {"SLHS2", "HighCRC2-OK", "HighCRC2-OK"}, _
                                                     {"SLHS3", "Fehler beim VMC-Upload", "Error by VMC-Upload"}, _
-                                                    {"SLVC1", "Keine Verbindung zum MDB", "Keine Verbindung zum MDB"}, _
-                                                    {"SLVC2", "Upload zur Steuerung war erfolgreich", "Upload zur Steuerung war erfolgreich"}, _
-                                                    {"SLVC3", "Startkennung (0xCA) nicht erhalten", "Startkennung (0xCA) nicht erhalten"}, _
-                                                    {"SLVC4", "Keine erfolgreiche Verbindungsaufnahme (0x0F)", "Keine erfolgreiche Verbindungsaufnahme (0x0F)"}, _
+                                                    {"SLVC1", "Keine Verbindung zum MDB", "No connection to the MDB"}, _
+                                                    {"SLVC2", "Upload zur Steuerung war erfolgreich", "Upload to VMC was successful"}, _
+                                                    {"SLVC3", "Startkennung (0xCA) nicht erhalten", "Start identifier (0xCA) not received"}, _
+                                                    {"SLVC4", "Keine erfolgreiche Verbindungsaufnahme (0x0F)", "No successful connection setup (0x0F)"}, _
                                                     {"SLVC5", "3 Uploadversuche fehlgeschlagen", "3 Uploadtries falture"}, _
                                                     {"SLVM1", "loadVMC-MDB-Timeout", "loadVMC-MDB-Timeout"}, _
                                                     {"SLVM2", "Alles in Ordnung, richtige CRC und richtige Antwort", "Everything ok, correct CRC and correct answer"}, _
