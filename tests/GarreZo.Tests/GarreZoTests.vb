@@ -21,6 +21,24 @@ Public Class GarreZoTests
         Assert.Equal(String.Empty, deb.DebugAllgemein("abc", "13", "250"))
     End Sub
 
+    ' A later row of an id is still found, and the command bits of 1000 are filled in (261: bits 1 and 4).
+    <Fact>
+    Public Sub DebugPL_FindetSpaetereZeileUndFuelltBefehle()
+        Dim deb As New GarreZo.Debugcodes
+        deb.SetCountryCode(0)
+        Assert.Equal("Nummer unbekannt (1a)", deb.DebugPL("0", "1001", "26"))
+        Assert.Equal("Anruftätigkeit - gd,gc", deb.DebugPL("0", "1000", "261"))
+    End Sub
+
+    ' TCP/IP commands are decoded like the GSM ones, and a menu entry without key bits keeps its text.
+    <Fact>
+    Public Sub DebugOnline_FuelltBefehleFuer1001UndBehaeltMenueOhneTaste()
+        Dim deb As New GarreZo.Debugcodes
+        deb.SetCountryCode(0)
+        Assert.Equal("TCP/IP-Daten - gd,gc", deb.DebugOnline("0", "1001", "261"))
+        Assert.Equal("OLM-Menü - Bereich ", deb.DebugOnline("0", "1003", "0"))
+    End Sub
+
     <Fact>
     Public Sub Geraetemeldung_DeutschBehobenUndEnglischAufgetretenMitEva61Code()
         Dim mel As New GarreZo.Meldungcodes

@@ -25,6 +25,18 @@ Public Class HGPZKurzbezeichnerTests
         Assert.Equal("Milch T.", k.HGKurzbezeichner("35").BezeichnungDE)
     End Sub
 
+    ' Variant 8404 (CIS and CPM): the third cappuccino pair has slots 39 and 40 of its own.
+    <Fact>
+    Public Sub SetKurzbezeichner_8404ThirdCappuccinoHasOwnSlots()
+        For Each typ In {MT.MT_CIS, MT.MT_CPM}
+            Dim k As New HGPZKurzbezeichner
+            Assert.True(k.setKurzbezeichner(typ, "8404", 0))
+            Assert.Equal("CAP1", k.HGKurzbezeichner("23").ProduktkurzbezeichnerDE)
+            Assert.Equal("CAP3", k.HGKurzbezeichner("39").ProduktkurzbezeichnerDE)
+            Assert.Equal("CP3g", k.HGKurzbezeichner("40").ProduktkurzbezeichnerDE)
+        Next
+    End Sub
+
     <Fact>
     Public Sub SetKurzbezeichner_CooloptionAddsBothColdSlots()
         Dim k As New HGPZKurzbezeichner

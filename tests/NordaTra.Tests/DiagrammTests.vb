@@ -86,6 +86,22 @@ Public Class DiagrammTests
         Assert.Equal(d.Dia_Laufzeit(1), gemeldet, 4)
     End Sub
 
+    ' Steam machine (Produkttyp 0): bar 2 is the grinder. A press in the middle of its run and a
+    ' small move leave the run as it is.
+    <Fact>
+    Public Sub Klick_mitten_in_den_Muehlenbalken_aendert_die_Laufzeit_nicht()
+        Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_CIS, 0)
+        Zeige(d)
+        Dim b2 = Balken(d, 2)
+        Assert.True(b2.IsMühle)
+        Dim lz = b2.lblLaufzeit
+        Dim breite = lz.Width
+        Maus(lz, "OnMouseDown", breite \ 2)
+        Maus(lz, "OnMouseMove", breite \ 2 + 3)
+        Assert.Equal(breite, lz.Width)
+        Assert.Equal(3.0F, d.Dia_Laufzeit(2))
+    End Sub
+
     <Fact>
     Public Sub Ziehen_eines_Flowmeter_Impulsbalkens_teilt_durch_den_Flowmeterfaktor()
         Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_CVT, 1)
