@@ -141,6 +141,17 @@ Public Class DialogsTests
         End Using
     End Sub
 
+    ' A control flag switched on in the flag grid reaches the data set as 1.
+    <Fact>
+    Public Sub FSSUE_ControlFlagSwitchedOnIsStoredAsOne()
+        Using Dialog As BasisDialog = Öffnen("FSSUE.dts")
+            Dim Raster As DataGridView = CType(Feld(Dialog, "dgvE60Opt", "Installation", "AutomatenspezifischAutomat"), DataGridView)
+            Raster(1, 3).Value = MyResourcetext("E60Flag_3_set")
+            GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Raster, {New DataGridViewCellEventArgs(1, 3)})
+            Assert.Equal("1", Dialog.getDataObj()("Control Flag 3").m_strChangedValue)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FK_ShowsItsTwelveSelections()
         Using Dialog As BasisDialog = Öffnen("FK.dts")

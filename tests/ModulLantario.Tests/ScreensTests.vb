@@ -365,6 +365,45 @@ Public Class ScreensTests
     End Sub
 
 #Region "Rules"
+    ' The version date in the data is read as day, month and year whatever the machine's culture:
+    ' the software stand "...6s901" counts as new, and older data received next as old.
+    <Fact>
+    Public Sub Cis500_VersionOfTheDataDecidesTheDosingConversion()
+        Dim Kultur As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim Daten As CIData = Nothing
+            Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten)
+                Daten("Version").m_strValue = "HG2540/CIS6s901"
+                Zeige(Dialog, "AllgemeinAutomat")
+                Dialog.OnDataOpened()
+                Dim Dosierung As DosierungHeiss = CType(Feld(Dialog, "DosierungHeiss1"), DosierungHeiss)
+                Assert.True(Dosierung.boolExtraNeu)
+                Daten("Version").m_strValue = "HG2540/CIS5s901"
+                Dialog.OnReceiveStart()
+                Dialog.OnReceive()
+                Assert.False(Dosierung.boolExtraNeu)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Kultur
+        End Try
+    End Sub
+
+    ' Special settings read again follow the data: a bit now clear is no longer checked.
+    <Fact>
+    Public Sub Cis500_SpecialSettingsFollowTheDataReadAgain()
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten)
+            Daten("SondereinstellungenA").m_strValue = "5"
+            Zeige(Dialog, "AutomatenspezifischAutomat")
+            Dim Liste As CheckedListBox = CType(Feld(Feld(Dialog, "AutomatenspezifischCis5001"), "clbSondereinstellungenA"), CheckedListBox)
+            Assert.Equal({0, 2}, Liste.CheckedIndices.Cast(Of Integer)().ToArray())
+            Daten("SondereinstellungenA").m_strValue = "1"
+            Dialog.OnDefault()
+            Assert.Equal({0}, Liste.CheckedIndices.Cast(Of Integer)().ToArray())
+        End Using
+    End Sub
+
     ' The index-bearing boxes take their number from the resources (TabIndex): window 3 writes window 3.
     <Fact>
     Public Sub Sperrzeiten_WritesTheWindowOfTheEditedBox()
