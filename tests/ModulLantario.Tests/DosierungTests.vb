@@ -345,6 +345,15 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Ventil_wartet_beim_Bruehprodukt_laenger_als_der_Kakao()
+        Setze("ProduktTyp_15", "00")
+        Setze("Wartezeit_15_11", "010")
+        Zeige()
+        ' Cocoa valve 22 waits 1.0 s, its product motor only 0.5 s.
+        Assert.Equal(0, Dos.Test_WZ(9))
+    End Sub
+
+    <Fact>
     Public Sub Laufzeit_ueber_25_5_Sekunden_uebersteht_Speichern_und_Laden()
         Zeige()
         Tippe("dupProduktmotorlaufzeit", 30D)
