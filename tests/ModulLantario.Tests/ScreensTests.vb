@@ -251,6 +251,11 @@ Public Class ScreensTests
             Assert.Equal("2.00 €", CType(Feld(Dialog, "txtGesamtverkaufswertBar"), TextBox).Text)
             CType(Feld(Dialog, "optBar"), RadioButton).Checked = True
             Assert.EndsWith("0.80 €", Zeilen(Dialog, "lsvBarverkäufe")(1))
+            ' Back from the fault list, the token sale is counted afresh: still number 1.
+            Zeige(Dialog, "Fehler_")
+            Zeige(Dialog, "Verkäufe")
+            CType(Feld(Dialog, "optToken"), RadioButton).Checked = True
+            Assert.Equal("1|5", Zeilen(Dialog, "lsvBarverkäufe").Single().Substring(0, 3))
         End Using
     End Sub
 

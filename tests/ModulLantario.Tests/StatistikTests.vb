@@ -81,16 +81,19 @@ Partial Public Class ScreensTests
         End Using
     End Sub
 
-    ' A CIS 7401 (Sielector.ini names type and variant): the general tab shows them and the general sales.
+    ' A CIS 7401 (Sielector.ini names type and variant): the general tab shows them and the general sales,
+    ' and each component row, the last one too, fills its empty column with "---".
     <Fact>
     Public Sub Statistik_GeneralTab_ShowsMachineTypeVariantAndGeneralSales()
         Dim Datei As String = Neu(".dts")
-        File.WriteAllLines(Datei, {"DXS*HG2540*VA*5*0", "ID1*7788*CIS*HG2540/CISA0A10", "Variante*7401", "Gesamtverkaufe_101*500", "Verkaufe_101*20"})
+        File.WriteAllLines(Datei, {"DXS*HG2540*VA*5*0", "ID1*7788*CIS*HG2540/CISA0A10", "Variante*7401", "Gesamtverkaufe_101*500", "Verkaufe_101*20",
+                                   "StundenAN*1520", "Serivcezaehler*12"})
         Dim Daten As CIData = Nothing
         Using Dialog As BasisDialog = Öffnen(Datei, Daten)
             Zeige(Dialog, "tpStatistik")
             Assert.Equal({"CIS", "7401"}, {"StatAutomatentyp", "StatVariante"}.Select(Function(n) CType(Feld(Dialog, n), StatistikAnzeige).TextWert))
             Assert.Equal("Number of vends with cup1|500|20", Zeilen(Dialog, "lsvAllgVerk")(0))
+            Assert.Equal({"|1520|---", "|12|---"}, Zeilen(Dialog, "lsvAllgKomp").Select(Function(z) z.Substring(z.IndexOf("|"c))))
         End Using
     End Sub
 
