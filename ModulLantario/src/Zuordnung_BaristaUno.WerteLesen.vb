@@ -57,7 +57,13 @@ Partial Public Class Zuordnung_BaristaUno
                MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                             instring = String.Format("{0:00}", intHG)
-                            Schachtzuordnung(Wahlnummer) = Schachtzuordnung(Wahlnummer).Replace(String.Format("{0:00}", intHG), "")
+                            Dim strAlt As String = Schachtzuordnung(Wahlnummer)
+                            Dim strNeu As String = ""
+                            ' Only whole two-digit pairs equal to the shaft are removed.
+                            For p As Integer = 0 To Len(strAlt) \ 2 - 1
+                                If strAlt.Substring(p * 2, 2) <> instring Then strNeu &= strAlt.Substring(p * 2, 2)
+                            Next
+                            Schachtzuordnung(Wahlnummer) = strNeu & Mid(strAlt, (Len(strAlt) \ 2) * 2 + 1)
                             DataCompare(WahlZuSchacht(Wahlnummer), VergleichSchacht(Wahlnummer), Schachtzuordnung(Wahlnummer))
                         End If
                     End If
@@ -66,14 +72,14 @@ Partial Public Class Zuordnung_BaristaUno
 
             ' A price never loaded is Nothing, and that equals "" here, so the display is not
             ' updated.
-            If StrPreis1(intOffset) <> "" Then
+            If StrPreis1(Wahlnummer + intOffset) <> "" Then
                 newtemp2 = ""
                 newtemp1 = " "
 
                 ' The 5.0 layout shows two prices, the other layout shows the base price and both
                 ' price lists.
                 If EvaState = newEvaState.eva5_0 Then
-                    newtemp = String.Format("{0:00}", i_buttonChecked) & ":" & Chr(&H80) & newtemp1 & String.Format("{0,4:F}", StrPreis1(intOffset)) & "/" & String.Format("{0,4:F}", StrPreis2(intOffset))
+                    newtemp = String.Format("{0:00}", i_buttonChecked) & ":" & Chr(&H80) & newtemp1 & String.Format("{0,4:F}", StrPreis1(Wahlnummer + intOffset)) & "/" & String.Format("{0,4:F}", StrPreis2(Wahlnummer + intOffset))
                 Else
                     'TEXT: Dies ist für 1.00 unwichtig, diese Anpassung muss in Eva5.0 vorgenommen werden
                     newtemp = String.Format("{0:00}", i_buttonChecked) & ":" & Chr(&H80) & newtemp1 & String.Format("{0,4:F}", StrPreis1(Wahlnummer + intOffset)) & "/" & String.Format("{0,4:F}", StrPreisListe1(Wahlnummer + intOffset)) & "/" & String.Format("{0,4:F}", StrPreisListe2(Wahlnummer + intOffset))
