@@ -152,6 +152,16 @@ Public Class DialogsTests
         End Using
     End Sub
 
+    ' A price cell cleared on the FS/SUE screen is marked as invalid input and not stored.
+    <Fact>
+    Public Sub FSSUE_MarksAClearedPriceAsInvalid()
+        Using Dialog As BasisDialog = Öffnen("FSSUE.dts")
+            Dim Raster As DataGridView = CType(Feld(Dialog, "dgvPriceWahl", "Wahlzuordnung"), DataGridView)
+            Raster(1, 0).Value = Nothing
+            Assert.Equal("???", Raster(1, 0).Value)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FK_ShowsItsTwelveSelections()
         Using Dialog As BasisDialog = Öffnen("FK.dts")

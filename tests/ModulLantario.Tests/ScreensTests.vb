@@ -205,6 +205,20 @@ Public Class ScreensTests
         End Using
     End Sub
 
+    ' The display preview of the dratera screen (CVT-KP) shows the prices of the key pressed.
+    <Fact>
+    Public Sub Dratera_PreviewShowsThePricesOfThePressedKey()
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten, "CVT-KP")
+            Zeige(Dialog, "Wahlzuordnung")
+            Dim Screen As Control = CType(Feld(Dialog, "Zuordnung_dratera1"), Control)
+            CType(Feld(Screen, "optAnwahl2"), RadioButton).Checked = True
+            Dim Zeile As String = CType(Feld(Screen, "txtDisplay"), TextBox).Lines(0)
+            Assert.StartsWith("02:", Zeile)
+            Assert.EndsWith(String.Format("{0,4:F}/{1,4:F}", CStr(Formatausgabe(150, 2)), CStr(Formatausgabe(140, 2))), Zeile)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ZuordnungHG_SielCup_TakesATypedPriceAtOnce()
         Dim Daten As CIData = Nothing
@@ -316,6 +330,18 @@ Public Class ScreensTests
             CType(Feld(Feld(Dialog, "ZuordnungHG1"), "SaveFileDialog1"), SaveFileDialog).FileName = Datei
             Dialog.OnDataExport()
             Assert.Contains(Daten("WahlBez_1").m_strValue, Zellen(Datei))
+        End Using
+    End Sub
+
+    ' An export of the dratera screen whose file cannot be written closes its progress window.
+    <Fact>
+    Public Sub Dratera_FailedExportClosesTheProgressWindow()
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten, "CVT-KP")
+            Zeige(Dialog, "Wahlzuordnung")
+            CType(Feld(Feld(Dialog, "Zuordnung_dratera1"), "SaveFileDialog1"), SaveFileDialog).FileName = Path.Combine(Path.GetTempPath(), New String("x"c, 300) & ".xls")
+            Dialog.OnDataExport()
+            Assert.Empty(Application.OpenForms.OfType(Of Status)())
         End Using
     End Sub
 
