@@ -285,7 +285,7 @@ Partial Public Class HGPZKurzbezeichner
 
         Catch ex As Exception
             ' Reported as critical. The function then ends without a Return and yields False.
-            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.StackTrace, ex.Message)
+            FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.Message, ex.StackTrace)
         End Try
 
     End Function
@@ -337,7 +337,7 @@ Partial Public Class HGPZKurzbezeichner
                 Try
                     _ProduktkurzbezeichnerDE = value
                 Catch ex As Exception
-                    FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.StackTrace, ex.Message)
+                    FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.Message, ex.StackTrace)
                 End Try
             End Set
         End Property
@@ -350,7 +350,7 @@ Partial Public Class HGPZKurzbezeichner
                 Try
                     _ProduktkurzbezeichnerEN = value
                 Catch ex As Exception
-                    FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.StackTrace, ex.Message)
+                    FehlerMeldung.Fehler.Meldung(FehlerMeldung.Fehler.Art.Kritisch, "", ex.Message, ex.StackTrace)
                 End Try
             End Set
         End Property

@@ -413,7 +413,7 @@ Partial Public Class AutomatenspezifischCis500
             ' Any exception ends the drawing of this page and is reported with its message and
             ' stack trace. HasMorePages keeps the value it had before the throw. On page one that
             ' is the default false, so the job stops there.
-            Fehler.Meldung(Fehler.Art.Information, "DruckFehler", exp.StackTrace, exp.Message)
+            Fehler.Meldung(Fehler.Art.Information, "DruckFehler", exp.Message, exp.StackTrace)
         End Try
 
     End Sub

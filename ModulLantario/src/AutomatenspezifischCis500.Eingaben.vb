@@ -18,7 +18,7 @@ Partial Public Class AutomatenspezifischCis500
             ' Each handler reports any exception to Fehler.Meldung with ResumeNext and does not
             ' rethrow. An edit that fails before DataCompare is therefore not compared, and the
             ' panel keeps running.
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -36,7 +36,7 @@ Partial Public Class AutomatenspezifischCis500
             ' "18".
             DataCompare(Zusatz, Convert.ToString(intZusatz))                                    '07.04.2016
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub txtCodeA_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodeA.Leave
@@ -44,14 +44,14 @@ Partial Public Class AutomatenspezifischCis500
             ' The codes are trimmed, so leading or trailing spaces alone do not count as a change.
             DataCompare(CodeA, txtCodeA.Text.Trim)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub txtCodeB_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodeB.Leave
         Try
             DataCompare(CodeB, txtCodeB.Text.Trim)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -59,7 +59,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(Ventilanzahl, cboVentilanzahl.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -67,7 +67,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(MitZirkulation, cboZirkulation.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -75,7 +75,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(ZirkulationVorVerkauf, cboZirkulationVorVerkauf.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class AutomatenspezifischCis500
             ' a number throws, and the handler reports it without calling DataCompare.
             DataCompare(ZirkulationsperiodeKalt, cboZirkulationKalt.Text / 10)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -94,7 +94,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(ZirkulationsdauerKalt, cboZirkulationDauer.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -121,7 +121,7 @@ Partial Public Class AutomatenspezifischCis500
             End Select
 
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub clbSensoren2_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbSensoren2.SelectedValueChanged
@@ -157,7 +157,7 @@ Partial Public Class AutomatenspezifischCis500
             End If
 
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub clbZusatz_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbZusatz.SelectedValueChanged
@@ -195,7 +195,7 @@ Partial Public Class AutomatenspezifischCis500
             b_ZusatzChanged = Zusatz.m_bChangeValue                                         '19.05.2016
 
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -208,21 +208,21 @@ Partial Public Class AutomatenspezifischCis500
             dupSpülzyklus.Enabled = chkSpülen.Checked
             dupSpülzeit.Enabled = chkSpülen.Checked
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupSpülzyklus_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupSpülzyklus.Leave
         Try
             DataCompare(SpülenAnzahl, Convert.ToString(dupSpülzyklus.Value))                              '10.04.2014
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupSpülzeit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupSpülzeit.Leave
         Try
             DataCompare(Spülzeit, Convert.ToString(dupSpülzeit.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -230,14 +230,14 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(LüfterdrehzahlVerkauf, Convert.ToString(dupLüfterdrehzahlVerkauf.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupLüfterdrehzahlStandby_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupLüfterdrehzahlStandby.Leave
         Try
             DataCompare(LüfterdrehzahlStandby, Convert.ToString(dupLüfterdrehzahlStandby.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -258,7 +258,7 @@ Partial Public Class AutomatenspezifischCis500
                 End If
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -266,21 +266,21 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(Lüfternachlaufzeit, Convert.ToString(dupLüfternachLaufzeit.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupHeizung1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupHeizung1.Leave
         Try
             DataCompare(Heizung1Standby, Convert.ToString(dupHeizung1.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupHeizung2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupHeizung2.Leave
         Try
             DataCompare(Heizung2Standby, Convert.ToString(dupHeizung2.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -288,7 +288,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(MaxPortionen, Convert.ToString(dupMaxPortionen.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub chkReinigungszwang_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkReinigungszwang.CheckedChanged
@@ -297,21 +297,21 @@ Partial Public Class AutomatenspezifischCis500
             ' The sales limit can only be edited while forced cleaning is on.
             dupMaxVerkäufe.Enabled = chkReinigungszwang.Checked
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupMaxVerkäufe_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupMaxVerkäufe.Leave
         Try
             DataCompare(MaxVerkäufe, Convert.ToString(dupMaxVerkäufe.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupServiceRück_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupServiceRück.Leave
         Try
             DataCompare(ServicezählerRück, Convert.ToString(dupServiceRück.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupServiceRück_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dupServiceRück.MouseDown
@@ -328,7 +328,7 @@ Partial Public Class AutomatenspezifischCis500
                 dupServiceRück.Value = Z * 1000
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -336,7 +336,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(Servicezähler, Convert.ToString(dupServicezähler.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupServicezähler_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dupServicezähler.MouseDown
@@ -347,7 +347,7 @@ Partial Public Class AutomatenspezifischCis500
                 dupServicezähler.Value = Z * 1000
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub chkFiltermeldung_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFiltermeldung.CheckedChanged
@@ -357,14 +357,14 @@ Partial Public Class AutomatenspezifischCis500
             dupFilterzähler.Enabled = chkFiltermeldung.Checked
             dupFilterRück.Enabled = chkFiltermeldung.Checked
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupFilterzähler_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupFilterzähler.Leave
         Try
             DataCompare(Filterzähler, Convert.ToString(dupFilterzähler.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupFilterzähler_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dupFilterzähler.MouseDown
@@ -376,14 +376,14 @@ Partial Public Class AutomatenspezifischCis500
                 dupFilterzähler.Value = Z * 100
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupFilterRück_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupFilterRück.Leave
         Try
             DataCompare(FilterzählerRück, Convert.ToString(dupFilterRück.Value))
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupFilterRück_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dupFilterRück.MouseDown
@@ -394,7 +394,7 @@ Partial Public Class AutomatenspezifischCis500
                 dupFilterRück.Value = Z * 100
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -410,7 +410,7 @@ Partial Public Class AutomatenspezifischCis500
                 HeiztageBitfeld = HeiztageBitfeld.Remove(sender.tabindex, 1).Insert(sender.tabindex, "0")
             End If
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub chkMontag_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkMontag.Leave, chkDienstag.Leave, chkMittwoch.Leave, chkDonnerstag.Leave, chkFreitag.Leave, chkSamstag.Leave, chkSonntag.Leave
@@ -419,7 +419,7 @@ Partial Public Class AutomatenspezifischCis500
             ' when a day checkbox loses focus.
             DataCompare(Heiztage, Convert.ToString(Bin2Byte(HeiztageBitfeld)))                  '09.06.2016    Tageswerte als Dezimalzahl
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -427,14 +427,14 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(TempBoiler1, cboTempBoiler1.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub cboTemperaturerhöhung_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTemperaturerhöhung.Leave
         Try
             DataCompare(TempErhöhung, cboTemperaturerhöhung.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(TempBoiler2, cboTempBoiler2.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -450,7 +450,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(TempErhöhung2, cboTemperaturerhöhung2.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -460,21 +460,21 @@ Partial Public Class AutomatenspezifischCis500
             ' string exactly as shown in the box.
             DataCompare(HeizzeitVonStd, dupHeizzeitVonStd.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupHeizzeitVonMin_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupHeizzeitVonMin.Leave
         Try
             DataCompare(HeizzeitVonMin, dupHeizzeitVonMin.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub dupHeizzeitBisStd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dupHeizzeitBisStd.Leave
         Try
             DataCompare(HeizzeitBisStd, dupHeizzeitBisStd.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.ResumeNext, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 End Class

@@ -21,7 +21,7 @@ Partial Public Class AutomatenspezifischCis500
         ' Writes one of two layouts to a single sheet: the machine view (basic data, heating,
         ' heating times and days) when Automat is visible, otherwise the general settings.
         ' Column 0 holds captions and column 1 the values. Any exception is passed to
-        ' Fehler.Meldung with its stack trace and message.
+        ' Fehler.Meldung with its message and stack trace.
         Dim FindeStatus As Status = Nothing
         Try
             'Status Fenster anlegen
@@ -501,7 +501,7 @@ Partial Public Class AutomatenspezifischCis500
             If FindeStatus IsNot Nothing Then
                 FindeStatus.Close()
             End If
-            Fehler.Meldung(Fehler.Art.FehlerAnzeigen, "ExcelFehler", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.FehlerAnzeigen, "ExcelFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
 

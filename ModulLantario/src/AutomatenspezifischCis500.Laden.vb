@@ -134,7 +134,7 @@ Partial Public Class AutomatenspezifischCis500
         Catch ein_Fehler As Exception
             ' Load errors are only shown as a warning. Any lists and visibility already set stay
             ' as they are.
-            Meldung(Fehler.Art.Warnung, "KeinAutomat", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Warnung, "KeinAutomat", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -389,7 +389,7 @@ Partial Public Class AutomatenspezifischCis500
             End If
 
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Warnung, "KeinAutomat", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Warnung, "KeinAutomat", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -407,7 +407,7 @@ Partial Public Class AutomatenspezifischCis500
             DataSave()
 
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -424,7 +424,7 @@ Partial Public Class AutomatenspezifischCis500
             DataCompare(Ländercode, StringToLändercode(cboLändercode.Text))
 
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -438,7 +438,7 @@ Partial Public Class AutomatenspezifischCis500
             DataCompare(Währung, cboWährung.Text)
 
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -453,7 +453,7 @@ Partial Public Class AutomatenspezifischCis500
             ' as a new number.
             DataCompare(Telefonnummer, txtTelefonnummer.Text.Trim)
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -467,7 +467,7 @@ Partial Public Class AutomatenspezifischCis500
             ' Surrounding spaces are removed before the comparison, as for the service number.
             DataCompare(TelefonnummerRZ, txtTelefonnummerRZ.Text.Trim)
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 
@@ -492,7 +492,7 @@ Partial Public Class AutomatenspezifischCis500
 
             DataCompare(AutomatenNr, txtAutomatenNr.Text)
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
 
     End Sub
@@ -505,7 +505,7 @@ Partial Public Class AutomatenspezifischCis500
         Try
             DataCompare(Variante, cboVariante.Text.Trim)
         Catch ein_Fehler As Exception
-            Meldung(Fehler.Art.Fehler, "", ein_Fehler.StackTrace, ein_Fehler.Message)
+            Meldung(Fehler.Art.Fehler, "", ein_Fehler.Message, ein_Fehler.StackTrace)
         End Try
     End Sub
 

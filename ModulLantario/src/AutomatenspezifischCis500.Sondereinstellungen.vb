@@ -15,7 +15,7 @@ Partial Public Class AutomatenspezifischCis500
             ' Text.
             DataCompare(HeizzeitBisMin, dupHeizzeitBisMin.Text)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Warnung, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Warnung, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub clbSondereinstellungen_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -106,7 +106,7 @@ Partial Public Class AutomatenspezifischCis500
                     DataCompare(SondereinstellungenM, strSondereinstellungenM)
             End Select
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Warnung, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Warnung, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -116,7 +116,7 @@ Partial Public Class AutomatenspezifischCis500
             ' not read, so this also runs for the button losing its check.
             DataCompare(MitBecherwerk, sender.tabindex - 1)
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Fehler, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Fehler, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
     Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
@@ -128,7 +128,7 @@ Partial Public Class AutomatenspezifischCis500
             ' job would continue the previous count.
             PrintPage = 0
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Warnung, "DruckFehler", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Warnung, "DruckFehler", ex.Message, ex.StackTrace)
         End Try
     End Sub
 #End Region

@@ -553,7 +553,7 @@ Partial Public Class AutomatenspezifischCis500
         Catch ex As Exception
             ' Any exception in the load reports its message and stack trace here and ends the
             ' method.
-            Fehler.Meldung(Fehler.Art.Exception, "", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Exception, "", ex.Message, ex.StackTrace)
         End Try
 
     End Sub

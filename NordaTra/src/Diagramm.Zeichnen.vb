@@ -226,7 +226,7 @@ Partial Public Class Diagramm
             Me.Refresh()
         Catch ex As Exception
             ' Labels added before the failure stay on the control.
-            Fehler.Meldung(Fehler.Art.Exception, "FillWithNewLabels", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Exception, "FillWithNewLabels", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -363,7 +363,7 @@ Partial Public Class Diagramm
             grafic.Dispose()
             ChangeLabelWidth()
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Exception, "DrawKoordinatensystem", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Exception, "DrawKoordinatensystem", ex.Message, ex.StackTrace)
         End Try
     End Sub
 
@@ -425,7 +425,7 @@ Partial Public Class Diagramm
             Application.DoEvents()
             Me.Controls.Add([Label])
         Catch ex As Exception
-            Fehler.Meldung(Fehler.Art.Exception, "DrawLabels", ex.StackTrace, ex.Message)
+            Fehler.Meldung(Fehler.Art.Exception, "DrawLabels", ex.Message, ex.StackTrace)
         End Try
 
     End Sub
