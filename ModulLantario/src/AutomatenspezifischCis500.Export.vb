@@ -83,14 +83,6 @@ Partial Public Class AutomatenspezifischCis500
                 Dim sCommand As String
                 sCommand = SaveFileDialog1.FileName
 
-                'Datei löschen, falls sie schon existiert
-                If System.IO.File.Exists(sCommand) = True Then
-                    ' The overwrite prompt has already confirmed replacing the file. If the
-                    ' old file cannot be deleted, the exception ends the export and nothing is
-                    ' written.
-                    System.IO.File.Delete(sCommand)
-                End If
-
                 'Exceldateipfad in die Registry schreiben
                 ExcelpfadKonfiguration = aktuelleDatei.DirectoryName
                 ' The folder is stored before the workbook is saved, so it is remembered even
@@ -484,6 +476,13 @@ Partial Public Class AutomatenspezifischCis500
                 ' Lets the status window repaint before Save blocks the UI thread.
                 Application.DoEvents()
 
+                'Datei löschen, falls sie schon existiert
+                If System.IO.File.Exists(sCommand) = True Then
+                    ' The overwrite prompt has already confirmed replacing the file. If the
+                    ' old file cannot be deleted, the exception ends the export and nothing is
+                    ' written.
+                    System.IO.File.Delete(sCommand)
+                End If
                 Book.Save(sCommand)
 
                 'Statusfenster schließen

@@ -591,12 +591,6 @@ Partial Public Class AutomatenspezifischFSSUE
                 Dim f As New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim str As String = SaveFileDialog1.FileName
 
-                ' The user already confirmed overwriting in the dialog. The old file is removed
-                ' before the new book is saved.
-                If System.IO.File.Exists(str) Then
-                    System.IO.File.Delete(str)
-                End If
-
                 ' The chosen folder is kept in the registry through SaveSetting, so the next
                 ' export dialog opens there.
                 ExcelpfadKonfiguration = f.DirectoryName
@@ -691,6 +685,11 @@ Partial Public Class AutomatenspezifischFSSUE
                 myStatus.prgStatus.Value = myStatus.prgStatus.Value + 10
                 Application.DoEvents()
 
+                ' The user already confirmed overwriting in the dialog. The old file is removed
+                ' before the new book is saved.
+                If System.IO.File.Exists(str) Then
+                    System.IO.File.Delete(str)
+                End If
                 ' Die Datei wird endgültig gespeichert
                 book.Save(str)
 

@@ -560,9 +560,6 @@ Partial Public Class AutomatenspezifischPL100
 
                 finfo = New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim FilePath As String = SaveFileDialog1.FileName
-                ' Overwriting was already confirmed in the dialog. The old file is removed so Save
-                ' writes a fresh one.
-                If System.IO.File.Exists(FilePath) Then System.IO.File.Delete(FilePath)
 
                 'Hier werden die xls Einstellungen erstellt
                 ExcelpfadKonfiguration = finfo.DirectoryName
@@ -679,6 +676,9 @@ Partial Public Class AutomatenspezifischPL100
 
                 myStatus.prgStatus.Value += 10
 
+                ' Overwriting was already confirmed in the dialog. The old file is removed so Save
+                ' writes a fresh one.
+                If System.IO.File.Exists(FilePath) Then System.IO.File.Delete(FilePath)
                 MyExcel.Save(FilePath)
 
                 myStatus.Close()

@@ -69,8 +69,6 @@ Partial Public Class DosierungHeiss
                 Dim fiExcelfile As New System.IO.FileInfo(SaveFileDialog1.FileName)
                 '--- Dateiname setzen
                 Dim strFile As String = SaveFileDialog1.FileName
-                '--- Datei löschen wenn vorhanden
-                If File.Exists(strFile) Then File.Delete(strFile)
 
                 st.Show()
                 ' The chosen folder is stored before the sheet is written, so the next dialog
@@ -298,6 +296,8 @@ Partial Public Class DosierungHeiss
                 xlsheet.PrintSettings.Landscape = True
                 xlsheet.PrintSettings.PaperKind = System.Drawing.Printing.PaperKind.A4
 
+                '--- Datei löschen wenn vorhanden
+                If File.Exists(strFile) Then File.Delete(strFile)
                 xlbook.Save(strFile)
 
                 ' The status window is closed before the completion message box appears.

@@ -77,11 +77,6 @@ Partial Public Class DosierungHeiss
                 Dim ProductFileinfo As FileInfo = New FileInfo(SaveFileDialog1.FileName)
                 Dim ProductFilename As String = SaveFileDialog1.FileName
 
-                ' Datei löschen wenn vorhanden
-                If File.Exists(ProductFilename) Then
-                    File.Delete(ProductFilename)
-                End If
-
                 ' Pfad speichern
                 ExcelpfadKonfiguration = ProductFileinfo.DirectoryName
                 ' The chosen folder is stored in the registry settings under AppExcel/SectionExcel
@@ -264,6 +259,10 @@ Partial Public Class DosierungHeiss
                 xls.PrintSettings.Landscape = True              '  Querdruck
                 xls.PrintSettings.PaperKind = System.Drawing.Printing.PaperKind.A4 ' DIN A4
 
+                ' Datei löschen wenn vorhanden
+                If File.Exists(ProductFilename) Then
+                    File.Delete(ProductFilename)
+                End If
                 sb.Save(ProductFilename)
 
                 'Meldung Ausgabe fertig
@@ -345,11 +344,6 @@ Partial Public Class DosierungHeiss
 
                 Dim ProductFileinfo As FileInfo = New FileInfo(SaveFileDialog1.FileName)
                 Dim ProductFilename As String = SaveFileDialog1.FileName
-
-                ' Datei löschen wenn vorhanden
-                If File.Exists(ProductFilename) Then
-                    File.Delete(ProductFilename)
-                End If
 
                 ' Pfad speichern
                 ExcelpfadKonfiguration = ProductFileinfo.DirectoryName
@@ -501,6 +495,10 @@ Partial Public Class DosierungHeiss
                 xls.PrintSettings.Landscape = True              '  Querdruck
                 xls.PrintSettings.PaperKind = System.Drawing.Printing.PaperKind.A4 ' DIN A4
 
+                ' Datei löschen wenn vorhanden
+                If File.Exists(ProductFilename) Then
+                    File.Delete(ProductFilename)
+                End If
                 sb.Save(ProductFilename)
 
                 'Meldung Ausgabe fertig

@@ -274,8 +274,8 @@ Partial Public Class InfoCis500
 #Region " ExportOnExcel "
 
     Public Sub ExportOnExcel()
+        Dim Status As New Status
         Try
-            Dim Status As New Status
             Dim MyC1XLBook As New C1XLBook
 
             Dim GrossÜberschriftStyle As New XLStyle(MyC1XLBook)
@@ -317,11 +317,6 @@ Partial Public Class InfoCis500
                 Dim MyfileInfo As New FileInfo(SaveFileDialog1.FileName)
 
                 Dim FileName As String = SaveFileDialog1.FileName
-                ' The dialog has already confirmed overwriting. The old file is removed before the
-                ' book is written, so a failed Save leaves neither version.
-                If File.Exists(FileName) Then
-                    File.Delete(FileName)
-                End If
 
                 ExcelpfadKonfiguration = MyfileInfo.DirectoryName
                 ' The folder is stored in the user's VB program settings in the registry, and the
@@ -421,12 +416,18 @@ Partial Public Class InfoCis500
 
                 System.Windows.Forms.Application.DoEvents()
 
+                ' The dialog has already confirmed overwriting. The old file is removed only here,
+                ' just before the book is written, so a failure above leaves it as it was.
+                If File.Exists(FileName) Then
+                    File.Delete(FileName)
+                End If
                 MyC1XLBook.Save(FileName)
                 Status.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
 
             End If
         Catch ex As Exception
+            Status.Close()
             Meldung(Art.Fehler, "ExcelFehler", ex.Message, ex.StackTrace)
         End Try
 

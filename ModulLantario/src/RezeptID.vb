@@ -183,11 +183,6 @@ Partial Public Class RezeptID
                 Try
                 Dim m_obj As FileInfo = New FileInfo(SaveFileDialog1.FileName)
                 Dim str_saveFileName As String = SaveFileDialog1.FileName
-                ' Any existing file is deleted before saving. OverwritePrompt has already asked
-                ' the operator to confirm this.
-                If System.IO.File.Exists(str_saveFileName) Then
-                    System.IO.File.Delete(str_saveFileName)
-                End If
                 ' The folder is remembered in memory and in the registry, and is used as the
                 ' starting folder for the next export.
                 ExcelpfadKonfiguration = m_obj.DirectoryName
@@ -228,6 +223,11 @@ Partial Public Class RezeptID
                 Application.DoEvents()
 
                 StatusMeld.prgStatus.Value += 10
+                ' Any existing file is deleted before saving. OverwritePrompt has already asked
+                ' the operator to confirm this.
+                If System.IO.File.Exists(str_saveFileName) Then
+                    System.IO.File.Delete(str_saveFileName)
+                End If
                 myBook.Save(str_saveFileName)
                 StatusMeld.Close()
                 StatusMeld.prgStatus.Value += 10

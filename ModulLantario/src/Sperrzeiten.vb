@@ -638,12 +638,6 @@ Sprache:
                 Status.Show()
                 fileInfo = New System.IO.FileInfo(SaveFileDialog1.FileName)
                 filePath = SaveFileDialog1.FileName
-                ' The dialog has already confirmed overwriting, so an existing file of that name
-                ' is removed before the book is saved. A failure before Save therefore leaves no
-                ' file at that path.
-                If System.IO.File.Exists(filePath) Then
-                    System.IO.File.Delete(filePath)
-                End If
                 ExcelpfadKonfiguration = fileInfo.DirectoryName
                 ' The folder is stored with SaveSetting so that the next export's dialog opens
                 ' there through InitialDirectory.
@@ -772,6 +766,12 @@ Sprache:
 
                 System.Windows.Forms.Application.DoEvents()
                 Status.prgStatus.Value += 10
+                ' The dialog has already confirmed overwriting, so an existing file of that name
+                ' is removed only here, just before the book is saved. A failure above leaves it
+                ' as it was.
+                If System.IO.File.Exists(filePath) Then
+                    System.IO.File.Delete(filePath)
+                End If
                 ' Nothing is written to disk before this call.
                 objExcelBuch.Save(filePath)
                 Status.prgStatus.Value += 10

@@ -95,10 +95,6 @@ Partial Public Class ZuordnungHG
                 Dim aktDir As System.IO.FileInfo = New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim str_File As String = SaveFileDialog1.FileName
 
-                If System.IO.File.Exists(str_File) = True Then
-                    System.IO.File.Delete(str_File)
-                End If
-
                 ' The folder is stored in the registry before the export runs, so the next dialog
                 ' opens there even if this export fails.
                 ExcelpfadKonfiguration = aktDir.DirectoryName
@@ -423,6 +419,9 @@ Partial Public Class ZuordnungHG
                 System.Windows.Forms.Application.DoEvents()
                 statusdlg.prgStatus.Value += 10
 
+                If System.IO.File.Exists(str_File) = True Then
+                    System.IO.File.Delete(str_File)
+                End If
                 ' Saving into a file that is still open elsewhere throws; the catch below then
                 ' closes the status dialog and shows a warning.
                 xcelBook.Save(str_File)

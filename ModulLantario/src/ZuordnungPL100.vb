@@ -604,11 +604,6 @@ Partial Public Class ZuordnungPL100
                 statusAnzeige.Show()
                 Dim File As New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim MyDateiName As String = SaveFileDialog1.FileName
-                ' The user has already confirmed overwriting in the dialog, so the old file is
-                ' removed before saving.
-                If System.IO.File.Exists(MyDateiName) Then
-                    System.IO.File.Delete(MyDateiName)
-                End If
                 ExcelpfadKonfiguration = File.DirectoryName
                 ' SaveSetting keeps the chosen folder in the registry for the next export.
                 SaveSetting("AppExcel", "SectionExcel", "KeyExcelKonfiguration", ExcelpfadKonfiguration)
@@ -655,6 +650,11 @@ Partial Public Class ZuordnungPL100
                     statusAnzeige.prgStatus.Value += 15
                     Application.DoEvents()
                 End With
+                ' The user has already confirmed overwriting in the dialog, so the old file is
+                ' removed before saving.
+                If System.IO.File.Exists(MyDateiName) Then
+                    System.IO.File.Delete(MyDateiName)
+                End If
                 book.Save(MyDateiName)
                 statusAnzeige.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), vbInformation)

@@ -730,12 +730,6 @@ Partial Public Class ZuordnungPL_Kombi
                 myFileInfo = New FileInfo(SaveFileDialog1.FileName)                                    ' zugriff auf pfad, verzeichnis und name
                 Dateiname = SaveFileDialog1.FileName                                                  ' Pfad und Name abspeichern
 
-                ' The overwrite was already confirmed in the dialog, so the old file is removed
-                ' before saving.
-                If File.Exists(Dateiname) Then
-                    System.IO.File.Delete(Dateiname)
-                End If
-
                 ExcelpfadKonfiguration = myFileInfo.DirectoryName                                    ' Verzeichnis letzten Speicherort merken
                 ' SaveSetting keeps the last folder in the registry so the next export starts
                 ' there.
@@ -781,6 +775,11 @@ Partial Public Class ZuordnungPL_Kombi
                 Status1.prgStatus.Value += 14
                 Application.DoEvents()
 
+                ' The overwrite was already confirmed in the dialog, so the old file is removed
+                ' before saving.
+                If File.Exists(Dateiname) Then
+                    System.IO.File.Delete(Dateiname)
+                End If
                 Book.Save(Dateiname)
                 Status1.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)

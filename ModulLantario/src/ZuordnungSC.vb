@@ -622,11 +622,6 @@ Partial Public Class ZuordnungSC
 
                 Dim strName As String = SaveFileDialog1.FileName
 
-                ' The dialog has already asked before overwriting, so the old file is removed to
-                ' let book.Save write a new one.
-                If (IO.File.Exists(strName) = True) Then
-                    IO.File.Delete(strName)
-                End If
                 ExcelpfadKonfiguration = fi.DirectoryName
                 ' Remembers the chosen folder so the next export opens there.
                 SaveSetting("AppExcel", "SectionExcel", "KeyExcelKonfiguration", ExcelpfadKonfiguration)
@@ -683,6 +678,11 @@ Partial Public Class ZuordnungSC
                 MeldungStatus.prgStatus.Value = MeldungStatus.prgStatus.Value + 15
 
                 Application.DoEvents()
+                ' The dialog has already asked before overwriting, so the old file is removed to
+                ' let book.Save write a new one.
+                If (IO.File.Exists(strName) = True) Then
+                    IO.File.Delete(strName)
+                End If
                 book.Save(strName)
                 MeldungStatus.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)

@@ -608,11 +608,6 @@ Partial Public Class ZuordnungSC20
                 frmStatus.Show()
                 Dim fi As FileInfo = New FileInfo(SaveFileDialog1.FileName)
                 Dim strFilePath As String = SaveFileDialog1.FileName
-                ' The existing file is deleted before saving, after the overwrite prompt in the
-                ' dialog has been confirmed.
-                If File.Exists(strFilePath) Then
-                    File.Delete(strFilePath)
-                End If
                 ' The chosen folder is remembered in the registry via SaveSetting for the next
                 ' export.
                 ExcelpfadKonfiguration = fi.DirectoryName
@@ -677,6 +672,11 @@ Partial Public Class ZuordnungSC20
                 Next
                 frmStatus.prgStatus.Value += 15
                 Application.DoEvents()
+                ' The existing file is deleted before saving, after the overwrite prompt in the
+                ' dialog has been confirmed.
+                If File.Exists(strFilePath) Then
+                    File.Delete(strFilePath)
+                End If
                 XlBook.Save(strFilePath)
                 frmStatus.Close()
 

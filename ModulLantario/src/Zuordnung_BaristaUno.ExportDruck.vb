@@ -67,13 +67,6 @@ Partial Public Class Zuordnung_BaristaUno
                 Dim fiExcel As New System.IO.FileInfo(SaveFileDialog1.FileName)
                 Dim strExcelFileName As String = SaveFileDialog1.FileName
 
-                ' The user has already confirmed the overwrite through OverwritePrompt. The old
-                ' file is removed before eBook.Save writes the new one.
-                If System.IO.File.Exists(strExcelFileName) Then
-                    'Delete an existing file
-                    System.IO.File.Delete(strExcelFileName)
-                End If
-
                 ' The chosen folder is stored with SaveSetting so that the next export opens in it
                 ' through InitialDirectory.
                 ExcelpfadKonfiguration = fiExcel.DirectoryName
@@ -246,6 +239,12 @@ Partial Public Class Zuordnung_BaristaUno
 
                 statusExcel.prgStatus.Value += 10
 
+                ' The user has already confirmed the overwrite through OverwritePrompt. The old
+                ' file is removed before eBook.Save writes the new one.
+                If System.IO.File.Exists(strExcelFileName) Then
+                    'Delete an existing file
+                    System.IO.File.Delete(strExcelFileName)
+                End If
                 eBook.Save(strExcelFileName)
                 statusExcel.Close()
                 statusExcel.prgStatus.Value += 16

@@ -64,9 +64,6 @@ Partial Public Class zuordnung_dratera
                 Dim fi As System.IO.FileInfo
                 fi = New System.IO.FileInfo(SaveFileDialog1.FileName)
                 strDateiname = SaveFileDialog1.FileName
-                ' The overwrite prompt has already been confirmed, so the old file is removed
-                ' before saving.
-                If System.IO.File.Exists(strDateiname) = True Then System.IO.File.Delete(strDateiname)
                 ExcelpfadKonfiguration = fi.DirectoryName
                 ' The chosen folder is stored in the registry and becomes the start folder of the
                 ' next export.
@@ -206,6 +203,9 @@ Partial Public Class zuordnung_dratera
                 Next z
                 Application.DoEvents()
                 Statusbar.prgStatus.Value += 10
+                ' The overwrite prompt has already been confirmed, so the old file is removed
+                ' before saving.
+                If System.IO.File.Exists(strDateiname) = True Then System.IO.File.Delete(strDateiname)
                 appexcel.Save(strDateiname)
                 Statusbar.Close()
                 Statusbar.prgStatus.Value += 16
