@@ -67,13 +67,13 @@ Partial Public Class AutomatenspezifischFSSUE
     Sub New()
         'Thread mit CultureInfo
         Dim ThreadCulture As CultureInfo = Thread.CurrentThread.CurrentUICulture
-        ' CultureInfo.Name is exactly "de" or "en" only for a neutral culture. A specific culture
-        ' such as "de-DE" matches neither branch. Then CountryCode keeps the raw name, and the
-        ' German and English branches for tooltips, countries and weekdays all stay skipped.
+        ' German and English cultures, neutral or specific such as "de-DE", are mapped by their
+        ' language. Any other culture name is kept as it is, and the German and English branches
+        ' for tooltips, countries and weekdays all stay skipped.
         CountryCode = ThreadCulture.Name
-        If CountryCode = "de" Then
+        If ThreadCulture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf ThreadCulture.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
         InitializeComponent()

@@ -169,12 +169,11 @@ Partial Public Class AutomatenspezifischSC20
         ' This runs before InitializeComponent, so any code reached while the designer builds the
         ' controls already sees the mapped value rather than the culture name.
         CountryCode = Thread.CurrentThread.CurrentUICulture.Name
-        ' CurrentUICulture.Name is just "de" or "en" only for a neutral culture. A specific
-        ' culture such as "de-DE" or "en-US" matches neither test, so CountryCode then keeps the
-        ' raw culture name instead of "Deutsch" or "Englisch".
-        If CountryCode = "de" Then
+        ' The language decides, so a specific culture such as "de-DE" or "en-US" is mapped too.
+        ' Any other culture keeps its raw culture name instead of "Deutsch" or "Englisch".
+        If Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 

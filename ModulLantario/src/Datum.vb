@@ -7,11 +7,11 @@ Partial Public Class Datum
         Dim cinfo As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = cinfo.Name
 
-        ' Only the bare codes "de" and "en" are renamed; a regional name such as "de-DE" is kept
-        ' unchanged.
-        If CountryCode = "de" Then
+        ' The languages "de" and "en" are renamed whatever the region (e.g. "de-DE"); any other
+        ' name is kept unchanged.
+        If cinfo.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf cinfo.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 

@@ -25,11 +25,11 @@ Partial Public Class Hilfe
         Dim nc As Globalization.CultureInfo
         nc = System.Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = nc.Name
-        ' Only the neutral names "de" and "en" are mapped; a specific culture such as "de-DE"
-        ' stays unchanged in CountryCode.
-        If CountryCode = "de" Then
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"); any other
+        ' culture name stays unchanged in CountryCode.
+        If nc.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf nc.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 

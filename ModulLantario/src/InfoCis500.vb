@@ -52,11 +52,11 @@ Partial Public Class InfoCis500
 
         Dim ThisCulture = Thread.CurrentThread.CurrentUICulture()
         CountryCode = ThisCulture.Name()
-        ' This is an exact match on the culture name. A specific culture keeps its own name and
-        ' matches neither language branch used in this class.
-        If CountryCode = "de" Then
+        ' The language decides, so a specific culture such as "de-DE" is mapped too. Any other
+        ' culture keeps its own name and matches neither language branch used in this class.
+        If ThisCulture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf ThisCulture.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 
@@ -475,9 +475,8 @@ Partial Public Class InfoCis500
                 bildzusatz = Variante.m_strValue
             End If
 
-            ' The constructor maps only the exact culture names "de" and "en". For any other name,
-            ' such as "de-DE", neither branch runs, so image names get no prefix and the variant
-            ' label stays empty.
+            ' The constructor maps only German and English cultures. For any other language,
+            ' neither branch runs, so image names get no prefix and the variant label stays empty.
             If CountryCode = "Deutsch" Then
                 strvariante = ""
                 ZusatzIR = "Variante: " & bildzusatz

@@ -97,13 +97,13 @@ Partial Public Class ZuordnungPL100
     Public Sub New()
         MyBase.New()
 
-        ' Only the neutral names "de" and "en" are mapped. A name such as "de-DE" is kept as is
-        ' and matches neither tooltip branch.
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Any other
+        ' name is kept as is and matches neither tooltip branch.
         Dim temp As Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = temp.Name    ' Länderkennung
-        If CountryCode = "de" Then
+        If temp.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf temp.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
         'This call is required by the Windows Form Designer.

@@ -97,17 +97,17 @@ Partial Public Class ZuordnungPL_Kombi
     Private WithEvents newProvider25 As New Provider
 
     ''' <summary>
-    ''' Only the exact culture names "de" and "en" are mapped. A name with a region such as "de-DE"
-    ''' matches neither, and then no tooltips are set.
+    ''' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Any other
+    ''' culture matches neither, and then no tooltips are set.
     ''' </summary>
     Public Sub New()
         Dim myculture As System.Globalization.CultureInfo
         myculture = System.Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = myculture.Name
 
-        If CountryCode = "de" Then
+        If myculture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf myculture.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 

@@ -61,11 +61,11 @@ Partial Public Class ZuordnungSC
 
         Dim getCultureInfo As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
         CountryCode = getCultureInfo.Name
-        ' Only the bare culture names "de" and "en" are mapped. Any other name, such as "de-DE",
-        ' stays as it is, and then no tooltips are set in VisibleChanged.
-        If CountryCode = "de" Then
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Any other
+        ' name stays as it is, and then no tooltips are set in VisibleChanged.
+        If getCultureInfo.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
-        ElseIf CountryCode = "en" Then
+        ElseIf getCultureInfo.TwoLetterISOLanguageName = "en" Then
             CountryCode = "Englisch"
         End If
 

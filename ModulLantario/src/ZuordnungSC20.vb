@@ -66,13 +66,13 @@ Partial Public Class ZuordnungSC20
 
         'Ländercode festlegen--------
         Dim currentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture()
-        ' Only the neutral names "de" and "en" are mapped. A specific culture such as "de-DE"
-        ' matches neither and gets no tooltips.
+        ' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Any other
+        ' culture matches neither and gets no tooltips.
         CountryCode = currentCulture.Name
-        If CountryCode = "de" Then
+        If currentCulture.TwoLetterISOLanguageName = "de" Then
             CountryCode = "Deutsch"
         Else
-            If CountryCode = "en" Then
+            If currentCulture.TwoLetterISOLanguageName = "en" Then
                 CountryCode = "Englisch"
             End If
 

@@ -71,11 +71,11 @@ Partial Public Class Diagramm
 		Dim c As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentUICulture
 
 		CountryCode = c.Name
-		' Only the exact neutral names "de" and "en" are mapped. Specific cultures such as
-		' "de-DE" keep their culture name unchanged.
-		If CountryCode = "de" Then
+		' The languages "de" and "en" are mapped whatever the region (e.g. "de-DE"). Other
+		' cultures keep their culture name unchanged.
+		If c.TwoLetterISOLanguageName = "de" Then
 			CountryCode = "Deutsch"
-		ElseIf CountryCode = "en" Then
+		ElseIf c.TwoLetterISOLanguageName = "en" Then
 			CountryCode = "Englisch"
 		End If
 
