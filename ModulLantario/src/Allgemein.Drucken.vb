@@ -228,6 +228,10 @@ Partial Public Class Allgemein
             YPos = topMargin
 
             ' Set the various font types that we will use
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             printFont = New System.Drawing.Font("Arial", 10)
             ÜberschriftFont = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
             ZwischenüberschriftFont = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)

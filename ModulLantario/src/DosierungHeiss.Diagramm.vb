@@ -353,6 +353,7 @@ Partial Public Class DosierungHeiss
         Try
             Dim printFont As New Font("Arial", 10)
             Dim HeadingFont As New Font("Arial", 10, FontStyle.Bold)
+            Dim TitleFont As New Font("Arial", 12, FontStyle.Underline)
             Dim p1 As Single = e.MarginBounds.Left - 50
             Dim p2 As Single = p1 + 230
             Dim bott As Single = e.MarginBounds.Top - 75
@@ -363,7 +364,7 @@ Partial Public Class DosierungHeiss
                         End Sub
 
             PrintPageNumber += 1
-            e.Graphics.DrawString(MyResourcetext("DosierungHeader"), New Font("Arial", 12, FontStyle.Underline), Brushes.Black, p1 + 100, bott, New StringFormat)
+            e.Graphics.DrawString(MyResourcetext("DosierungHeader"), TitleFont, Brushes.Black, p1 + 100, bott, New StringFormat)
             bott += 30
             Zeile(Label86.Text.Trim, cboProdukt.Text.Trim, HeadingFont)
             If MachTyp <> MACHTYPE_DEF.MT_SiCu Then Zeile(lbWatersumText.Text.Trim, tbWatersum.Text.Trim & " " & lbWatersumUnit.Text.Trim, HeadingFont)
@@ -393,6 +394,9 @@ Partial Public Class DosierungHeiss
                 End If
             Next
             e.HasMorePages = False
+            printFont.Dispose()
+            HeadingFont.Dispose()
+            TitleFont.Dispose()
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
         End Try
@@ -501,6 +505,7 @@ Partial Public Class DosierungHeiss
             For k As Integer = 0 To Werte.Count - 1
                 e.Graphics.DrawString(Werte(k), printFont, Brushes.Black, Spalten(k), bott, New StringFormat)
             Next
+            printFont.Dispose()
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
         End Try
@@ -515,6 +520,7 @@ Partial Public Class DosierungHeiss
             e.Graphics.DrawString(String.Format("{0:0.0}", Produkt.Wartezeit(i) / 10), printFont, Brushes.Black, p1 + 180, bott, New StringFormat)
             e.Graphics.DrawString(MengeText(Produkt, i), printFont, Brushes.Black, p1 + 280, bott, New StringFormat)
             e.Graphics.DrawString(CStr(Produkt.Drehzahl(i)), printFont, Brushes.Black, p1 + 380, bott, New StringFormat)
+            printFont.Dispose()
         Catch ex As Exception
             Fehler.Meldung(Fehler.Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)
         End Try

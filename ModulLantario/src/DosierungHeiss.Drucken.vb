@@ -234,6 +234,11 @@ Partial Public Class DosierungHeiss
 
             ' Drawn on every page, including the last one.
             e.Graphics.DrawString(String.Format("{0}", PrintPageNumber), printFont, Brushes.Black, PageNumberX, PageNumberY, New StringFormat)
+            printFont.Dispose()
+            InfoTextFont.Dispose()
+            InfoTextFontBold.Dispose()
+            InfoHeadingFontBold.Dispose()
+            linepen.Dispose()
 
         Catch ex As Exception
             ' Errors are reported and not rethrown, so the print controller carries on with the
@@ -403,6 +408,11 @@ Partial Public Class DosierungHeiss
                 e.Graphics.DrawString(String.Format("{0}", ExpPrd.Schwenkarmwartezeit), printFont, Brushes.Black, p2, bott, New StringFormat)
                 bott += 15
             End If
+            printFont.Dispose()
+            InfoTextFont.Dispose()
+            InfoTextFontBold.Dispose()
+            InfoHeadingFontBold.Dispose()
+            linepen.Dispose()
 
         Catch ex As Exception
             Meldung(Art.Fehler, "DruckFehler", ex.Message, ex.StackTrace)

@@ -180,6 +180,10 @@ Partial Public Class InfoCis500
             System.Windows.Forms.Application.DoEvents()
             TopMargin1 = TopMargin
 
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
             printFont = New Font("Arial", 10)
             ÜberschriftFont = New Font("Arial", 12, FontStyle.Bold Or FontStyle.Underline)
             ZwischenüberschriftFont = New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline)

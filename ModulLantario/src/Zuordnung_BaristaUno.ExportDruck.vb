@@ -397,6 +397,11 @@ Partial Public Class Zuordnung_BaristaUno
             _yMeasurements = _middleMargin
 
             ' Create the font to print the text.
+            If printFont IsNot Nothing Then printFont.Dispose()
+            If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+            If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+            If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
+            If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
             printFont = New System.Drawing.Font("Arial", 10)
             ÜberschriftFont = New System.Drawing.Font("Arial", 12, Drawing.FontStyle.Underline Or Drawing.FontStyle.Bold)
 

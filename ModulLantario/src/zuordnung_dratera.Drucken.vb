@@ -388,6 +388,11 @@ Partial Public Class zuordnung_dratera
       yPos = topMargin
 
       ' Fonts are created anew for every page event.
+      If printFont IsNot Nothing Then printFont.Dispose()
+      If ÜberschriftFont IsNot Nothing Then ÜberschriftFont.Dispose()
+      If ZwischenüberschriftFont IsNot Nothing Then ZwischenüberschriftFont.Dispose()
+      If ZwischenüberschriftFont1 IsNot Nothing Then ZwischenüberschriftFont1.Dispose()
+      If HeaderFont IsNot Nothing Then HeaderFont.Dispose()
       printFont = New System.Drawing.Font("Arial", 10)
       ÜberschriftFont = New System.Drawing.Font("Arial", 12, _
                                     Drawing.FontStyle.Bold Or _
