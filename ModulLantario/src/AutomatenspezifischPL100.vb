@@ -681,8 +681,8 @@ Partial Public Class AutomatenspezifischPL100
                 If System.IO.File.Exists(FilePath) Then System.IO.File.Delete(FilePath)
                 MyExcel.Save(FilePath)
 
-                myStatus.Close()
                 myStatus.prgStatus.Value += 10
+                myStatus.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
 
             End If

@@ -229,8 +229,8 @@ Partial Public Class RezeptID
                     System.IO.File.Delete(str_saveFileName)
                 End If
                 myBook.Save(str_saveFileName)
-                StatusMeld.Close()
                 StatusMeld.prgStatus.Value += 10
+                StatusMeld.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
                 Catch
                     StatusMeld.Close()

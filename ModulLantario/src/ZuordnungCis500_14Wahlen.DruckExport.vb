@@ -465,9 +465,8 @@ Partial Public Class ZuordnungCis500_14Wahlen
                     IO.File.Delete(fiDateiName1)
                 End If
                 objBook.Save(fiDateiName1)
-                frmStatus.Close()
-
                 frmStatus.prgStatus.Value += 10
+                frmStatus.Close()
 
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If

@@ -741,8 +741,8 @@ Partial Public Class ZuordnungFK
                 End If
                 xlFile.Save(datei)
 
-                t.Close()
                 t.prgStatus.Value += 10
+                t.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
 
             End If

@@ -425,8 +425,8 @@ Partial Public Class ZuordnungHG
                 ' Saving into a file that is still open elsewhere throws; the catch below then
                 ' closes the status dialog and shows a warning.
                 xcelBook.Save(str_File)
-                statusdlg.Close()
                 statusdlg.prgStatus.Value += 16
+                statusdlg.Close()
 
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
 

@@ -246,8 +246,8 @@ Partial Public Class Zuordnung_BaristaUno
                     System.IO.File.Delete(strExcelFileName)
                 End If
                 eBook.Save(strExcelFileName)
-                statusExcel.Close()
                 statusExcel.prgStatus.Value += 16
+                statusExcel.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex As Exception

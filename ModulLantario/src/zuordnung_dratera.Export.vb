@@ -207,8 +207,8 @@ Partial Public Class zuordnung_dratera
                 ' before saving.
                 If System.IO.File.Exists(strDateiname) = True Then System.IO.File.Delete(strDateiname)
                 appexcel.Save(strDateiname)
-                Statusbar.Close()
                 Statusbar.prgStatus.Value += 16
+                Statusbar.Close()
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
             End If
         Catch ex
