@@ -78,6 +78,7 @@ Partial Public Class Allgemein
 
 	Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
 		If disposing Then
+            ToolTipInfo.Dispose()
             If Not (Me.ParentForm Is Nothing) Then
                 obj = Me.ParentForm
             End If

@@ -193,4 +193,8 @@ Partial Public Class Anwahl_Piacere
     End Sub
 
 
+    Private Sub Anwahl_Piacere_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

@@ -265,4 +265,8 @@ Partial Public Class Anwahl_SielCup
         Dim DecimalPlaces As Integer
     End Structure
 
+    Private Sub Anwahl_SielCup_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

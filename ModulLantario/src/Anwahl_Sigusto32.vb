@@ -356,4 +356,8 @@ Wahl12.AnwahlBClick, Wahl13.AnwahlBClick, Wahl14.AnwahlBClick, Wahl15.AnwahlBCli
         End Try
     End Sub
 
+    Private Sub Anwahl_Sigusto32_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

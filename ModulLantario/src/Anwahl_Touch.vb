@@ -889,4 +889,8 @@ Partial Public Class Anwahl_Touch
         End Try
     End Sub
 
+    Private Sub Anwahl_Touch_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

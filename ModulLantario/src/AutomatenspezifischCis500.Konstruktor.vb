@@ -31,6 +31,7 @@ Partial Public Class AutomatenspezifischCis500
     ''' </summary>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             ' components stays Nothing when the designer created no container, and the check
             ' avoids a NullReferenceException.
             If Not (components Is Nothing) Then

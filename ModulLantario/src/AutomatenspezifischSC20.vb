@@ -187,6 +187,7 @@ Partial Public Class AutomatenspezifischSC20
         ' disposing is False when the call comes from the finalizer. Managed members such as
         ' components must then be left alone, because they may already have been finalized.
         If disposing Then
+            ToolTipInfo.Dispose()
             ' This guard keeps Dispose from throwing NullReferenceException when components was
             ' never assigned.
             If Not (components Is Nothing) Then

@@ -7,6 +7,7 @@ Partial Class CustomControl1
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
+                m_ToolTip.Dispose()
                 components.Dispose()
             End If
         Finally

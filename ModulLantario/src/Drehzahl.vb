@@ -118,4 +118,8 @@ Public Class Drehzahl
         lblAnzeige.SetBounds(w * 8 \ 10, 0, w - w * 8 \ 10, h)
     End Sub
 
+    Private Sub Drehzahl_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        tip.Dispose()
+    End Sub
+
 End Class

@@ -139,4 +139,8 @@ Partial Public Class Preisanzeige
             Fehler.Meldung(Fehler.Art.Nachricht, "", ex.Message, ex.StackTrace)
         End Try
     End Sub
+
+    Private Sub Preisanzeige_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
 End Class

@@ -114,4 +114,8 @@ Partial Public Class Sortiergrid
     End Sub
 
 
+    Private Sub Sortiergrid_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

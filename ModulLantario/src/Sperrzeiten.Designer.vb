@@ -6,6 +6,7 @@ Partial Class Sperrzeiten
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If TypeOf Me.ParentForm Is Cis500 Then
                 obj = CType(Me.ParentForm, Cis500)
             ElseIf TypeOf Me.ParentForm Is SC20 Then

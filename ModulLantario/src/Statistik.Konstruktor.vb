@@ -1435,5 +1435,8 @@ Partial Public Class Statistik
     End Sub
 
 
+    Private Sub Statistik_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
 #End Region
 End Class

@@ -109,4 +109,8 @@ Public Class Wahleinstellung
         Next
     End Sub
 
+    Private Sub Wahleinstellung_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        tip.Dispose()
+    End Sub
+
 End Class

@@ -47,4 +47,8 @@ Public Class Wasserlaufzeit
         End Set
     End Property
 
+    Private Sub Wasserlaufzeit_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        tip.Dispose()
+    End Sub
+
 End Class
