@@ -140,4 +140,8 @@ Partial Public Class ZuordnungCis500_14Wahlen
     End Sub
 
 
+    Private Sub ZuordnungCis500_14Wahlen_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

@@ -150,4 +150,8 @@ Partial Public Class ZuordnungCis500_21Wahlen
         End Try
     End Sub
 
+    Private Sub ZuordnungCis500_21Wahlen_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

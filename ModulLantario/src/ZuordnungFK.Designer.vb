@@ -4,6 +4,7 @@ Partial Class ZuordnungFK
     'UserControl overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

@@ -419,4 +419,8 @@ Partial Public Class ZuordnungHG
     Friend WithEvents optPreisliste1 As System.Windows.Forms.RadioButton
     Friend WithEvents optPreisliste2 As System.Windows.Forms.RadioButton
 
+    Private Sub ZuordnungHG_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ToolTipInfo.Dispose()
+    End Sub
+
 End Class

@@ -5,6 +5,7 @@ Partial Class ZuordnungPL100
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
 
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

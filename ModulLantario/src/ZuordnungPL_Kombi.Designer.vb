@@ -4,6 +4,7 @@ Partial Class ZuordnungPL_Kombi
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

@@ -6,6 +6,7 @@ Partial Class ZuordnungSC
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

@@ -10,6 +10,7 @@ Partial Class ZuordnungSC20
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

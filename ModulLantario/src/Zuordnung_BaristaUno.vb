@@ -131,6 +131,7 @@ Partial Public Class Zuordnung_BaristaUno
             ' components is Nothing when the designer has added no components, so the check avoids
             ' a null call. Managed parts are released only when disposing is True.
             If disposing AndAlso components IsNot Nothing Then
+                ToolTipInfo.Dispose()
                 components.Dispose()
             End If
         Finally

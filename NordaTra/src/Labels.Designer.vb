@@ -4,6 +4,7 @@ Partial Public Class Labels
     'UserControl überschreibt den Löschvorgang zum Bereinigen der Komponentenliste.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            ToolTipInfo.Dispose()
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
