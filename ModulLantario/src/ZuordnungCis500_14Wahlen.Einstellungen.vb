@@ -395,14 +395,6 @@ Partial Public Class ZuordnungCis500_14Wahlen
 
     End Sub
 
-    Private Function EntferneSchacht(ByVal Zuordnung As String, ByVal Schacht As String) As String
-        Dim Ergebnis As String = ""
-        For p As Integer = 0 To Len(Zuordnung) \ 2 - 1
-            If Zuordnung.Substring(p * 2, 2) <> Schacht Then Ergebnis += Zuordnung.Substring(p * 2, 2)
-        Next
-        Return Ergebnis + Zuordnung.Substring((Len(Zuordnung) \ 2) * 2)
-    End Function
-
     Public Sub DataSave()
         Dim a As MsgBoxResult
         Try

@@ -328,14 +328,6 @@ Partial Public Class ZuordnungCis500_21Wahlen
         End Try
     End Sub
 
-    Private Function EntferneSchacht(ByVal Zuordnung As String, ByVal Schacht As String) As String
-        Dim Ergebnis As String = ""
-        For p As Integer = 0 To Len(Zuordnung) \ 2 - 1
-            If Zuordnung.Substring(p * 2, 2) <> Schacht Then Ergebnis += Zuordnung.Substring(p * 2, 2)
-        Next
-        Return Ergebnis + Zuordnung.Substring((Len(Zuordnung) \ 2) * 2)
-    End Function
-
     Public Sub DataSave()
         Try
             ' Change markers are cleared whether or not the user accepts. Declined changes are

@@ -179,13 +179,7 @@ Partial Public Class ZuordnungHG
                             If hgNummer <> 89 Then
                                 If MsgBox("Schachtnummer " & hgNummer & " ist bei diesem Automaten nicht zulässig!" & vbNewLine & "Soll dieser Schacht entfernt werden?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                     Dim ZuordBuchstaben As String = String.Format("{0:00}", hgNummer)
-                                    Dim AltZuordnung As String = Schachtzuordnung(NewWahlindex(Wahlnummer))
-                                    Dim NeueZuordnung As String = String.Empty
-                                    For paarIndex As Integer = 0 To AltZuordnung.Length \ 2 - 1
-                                        If AltZuordnung.Substring(paarIndex * 2, 2) <> ZuordBuchstaben Then NeueZuordnung &= AltZuordnung.Substring(paarIndex * 2, 2)
-                                    Next
-                                    If AltZuordnung.Length Mod 2 = 1 Then NeueZuordnung &= AltZuordnung.Substring(AltZuordnung.Length - 1)
-                                    Schachtzuordnung(NewWahlindex(Wahlnummer)) = NeueZuordnung
+                                    Schachtzuordnung(NewWahlindex(Wahlnummer)) = EntferneSchacht(Schachtzuordnung(NewWahlindex(Wahlnummer)), ZuordBuchstaben)
                                     DataCompare(WahlZuSchacht(NewWahlindex(Wahlnummer)), VergleichSchacht(NewWahlindex(Wahlnummer)), Schachtzuordnung(NewWahlindex(Wahlnummer)))
                                 End If
                             End If

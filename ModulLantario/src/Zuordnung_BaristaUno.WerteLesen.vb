@@ -57,13 +57,7 @@ Partial Public Class Zuordnung_BaristaUno
                MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                             instring = String.Format("{0:00}", intHG)
-                            Dim strAlt As String = Schachtzuordnung(Wahlnummer)
-                            Dim strNeu As String = ""
-                            ' Only whole two-digit pairs equal to the shaft are removed.
-                            For p As Integer = 0 To Len(strAlt) \ 2 - 1
-                                If strAlt.Substring(p * 2, 2) <> instring Then strNeu &= strAlt.Substring(p * 2, 2)
-                            Next
-                            Schachtzuordnung(Wahlnummer) = strNeu & Mid(strAlt, (Len(strAlt) \ 2) * 2 + 1)
+                            Schachtzuordnung(Wahlnummer) = EntferneSchacht(Schachtzuordnung(Wahlnummer), instring)
                             DataCompare(WahlZuSchacht(Wahlnummer), VergleichSchacht(Wahlnummer), Schachtzuordnung(Wahlnummer))
                         End If
                     End If

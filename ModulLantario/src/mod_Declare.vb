@@ -112,6 +112,15 @@ Public Module mod_Declare
     Public Function BooleanToString(ByVal Wert As Boolean) As String
         Return MyResourcetext(If(Wert, "ModJa", "ModNein"))
     End Function
+
+    ''' <summary>Removes every whole two-digit shaft entry equal to Schacht from a shaft assignment string.</summary>
+    Public Function EntferneSchacht(ByVal Zuordnung As String, ByVal Schacht As String) As String
+        Dim Ergebnis As String = ""
+        For p As Integer = 0 To Len(Zuordnung) \ 2 - 1
+            If Zuordnung.Substring(p * 2, 2) <> Schacht Then Ergebnis += Zuordnung.Substring(p * 2, 2)
+        Next
+        Return Ergebnis + Zuordnung.Substring((Len(Zuordnung) \ 2) * 2)
+    End Function
 #End Region
 
 #Region "Sielector.ini"

@@ -167,13 +167,7 @@ Partial Public Class zuordnung_dratera
                         If MsgBox("Schachtnummer " & CStr(AktuelleWahl1) & " ist bei diesem Automaten nicht zulässig!" & vbCrLf & "Soll dieser Schacht entfernt werden?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                             Dim b_temp As String = String.Format("{0:00}", AktuelleWahl1)
-                            Dim s_alt As String = Schachtzuordnung(ErmittleEbene, Ebene)
-                            Dim s_neu As String = ""
-                            ' Only whole two-digit pairs equal to the shaft are removed.
-                            For zz As Integer = 0 To Len(s_alt) \ 2 - 1
-                                If s_alt.Substring(zz * 2, 2) <> b_temp Then s_neu &= s_alt.Substring(zz * 2, 2)
-                            Next
-                            Schachtzuordnung(ErmittleEbene, Ebene) = s_neu & Mid(s_alt, (Len(s_alt) \ 2) * 2 + 1)
+                            Schachtzuordnung(ErmittleEbene, Ebene) = EntferneSchacht(Schachtzuordnung(ErmittleEbene, Ebene), b_temp)
                             DataCompare(WahlZuSchacht(ErmittleEbene, Ebene), VergleichSchacht(ErmittleEbene, Ebene), Schachtzuordnung(ErmittleEbene, Ebene))
                         End If
                     End If
