@@ -437,14 +437,13 @@ Partial Public Class ZuordnungCis500_21Wahlen
                 If File.Exists(strExcelFile) Then File.Delete(strExcelFile)
                 objBook.Save(strExcelFile)
 
-                ' The window closes before the last progress step and before the confirmation
-                ' message.
-                objStatus.Close()
-
                 With objStatus
                     .prgStatus.Value += 10
 
                 End With
+                ' The window closes after the last progress step and before the confirmation
+                ' message.
+                objStatus.Close()
 
                 MyMsg(MyResourcetext("Excelnachricht"), MsgBoxStyle.Information)
 
