@@ -59,10 +59,8 @@ Partial Public Class DosierungHeiss
                                 ' DZWarnings has already clamped the speed and written it into
                                 ' Display_Drehzahl, so the next pass of the loop finds this speed
                                 ' in range and moves on to the time checks.
-                                TestStatus = TS_Def.OK
-                            Else
-                                TestStatus = TS_Def.OK
                             End If
+                            TestStatus = TS_Def.OK
 
                         Case TS_Def.WZLZ
                             If Test_WZLZ(Motor) <> -1 Then
