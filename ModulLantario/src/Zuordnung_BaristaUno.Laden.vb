@@ -26,7 +26,7 @@ Partial Public Class Zuordnung_BaristaUno
                 al_prices.Add(CDbl(0)) 'Global declared there mod_Declare.vb
 
             Next
-            For i = 0 To CType(s_selectionTexts, System.Collections.ICollection).Count - 1
+            For i = 0 To s_selectionTexts.Length - 1
                 s_selectionTexts(i) = ""
             Next
 
