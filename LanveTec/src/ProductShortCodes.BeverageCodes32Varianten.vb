@@ -124,13 +124,13 @@ Partial Public Class HGPZKurzbezeichner
         PZFeld(3, 0) = "18" : PZFeld(3, 1) = "CA2g" : PZFeld(3, 2) = "CO2l" : PZFeld(3, 3) = "Kaffee" : PZFeld(3, 4) = "Kaffee" : PZFeld(3, 5) = "14"
         PZFeld(4, 0) = "19" : PZFeld(4, 1) = "CAF3" : PZFeld(4, 2) = "COF3" : PZFeld(4, 3) = "Kaffee" : PZFeld(4, 4) = "Kaffee" : PZFeld(4, 5) = "43"
         PZFeld(5, 0) = "20" : PZFeld(5, 1) = "CA3g" : PZFeld(5, 2) = "CO3l" : PZFeld(5, 3) = "Kaffee" : PZFeld(5, 4) = "Kaffee" : PZFeld(5, 5) = "43"
-        ' The same short code can carry a different table key in another variant. ESCO has key 37
-        ' here and 39 in Variante8501, and CAL has 39 here and 21 there. Keys must not be copied
-        ' across classes.
-        PZFeld(6, 0) = "21" : PZFeld(6, 1) = "ESCO" : PZFeld(6, 2) = "EXCO" : PZFeld(6, 3) = "Esp.Choc" : PZFeld(6, 4) = "Esp.Choc" : PZFeld(6, 5) = "37"
-        PZFeld(7, 0) = "22" : PZFeld(7, 1) = "ESCg" : PZFeld(7, 2) = "EXCl" : PZFeld(7, 3) = "Esp.Choc" : PZFeld(7, 4) = "Esp.Choc" : PZFeld(7, 5) = "37"
-        PZFeld(8, 0) = "23" : PZFeld(8, 1) = "CAL" : PZFeld(8, 2) = "CAL" : PZFeld(8, 3) = "Cafe au l." : PZFeld(8, 4) = "Cafe au l." : PZFeld(8, 5) = "39"
-        PZFeld(9, 0) = "24" : PZFeld(9, 1) = "CALg" : PZFeld(9, 2) = "CALl" : PZFeld(9, 3) = "Cafe au l." : PZFeld(9, 4) = "Cafe au l." : PZFeld(9, 5) = "39"
+        ' The same program number can name another drink in another variant: 21 is ESCO here and
+        ' ESP in Variante8501. The table key in column 5 goes with the drink (ESCO 39, CAL 21), not
+        ' with the row position, so keys must not be copied across classes by row.
+        PZFeld(6, 0) = "21" : PZFeld(6, 1) = "ESCO" : PZFeld(6, 2) = "EXCO" : PZFeld(6, 3) = "Esp.Choc" : PZFeld(6, 4) = "Esp.Choc" : PZFeld(6, 5) = "39"
+        PZFeld(7, 0) = "22" : PZFeld(7, 1) = "ESCg" : PZFeld(7, 2) = "EXCl" : PZFeld(7, 3) = "Esp.Choc" : PZFeld(7, 4) = "Esp.Choc" : PZFeld(7, 5) = "39"
+        PZFeld(8, 0) = "23" : PZFeld(8, 1) = "CAL" : PZFeld(8, 2) = "CAL" : PZFeld(8, 3) = "Cafe au l." : PZFeld(8, 4) = "Cafe au l." : PZFeld(8, 5) = "21"
+        PZFeld(9, 0) = "24" : PZFeld(9, 1) = "CALg" : PZFeld(9, 2) = "CALl" : PZFeld(9, 3) = "Cafe au l." : PZFeld(9, 4) = "Cafe au l." : PZFeld(9, 5) = "21"
         PZFeld(10, 0) = "25" : PZFeld(10, 1) = "CAP1" : PZFeld(10, 2) = "CAP1" : PZFeld(10, 3) = "Cappuccino" : PZFeld(10, 4) = "Cappuccino" : PZFeld(10, 5) = "20"
         PZFeld(11, 0) = "26" : PZFeld(11, 1) = "CP1g" : PZFeld(11, 2) = "CP1l" : PZFeld(11, 3) = "Cappuccino" : PZFeld(11, 4) = "Cappuccino" : PZFeld(11, 5) = "20"
         PZFeld(12, 0) = "27" : PZFeld(12, 1) = "CAP2" : PZFeld(12, 2) = "CAP2" : PZFeld(12, 3) = "Cappuccino" : PZFeld(12, 4) = "Cappuccino" : PZFeld(12, 5) = "20"

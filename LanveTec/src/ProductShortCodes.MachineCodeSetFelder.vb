@@ -53,9 +53,9 @@ Partial Public Class HGPZKurzbezeichner
         Public Class Variante8502
 
             ''' <summary>
-            ''' The codes match Variante8501, but some groups differ. ESCO is group 37 here and 39
-            ''' there, and CAL is 39 here and 21 there, so read the group from the active variant's
-            ''' table.
+            ''' The codes match Variante8501, but some slots hold other drinks: 21 is ESCO here and
+            ''' ESP there, so read the drink from the active variant's table. The group goes with
+            ''' the drink (ESCO 39, CAL 21).
             ''' </summary>
             Public PZFeld(,) As String = {{"15", "CAF1", "COF1", "Kaffee", "Kaffee", "13"}, _
                               {"16", "CA1g", "CO1l", "Kaffee", "Kaffee", "13"}, _
@@ -63,10 +63,10 @@ Partial Public Class HGPZKurzbezeichner
                               {"18", "CA2g", "CO2l", "Kaffee", "Kaffee", "14"}, _
                               {"19", "CAF3", "COF3", "Kaffee", "Kaffee", "43"}, _
                               {"20", "CA3g", "CO3l", "Kaffee", "Kaffee", "43"}, _
-                               {"21", "ESCO", "EXCO", "Esp.Choc", "Esp.Choc", "37"}, _
-                              {"22", "ESCg", "EXCl", "Esp.Choc", "Esp.Choc", "37"}, _
-                              {"23", "CAL", "CAL", "Cafe au l.", "Cafe au l.", "39"}, _
-                              {"24", "CALg", "CALl", "Cafe au l.", "Cafe au l.", "39"}, _
+                               {"21", "ESCO", "EXCO", "Esp.Choc", "Esp.Choc", "39"}, _
+                              {"22", "ESCg", "EXCl", "Esp.Choc", "Esp.Choc", "39"}, _
+                              {"23", "CAL", "CAL", "Cafe au l.", "Cafe au l.", "21"}, _
+                              {"24", "CALg", "CALl", "Cafe au l.", "Cafe au l.", "21"}, _
                               {"25", "CAP1", "CAP1", "Cappuccino", "Cappuccino", "20"}, _
                               {"26", "CP1g", "CP1l", "Cappuccino", "Cappuccino", "20"}, _
                               {"27", "CAP2", "CAP2", "Cappuccino", "Cappuccino", "20"}, _

@@ -37,6 +37,17 @@ Public Class HGPZKurzbezeichnerTests
         Next
     End Sub
 
+    ' Variant 8502 (CIS and CPM): espresso-chocolate and cafe au lait carry their own names, not espresso's.
+    <Fact>
+    Public Sub SetKurzbezeichner_8502EspChocAndCafeAuLaitKeepTheirNames()
+        For Each typ In {MT.MT_CIS, MT.MT_CPM}
+            Dim k As New HGPZKurzbezeichner
+            Assert.True(k.setKurzbezeichner(typ, "8502", 0))
+            Assert.Equal("Esp.Choc", k.HGKurzbezeichner("21").BezeichnungDE)
+            Assert.Equal("Cafe au l.", k.HGKurzbezeichner("23").BezeichnungDE)
+        Next
+    End Sub
+
     <Fact>
     Public Sub SetKurzbezeichner_CooloptionAddsBothColdSlots()
         Dim k As New HGPZKurzbezeichner
