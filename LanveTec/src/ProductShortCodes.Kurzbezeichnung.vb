@@ -164,12 +164,12 @@ Partial Public Class HGPZKurzbezeichner
             Else
                 TDIndex_HG_Ext = HGTDIndex_HG
                 If MachTyp = MACHTYPE_DEF.MT_HPE Then
-                    ' This writes into the shared HGTDIndex_HG array itself, not a copy, so
-                    ' these three rows stay changed on this instance for every later call,
-                    ' whatever the machine type.
-                    HGTDIndex_HG(21, 0) = "Cafe latte" : HGTDIndex_HG(21, 1) = "Cafe latte"
-                    HGTDIndex_HG(30, 0) = "Milch T." : HGTDIndex_HG(30, 1) = "Milk T."
-                    HGTDIndex_HG(32, 0) = "UniMilch" : HGTDIndex_HG(32, 1) = "UniMilk"
+                    ' These three rows are changed in a copy, so HGTDIndex_HG keeps its texts
+                    ' for a later call on this instance with another machine type.
+                    TDIndex_HG_Ext = CType(HGTDIndex_HG.Clone(), String(,))
+                    TDIndex_HG_Ext(21, 0) = "Cafe latte" : TDIndex_HG_Ext(21, 1) = "Cafe latte"
+                    TDIndex_HG_Ext(30, 0) = "Milch T." : TDIndex_HG_Ext(30, 1) = "Milk T."
+                    TDIndex_HG_Ext(32, 0) = "UniMilch" : TDIndex_HG_Ext(32, 1) = "UniMilk"
                 End If
             End If
 

@@ -25,6 +25,15 @@ Public Class HGPZKurzbezeichnerTests
         Assert.Equal("Milch T.", k.HGKurzbezeichner("35").BezeichnungDE)
     End Sub
 
+    ' The HPE milk names stay with HPE: a later call on the same instance for CIS gets the plain names.
+    <Fact>
+    Public Sub SetKurzbezeichner_HpeNamesDoNotCarryOverToNextType()
+        Dim k As New HGPZKurzbezeichner
+        Assert.True(k.setKurzbezeichner(CType(13, MT), "2101", 0))
+        Assert.True(k.setKurzbezeichner(MT.MT_CIS, "7401", 0))
+        Assert.Equal("Cafe au l.", k.HGKurzbezeichner("21").BezeichnungDE)
+    End Sub
+
     ' Variant 8404 (CIS and CPM): the third cappuccino pair has slots 39 and 40 of its own.
     <Fact>
     Public Sub SetKurzbezeichner_8404ThirdCappuccinoHasOwnSlots()
