@@ -273,7 +273,7 @@ Partial Public Class HGPZKurzbezeichner
                             If Not Me.HGKurzbezeichner.ContainsKey(ZuwahlCfg(i, 0)) Then
                                 Me.HGKurzbezeichner.Add(ZuwahlCfg(i, 0), New Kurzbezeichnung(kzb))
                             Else
-                                AnzahlMainSchächte -= CByte(1)
+                                AnzahlZuwahlen -= CByte(1)
                             End If
                         End With
                     Next
