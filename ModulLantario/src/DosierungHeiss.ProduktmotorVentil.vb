@@ -109,12 +109,13 @@ Partial Public Class DosierungHeiss
                 Display_Motornummer(Motor + 2) = MTP_KAFFEE1 And MachTyp <> MACHTYPE_DEF.MT_CFS And MachTyp <> MACHTYPE_DEF.MT_CFT Then
                     Steps = 100 'Drehzahl bei MWK-Dosierung konstant auf 100
                     ' Uses the box value, so the result is in seconds and compares with the
-                    ' run-time box. Setting the amount caps it at what the maximum run time gives,
+                    ' run-time box. Box and amount are capped at what the maximum run time gives,
                     ' e.g. 25 s * 100 * 0.19 = 475.
                     SekundenMitKommastelle = dupProduktmotormenge.Value / (Steps * Round(Display_Kalibrierfaktor(Motor + 2), 3))
                     If Motoreinstellungen.Visible Then
                         If SekundenMitKommastelle > dupProduktmotorlaufzeit.Maximum Then
                             dupProduktmotormenge.Value = Int((dupProduktmotorlaufzeit.Maximum * Steps) * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                            Menge = dupProduktmotormenge.Value * 10
                         End If
                     End If
                     Display_Kalibriermenge(Motor + 2) = Menge

@@ -315,6 +315,22 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Feste_Drehzahl_kappt_Menge_und_Laufzeit_bei_50_Sekunden()
+        Setze("ProduktTyp_15", "00")
+        Setze("Motor_10", "9")
+        Setze("KalMenge_ProduktMotor_9", "050")
+        Zeige(0)
+        Feld(Of CheckBox)("chkKalibrierwerte").Checked = True
+        ' Motor 9 doses at speed 100 with 0.005 per tenth and speed: 30 g would take 60 s.
+        Tippe("dupProduktmotormenge", 30D)
+        Assert.Equal(25D, Feld(Of NumericUpDown)("dupProduktmotormenge").Value)
+        Assert.Equal(50D, Feld(Of NumericUpDown)("dupProduktmotorlaufzeit").Value)
+        Assert.Equal("250", Gespeichert("Mengenwert_15_3"))
+        Assert.Equal("1", Daten("LaufzeitHigh_15_3").m_strValue)
+        Assert.Equal("244", Daten("Laufzeit_15_3").m_strValue)
+    End Sub
+
+    <Fact>
     Public Sub Zweipunktkalibrierung_und_ihre_Umkehrungen()
         Setze("SondereinstellungenG", "128")
         Setze("KalDZ_ProduktMotor_3", "50")
