@@ -93,22 +93,25 @@ Partial Public Class DosierungHeiss
                         ' 0 when it is written below.
                         Ventilmenge = 0
                     End If
+                    ' Without a calibration value the run time stays and only the quantity is
+                    ' stored, as for water products.
                     If Motor = WASSER2INDEX Or Motor = WASSER4INDEX Then
                         DZ1Raststufe = Kalibrierrechnung(Display_Motornummer(1), Display_Motornummer(Motor + 1), Display_Drehzahl(Motor + 1), Display_Laufzeit(Motor + 1) / 10)
                         Kalibliter = Ventilmenge
-                        Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
+                        If DZ1Raststufe <> 0 Then Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
                     ElseIf Motor = WASSER3INDEX Then
                         DZ1Raststufe = Kalibrierrechnung(Display_Motornummer(1), Display_Motornummer(Motor + 1), Display_Drehzahl(Motor + 1), Display_Laufzeit(Motor + 1) / 10)
                         Kalibliter = Ventilmenge
-                        Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
+                        If DZ1Raststufe <> 0 Then Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
                     End If
                 End If
                 dupVentillaufzeit.Value = CDec(Display_Laufzeit(Motor + 1) / 10)
             ElseIf Display_ProduktTyp = 2 Then 'wenn kaltes Wasser
                 ' Cold water uses its own calibration, which does not take the valve number.
+                ' Without a calibration value the run time stays.
                 DZ1Raststufe = Kalibrierrechnung_cool(Display_Motornummer(1), Display_Drehzahl(Motor + 1), Display_Laufzeit(Motor + 1) / 10)
                 Kalibliter = Ventilmenge
-                Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
+                If DZ1Raststufe <> 0 Then Display_Laufzeit(Motor + 1) = ((Kalibliter / DZ1Raststufe) * Display_Laufzeit(Motor + 1))
                 dupVentillaufzeit.Value = CDec(Display_Laufzeit(Motor + 1) / 10)
             End If
             ' Every branch except steam reaches this. For the pre-dose slot on CFS and CFT the

@@ -199,6 +199,19 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Wassermenge_ohne_Kalibrierung_wird_mit_Enter_uebernommen()
+        Setze("Automatentyp", "CFS")
+        Setze("Variante", "8405")
+        Setze("ProduktTyp_15", "00")
+        Setze("Laufzeit_15_11", "000")
+        Zeige()
+        ' The valve has no run time, so the calibration gives 0 for it.
+        Feld(Of NumericUpDown)("dupVentilMenge").Value = 80D
+        Rufe(Feld(Of NumericUpDown)("dupVentilMenge"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+        Assert.Equal("080", Gespeichert("Mengenwert_15_11"))
+    End Sub
+
+    <Fact>
     Public Sub Motorgruppe_wird_durch_eine_andere_ersetzt()
         Zeige()
         Dim Ersatz As ComboBox = Feld(Of ComboBox)("cboErsatzMotor")
@@ -249,6 +262,17 @@ Public Class DosierungTests
         ' 150 ml in 9 s at speed 50: 3 s at 80 give 80 ml.
         Assert.Equal("80", Feld(Of TextBox)("tbWatersum").Text)
         Assert.Equal("02", Gespeichert("ProduktTyp_15"))
+    End Sub
+
+    <Fact>
+    Public Sub Kalte_Wassermenge_ohne_Laufzeit_wird_mit_Enter_uebernommen()
+        Setze("KalDZ_PumpeKalt", "50")
+        Setze("Laufzeit_15_11", "000")
+        Zeige()
+        CType(Teil("tsmKalt"), ToolStripMenuItem).PerformClick()
+        Feld(Of NumericUpDown)("dupVentilMenge").Value = 80D
+        Rufe(Feld(Of NumericUpDown)("dupVentilMenge"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+        Assert.Equal("080", Gespeichert("Mengenwert_15_11"))
     End Sub
 
     ' Stand-in printer: each page is a bitmap.
