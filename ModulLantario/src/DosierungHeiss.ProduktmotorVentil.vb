@@ -92,12 +92,12 @@ Partial Public Class DosierungHeiss
 
 
             If Display_Kalibrierfaktor(Motor + 2) <> 0 Or (boolZweipunktKalib And (i <> 0)) Then
-                ' A zero target takes the stored amount as the difference, so it is not treated as
+                ' A zero target takes the stored amount as a decrease, so it is not treated as
                 ' unchanged.
                 If Menge <> 0 Then
                     Differenz = Menge - Display_Kalibriermenge(Motor + 2)
                 Else
-                    Differenz = Display_Kalibriermenge(Motor + 2)
+                    Differenz = -Display_Kalibriermenge(Motor + 2)
                 End If
 
                 ' Also stops the re-entry when the focused amount box is set from the recomputed

@@ -339,6 +339,16 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Produktmenge_null_setzt_die_Laufzeit_auf_null()
+        Zeige()
+        Feld(Of CheckBox)("chkKalibrierwerte").Checked = True
+        Tippe("dupProduktmotormenge", 0D)
+        Assert.Equal(0D, Feld(Of NumericUpDown)("dupProduktmotormenge").Value)
+        Assert.Equal("000", Gespeichert("Laufzeit_15_12"))
+        Assert.Equal("000", Daten("Mengenwert_15_12").m_strValue)
+    End Sub
+
+    <Fact>
     Public Sub Feste_Drehzahl_kappt_Menge_und_Laufzeit_bei_50_Sekunden()
         Setze("ProduktTyp_15", "00")
         Setze("Motor_10", "9")
