@@ -499,7 +499,7 @@ Partial Public Class DosierungHeiss
             lMenge = 0
             ' The position is 1-based, hence the -1. A position of 0 or one out of range leaves
             ' lMenge at 0.
-            If lPosition > 0 And lPosition < KalXMenge_Produkt.Length Then
+            If lPosition > 0 And lPosition <= KalXMenge_Produkt.Length Then
                 If Not IsNothing(KalXMenge_Produkt(lPosition - 1)) Then
                     lMenge = Convert.ToInt64(KalXMenge_Produkt(lPosition - 1).m_strValue)
                 End If

@@ -766,7 +766,7 @@ Partial Class DosierungHeiss
 
                 Dim motorposition As Integer = Get_MotorPosition(Display_Motornummer(Motor + 2))
 
-                If motorposition > 0 And motorposition < KalXMenge_Produkt.Length Then
+                If motorposition > 0 And motorposition <= KalXMenge_Produkt.Length Then
                     Dim kalibPunkt As Integer = 0
                     If Not IsNothing(KalXMenge_Produkt(motorposition - 1)) Then kalibPunkt = CInt(KalXMenge_Produkt(motorposition - 1).m_strValue)
                     If boolZweipunktKalib And kalibPunkt <> 0 Then

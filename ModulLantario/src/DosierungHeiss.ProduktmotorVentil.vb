@@ -84,7 +84,7 @@ Partial Public Class DosierungHeiss
 
             If PosKurve > 0 Then
                 If Not IsNothing(KalXMenge_Produkt(PosKurve - 1)) Then
-                    If PosKurve > 0 And PosKurve < KalXMenge_Produkt.Length Then
+                    If PosKurve > 0 And PosKurve <= KalXMenge_Produkt.Length Then
                         i = Convert.ToInt64(KalXMenge_Produkt(PosKurve - 1).m_strValue)
                     End If
                 End If

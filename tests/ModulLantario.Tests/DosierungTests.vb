@@ -380,6 +380,27 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Zweipunktkalibrierung_an_der_letzten_Motorposition()
+        Setze("Automatentyp", "HPE")
+        Setze("Variante", "2101")
+        Setze("SondereinstellungenG", "128")
+        Setze("Motor_12", "10")
+        Setze("KalDZ_ProduktMotor_10", "50")
+        Setze("KalMenge_ProduktMotor_10", "250")
+        Setze("KalXMenge_ProduktMotor_10", "400")
+        Zeige()
+        Feld(Of CheckBox)("chkKalibrierwerte").Checked = True
+        Assert.Equal(10.2D, Feld(Of NumericUpDown)("dupProduktmotormenge").Value)
+        Assert.Equal(60D, Feld(Of NumericUpDown)("dupExtraProduktMenge").Maximum)
+        ' 1 + 0.03 * speed per tenth: 6.0 g in 3.0 s need speed 33, and 2.0 s at 33 give 4.0 g.
+        Tippe("dupProduktmotormenge", 6D)
+        Assert.Equal("033", Gespeichert("Drehzahl_15_12"))
+        Assert.Equal("060", Daten("Mengenwert_15_12").m_strValue)
+        Tippe("dupProduktmotorlaufzeit", 2D)
+        Assert.Equal("040", Gespeichert("Mengenwert_15_12"))
+    End Sub
+
+    <Fact>
     Public Sub Zucker_beim_Bruehprodukt_startet_nicht_vor_seinem_Wasser()
         Setze("ProduktTyp_15", "00")
         Setze("Motornummer_15_6", "015")
