@@ -843,7 +843,7 @@ Partial Class DosierungHeiss
         'dupVentilMenge
         '
         resources.ApplyResources(Me.dupVentilMenge, "dupVentilMenge")
-        Me.dupVentilMenge.Maximum = New Decimal(New Integer() {MTP_TROCKENZUCKER, 0, 0, 0})
+        Me.dupVentilMenge.Maximum = New Decimal(New Integer() {999, 0, 0, 0})
         Me.dupVentilMenge.Name = "dupVentilMenge"
         '
         'fraWasserlaufzeit
