@@ -110,18 +110,31 @@ Partial Public Class DosierungHeiss
                     Steps = 100 'Drehzahl bei MWK-Dosierung konstant auf 100
                     ' Uses the box value, so the result is in seconds and compares with the
                     ' run-time box. Box and amount are capped at what the maximum run time gives,
-                    ' e.g. 25 s * 100 * 0.19 = 475.
-                    SekundenMitKommastelle = dupProduktmotormenge.Value / (Steps * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                    ' e.g. 25 s * 100 * 0.19 = 475. With two-point calibration the single factor
+                    ' is 0 and the calibration line at speed 100 takes its place.
+                    If boolZweipunktKalib And Display_ZweipunktKalib(Motor + 2) Then
+                        SekundenMitKommastelle = Produkt_CalcZweipunktLZ(PosKurve - 1, dupProduktmotormenge.Value * 10, Steps) / 10
+                    Else
+                        SekundenMitKommastelle = dupProduktmotormenge.Value / (Steps * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                    End If
                     If Motoreinstellungen.Visible Then
                         If SekundenMitKommastelle > dupProduktmotorlaufzeit.Maximum Then
-                            dupProduktmotormenge.Value = Int((dupProduktmotorlaufzeit.Maximum * Steps) * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                            If boolZweipunktKalib And Display_ZweipunktKalib(Motor + 2) Then
+                                dupProduktmotormenge.Value = Int(Produkt_CalcZweipunktMenge(PosKurve - 1, dupProduktmotorlaufzeit.Maximum * 10, Steps) / 10)
+                            Else
+                                dupProduktmotormenge.Value = Int((dupProduktmotorlaufzeit.Maximum * Steps) * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                            End If
                             Menge = dupProduktmotormenge.Value * 10
                         End If
                     End If
                     Display_Kalibriermenge(Motor + 2) = Menge
                     Display_Mengenwert(Motor + 2) = Display_Kalibriermenge(Motor + 2)
                     ' Run time in tenths, e.g. 500 / (100 * 0.25) = 20, shown as 2.0 s.
-                    Display_Laufzeit(Motor + 2) = Menge / (Steps * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                    If boolZweipunktKalib And Display_ZweipunktKalib(Motor + 2) Then
+                        Display_Laufzeit(Motor + 2) = Produkt_CalcZweipunktLZ(PosKurve - 1, Menge, Steps)
+                    Else
+                        Display_Laufzeit(Motor + 2) = Menge / (Steps * Round(Display_Kalibrierfaktor(Motor + 2), 3))
+                    End If
 
                     If Motoreinstellungen.Visible Then
                         dupProduktmotorlaufzeit.Value = Display_Laufzeit(Motor + 2) / 10

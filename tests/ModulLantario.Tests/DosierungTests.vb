@@ -365,6 +365,21 @@ Public Class DosierungTests
     End Sub
 
     <Fact>
+    Public Sub Feste_Drehzahl_mit_Zweipunktkalibrierung()
+        Setze("ProduktTyp_15", "00")
+        Setze("Motor_10", "9")
+        Setze("SondereinstellungenG", "128")
+        Zeige(0)
+        Feld(Of CheckBox)("chkKalibrierwerte").Checked = True
+        ' Both points of motor 9 give 100 in 100 tenths at speed 100: 5.0 g take 5.0 s.
+        Tippe("dupProduktmotormenge", 5D)
+        Assert.Equal(5D, Feld(Of NumericUpDown)("dupProduktmotormenge").Value)
+        Assert.Equal(5D, Feld(Of NumericUpDown)("dupProduktmotorlaufzeit").Value)
+        Assert.Equal("050", Gespeichert("Laufzeit_15_3"))
+        Assert.Equal("050", Daten("Mengenwert_15_3").m_strValue)
+    End Sub
+
+    <Fact>
     Public Sub Zweipunktkalibrierung_und_ihre_Umkehrungen()
         Setze("SondereinstellungenG", "128")
         Setze("KalDZ_ProduktMotor_3", "50")
