@@ -61,7 +61,7 @@ Partial Public Class AutomatenspezifischCis500
 
             With cboTemperaturerhöhung2
                 .Items.Clear()
-                For i = 0 To E61FLAG_ROW
+                For i = 0 To 20
                     .Items.Add(i)
                 Next
             End With
