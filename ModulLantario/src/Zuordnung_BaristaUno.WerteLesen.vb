@@ -318,9 +318,10 @@ Partial Public Class Zuordnung_BaristaUno
                     Dim prodGruppe As String = Mid(strSchacht, Len(strSchacht) - 1, 2)
                     Dim wahlNr As Integer = -1
                     defaultTexteErsetzt = False
+                    HGBezeichnung = String.Empty
                     'Die RV_File_Variante von mir als Defaultreihenfolge Und grob getestet . Die Dateivariante
                     'versucht Displaybezeichnung aus dem Speicher und danach aus dem Produkte-Container zu holen
-                    'Übergabe hier über 2-stellige Zahl
+                    ' The key is the shaft number without a leading zero ("5", not "05").
                     If prodGruppe <> "00" Then
                         ' Val gives 0 for a group that is not a number, so wahlNr becomes -1 and
                         ' no default is taken.
@@ -328,11 +329,11 @@ Partial Public Class Zuordnung_BaristaUno
                         If wahlNr >= 0 Then
 
 
-                            If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(prodGruppe)) Then
+                            If newKurzbezeichner.HGKurzbezeichner.ContainsKey(Convert.ToString(wahlNr + 1)) Then
                                 If CountryCode = "Deutsch" Then
-                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungDE
+                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(wahlNr + 1)).BezeichnungDE
                                 Else
-                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(prodGruppe)).BezeichnungEN
+                                    HGBezeichnung = newKurzbezeichner.HGKurzbezeichner(Convert.ToString(wahlNr + 1)).BezeichnungEN
                                 End If
                             End If
 

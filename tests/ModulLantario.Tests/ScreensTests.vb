@@ -18,6 +18,8 @@ Public Class ScreensTests
     ' Answers the modal dialogs (see Beantworte); a dialog is closed only once Fertig says so.
     Private ReadOnly Antworten As Timer
     Private Fertig As Func(Of Boolean) = Function() True
+    ' The button the answered dialogs return (OK unless a test needs Yes).
+    Private Antwort As DialogResult = DialogResult.OK
 
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en")
@@ -102,7 +104,7 @@ Public Class ScreensTests
                                    If f.Controls.Cast(Of Control)().Any(Function(c) c.GetType().Name = "MWFFileView") Then
                                        CType(f.AcceptButton, Button).PerformClick()
                                    ElseIf Fertig() Then
-                                       f.DialogResult = DialogResult.OK
+                                       f.DialogResult = Antwort
                                    End If
                                Next
                            End Sub
@@ -216,6 +218,24 @@ Public Class ScreensTests
             Dim Zeile As String = CType(Feld(Screen, "txtDisplay"), TextBox).Lines(0)
             Assert.StartsWith("02:", Zeile)
             Assert.EndsWith(String.Format("{0,4:F}/{1,4:F}", CStr(Formatausgabe(150, 2)), CStr(Formatausgabe(140, 2))), Zeile)
+        End Using
+    End Sub
+
+    ' A Barista Uno (HBU) selection without text whose last shaft is 01 to 09 gets that shaft's text;
+    ' one whose shaft has no text gets none, not the previous selection's.
+    <Fact>
+    Public Sub BaristaUno_DefaultTextOfAShaftBelowTen()
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten, "HBU")
+            Daten("Variante").m_strValue = "BARISTA_UNO"
+            Daten("Wahl_1").m_strValue = "05"
+            Daten("WahlBez_1").m_strValue = ""
+            Daten("Wahl_2").m_strValue = "99"
+            Daten("WahlBez_2").m_strValue = ""
+            Antwort = DialogResult.Yes
+            Zeige(Dialog, "Wahlzuordnung")
+            Assert.Equal("POT", Daten("WahlBez_1").m_strChangedValue)
+            Assert.Equal("", Daten("WahlBez_2").m_strChangedValue)
         End Using
     End Sub
 
