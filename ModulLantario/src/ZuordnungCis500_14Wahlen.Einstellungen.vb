@@ -148,8 +148,8 @@ Partial Public Class ZuordnungCis500_14Wahlen
                             .EvaState = EvaState
                             m = .TabIndex
                             ' Position 3 wins over position 0, which wins over position 2;
-                            ' position 1 is not read. If none of them is 1, the box keeps the
-                            ' state it had for the previously shown level. Under Option Strict Off
+                            ' position 1 is not read. If none of them is 1, the box is set to
+                            ' Unchecked (0, frei). Under Option Strict Off
                             ' the character is converted to a number, so a non-digit throws and
                             ' the remaining boxes stay unset.
                             If WahlStatus(e, m).Substring(3, 1) = 1 Then
@@ -160,6 +160,8 @@ Partial Public Class ZuordnungCis500_14Wahlen
                                 Else
                                     If WahlStatus(e, m).Substring(2, 1) = 1 Then
                                         .CheckState = System.Windows.Forms.CheckState.Indeterminate
+                                    Else
+                                        .CheckState = System.Windows.Forms.CheckState.Unchecked
                                     End If
                                 End If
                             End If

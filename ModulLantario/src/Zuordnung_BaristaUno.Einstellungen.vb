@@ -245,8 +245,8 @@ Partial Public Class Zuordnung_BaristaUno
                         i = ctlWahlenzuordnen.TabIndex
                         ' The lock flag at index 3 is tested first, so it wins over the flags at
                         ' index 0 and index 2. For example, "1011" gives 3, "1010" gives 1 and
-                        ' "0010" gives 2. If no flag is set, the control's CheckState is left as
-                        ' it was. Each status string needs at least four characters.
+                        ' "0010" gives 2. If no flag is set, the control's CheckState is 0
+                        ' (frei). Each status string needs at least four characters.
                         If WahlStatus(i).Substring(3, 1) = 1 Then
                             ' Anwahl gesperrt; halbstunde
                             ctlWahlenzuordnen.CheckState = 3
@@ -255,6 +255,8 @@ Partial Public Class Zuordnung_BaristaUno
                         ElseIf WahlStatus(i).Substring(2, 1) = 1 Then
                             ' Schaltperiode Dauer
                             ctlWahlenzuordnen.CheckState = 2
+                        Else
+                            ctlWahlenzuordnen.CheckState = 0
                         End If
                     End If
                 Next ctl

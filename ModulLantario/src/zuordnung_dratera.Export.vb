@@ -312,13 +312,15 @@ Partial Public Class zuordnung_dratera
                         Schacht = einstellung.TabIndex
                         ' The status string needs at least four digit characters. Position 3 is
                         ' checked first, then 0, then 2. Example: "1001" gives CheckState 3. If
-                        ' none is "1", CheckState keeps its previous value.
+                        ' none is "1", CheckState is 0 (frei).
                         If CDbl(WahlStatus(index, Schacht).Substring(3, 1)) = 1 Then
                             einstellung.CheckState = 3
                         ElseIf CDbl(WahlStatus(index, Schacht).Substring(0, 1)) = 1 Then
                             einstellung.CheckState = 1
                         ElseIf CDbl(WahlStatus(index, Schacht).Substring(2, 1)) = 1 Then
                             einstellung.CheckState = 2
+                        Else
+                            einstellung.CheckState = 0
                         End If
                     End If
                 Next ctlControl

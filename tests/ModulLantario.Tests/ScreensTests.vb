@@ -207,6 +207,43 @@ Public Class ScreensTests
         End Using
     End Sub
 
+    ' Switching the level of the 14 selections and dratera screens shows a lock state "0000" (frei)
+    ' of the other level, not the state of the level shown before.
+    <Theory>
+    <InlineData(Nothing, "ZuordnungCis500_14Wahlen1")>
+    <InlineData("CVT-KP", "Zuordnung_dratera1")>
+    Public Sub Cis500_AssignmentScreens_ShowAFreeSelectionOfTheOtherLevel(ByVal Typ As String, ByVal Name As String)
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten, Typ)
+            Daten("SondereinstellungenF").m_strValue = "0"
+            Daten("SperrenWahl_3").m_strValue = "0010"
+            Zeige(Dialog, "Wahlzuordnung")
+            Dim Screen As Control = CType(Feld(Dialog, Name), Control)
+            Dim We As Wahleinstellung = CType(Feld(Screen, "Wahleinstellung3"), Wahleinstellung)
+            Assert.Equal(2, We.CheckState)
+            CType(Feld(Screen, "chkUm1"), CheckBox).Checked = True
+            Assert.Equal(0, We.CheckState)
+        End Using
+    End Sub
+
+    ' Data received while the Barista Uno (HBU) screen is open shows a lock state now "0000" (frei).
+    <Fact>
+    Public Sub BaristaUno_ReceivedDataShowsAFreeSelection()
+        Dim Daten As CIData = Nothing
+        Using Dialog As BasisDialog = Öffnen("HG2540.dts", Daten, "HBU")
+            Daten("Variante").m_strValue = "BARISTA_UNO"
+            Daten("SperrenWahl_3").m_strValue = "0010"
+            Zeige(Dialog, "Wahlzuordnung")
+            Dim We As Wahleinstellung = CType(Feld(Feld(Dialog, "Zuordnung_BaristaUno1"), "Wahleinstellung3"), Wahleinstellung)
+            Assert.Equal(2, We.CheckState)
+            Daten("SperrenWahl_3").m_strValue = "0000"
+            Dialog.OnReceiveStart()
+            Dialog.OnReceive()
+            Zeige(Dialog, "Wahlzuordnung")
+            Assert.Equal(0, We.CheckState)
+        End Using
+    End Sub
+
     ' The display preview of the dratera screen (CVT-KP) shows the prices of the key pressed.
     <Fact>
     Public Sub Dratera_PreviewShowsThePricesOfThePressedKey()
