@@ -696,7 +696,7 @@ Public Class Meldungcodes
                         Cash = MyResourcetext("strToken")
                         Fehlermaske = Fehlermaske And (Not (TOKEN))
                     End If
-                    If Fehlermaske < TOKEN Then Cash = MyResourcetext("strbar")
+                    If System.Convert.ToInt16(einteilen(3)) < TOKEN Then Cash = MyResourcetext("strbar")
                     ausgeben.Meldungstext = ausgeben.Meldungstext.Replace("(b)", Cash)
                 End If
                 '                            'Parameter '(c)' Zahlungsweise
@@ -880,8 +880,7 @@ Public Class Meldungcodes
                 'Parameter '(b)' Zahlungsweise
                 If Not (ausgeben.Meldungstext.IndexOf("(b)") = (-1)) Then
                     ' Each payment flag that is set appends a resource text, joined by " - ". Its
-                    ' bit is then cleared, so the later tests and the final check see only the
-                    ' remaining bits.
+                    ' bit is then cleared, so the later tests see only the remaining bits.
                     Dim Cash As String
                     Dim Fehlermaske As Integer
                     Cash = String.Empty
@@ -905,9 +904,9 @@ Public Class Meldungcodes
                         Cash &= MyResourcetext("strToken")
                         Fehlermaske = Fehlermaske And Not (TOKEN)
                     End If
-                    ' The cash text is appended whenever the bits still set are below 64, that is,
-                    ' when only bits 0 to 5 remain after the flags above were cleared.
-                    If Fehlermaske < TOKEN Then
+                    ' The cash text is appended only when the payment field itself is below 64, as
+                    ' the sales statistics count cash. A cashless or token payment gets none.
+                    If System.Convert.ToInt16(einteilen(3)) < TOKEN Then
                         If Not (Cash = String.Empty) Then
                             Cash &= " - "
                         End If
