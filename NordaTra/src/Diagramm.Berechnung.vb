@@ -201,11 +201,12 @@ Partial Public Class Diagramm
                             LaufzeitSumme(Label.ProduktIndex) = Dia_Wartezeit(Label.TabIndex) + Dia_Laufzeit(Label.TabIndex)
                         Else
                             'HPE261
-                            If MachTyp = MACHTYPE_DEF.MT_HPE And Dia_Ventillaufzeiten.Count > 0 Then
+                            If MachTyp = MACHTYPE_DEF.MT_HPE And Dia_Ventillaufzeiten.Count > 0 And Dia_Ventillaufzeiten.ContainsKey(Dia_Motornummer(Label.TabIndex)) Then
                                 MotNr = Dia_Motornummer(Label.TabIndex)
-                                ' With HPE and a valve table, the runtime is derived from the
-                                ' quantity. Example: Menge 200 and a table value of 400 give 200 /
-                                ' 40 = 5 seconds, plus the wait.
+                                ' With HPE and a valve table that holds the motor, the runtime is
+                                ' derived from the quantity. Example: Menge 200 and a table value
+                                ' of 400 give 200 / 40 = 5 seconds, plus the wait. A motor missing
+                                ' from the table is timed by the flowmeter, as in MaxVentilZeit.
                                 LaufzeitSumme(Label.ProduktIndex) = CType(Dia_Wartezeit(Label.TabIndex) + Dia_Menge(Label.TabIndex) / (Dia_Ventillaufzeiten(MotNr) / 10), Double)
                             Else
                                 LaufzeitSumme(Label.ProduktIndex) = Dia_Wartezeit(Label.TabIndex) + (Dia_Laufzeit(Label.TabIndex) * FLOWMETER_FAKTOR)

@@ -111,6 +111,18 @@ Public Class DiagrammTests
         Assert.Equal(breite / 1.787 / varifx, d.Dia_Laufzeit(1), 4)
     End Sub
 
+    ' HPE with a valve table that lacks bar 1's motor (0): bar 1 is timed by the flowmeter, as
+    ' without a table, and product 1 (sequence 1) starts after it and is drawn.
+    <Fact>
+    Public Sub HPE_Ventiltabelle_ohne_den_Motor_rechnet_die_Sequenz_mit_der_Laufzeit()
+        Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_HPE, 1)
+        d.Dia_Ventillaufzeiten.Add(5, 400)
+        d.Dia_Menge(1) = 100 : d.Dia_Sequenzindex(1) = 1
+        Zeige(d)
+        Dim varifx = Balken(d, 0).lblWartezeit.Width
+        Assert.Equal(Balken(d, 0).Left + 8 * 1.787 * varifx, Balken(d, 4).Left, 0)
+    End Sub
+
     <Fact>
     Public Sub Ziehen_der_Vordosierzeit_meldet_nur_VordosLZChanged()
         Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_CFS, 0)
