@@ -123,6 +123,18 @@ Public Class DiagrammTests
         Assert.Equal(Balken(d, 0).Left + 8 * 1.787 * varifx, Balken(d, 4).Left, 0)
     End Sub
 
+    ' CVT espresso (Produkttyp 0) with the whitener at bar 7 and dry sugar for Instant3 (bar 14):
+    ' Instant3's bar 13 starts at 0, with the grinder.
+    <Fact>
+    Public Sub CVT_Trockenzucker_bei_Instant3_startet_Instant3_bei_null()
+        Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_CVT, 0)
+        d.Dia_Motornummer(7) = 27 : d.Dia_Laufzeit(7) = 4
+        d.Dia_Motornummer(13) = 5 : d.Dia_Laufzeit(13) = 2 : d.Dia_Bezeichnung(14) = 115
+        d.Produkt(4) = "Instant3" : d.ShowProdukt(4) = True
+        Zeige(d)
+        Assert.Equal(Balken(d, 2).Left, Balken(d, 13).Left)
+    End Sub
+
     <Fact>
     Public Sub Ziehen_der_Vordosierzeit_meldet_nur_VordosLZChanged()
         Dim d = Neu(Diagramm.MACHTYPE_DEF.MT_CFS, 0)
