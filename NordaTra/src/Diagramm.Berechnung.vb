@@ -293,6 +293,8 @@ Partial Public Class Diagramm
                         WeisserZWStart = CType(BrüherStart + Dia_Wartezeit(1) + Dia_Laufzeit(1), Single)
                         If Dia_Bezeichnung(5) = BZ_TROCKENZUCKER Then
                             ZuckerZWStart = 0
+                            ' With dry sugar there is no sugar valve, so Instant3 follows the whitener's.
+                            Instant3Start = WeisserZWStart + MaxVentilZeit(2)
                         Else
                             ZuckerZWStart = WeisserZWStart
 
@@ -302,8 +304,6 @@ Partial Public Class Diagramm
                                 Instant3Start = ZuckerZWStart + MaxVentilZeit(1)
                             End If
                         End If
-                        ' With dry sugar there is no sugar valve, so Instant3 follows the whitener's.
-                        If Dia_Bezeichnung(5) = BZ_TROCKENZUCKER Then Instant3Start = WeisserZWStart + MaxVentilZeit(2)
 
                     ElseIf MachTyp = MACHTYPE_DEF.MT_CVS Then
                         ' On CVS the whitener starts after only the brewer's wait, not after its
