@@ -232,10 +232,9 @@ Partial Public Class ZuordnungCis500_14Wahlen
                     ' filled as well; texts already set are never touched.
                     If StrDisplaybezeichnung(wahl + i) = Nothing Then
                         strTarget = Schachtzuordnung(e, i)
-                        ' Mid is 1-based, so this takes the last two characters, e.g. "0312" gives
-                        ' "12". The assignment needs at least two characters, otherwise Mid throws
-                        ' and the Catch skips all remaining selections of every level.
-                        schachtNummer = Mid(strTarget, Len(strTarget) - 1, 2)
+                        ' This takes the last two characters, e.g. "0312" gives "12". A shorter
+                        ' assignment is taken whole, and an empty one gives no default.
+                        schachtNummer = Microsoft.VisualBasic.Strings.Right(strTarget, 2)
 
                         intIndexBezeichnung = -1
                         Änderung = False

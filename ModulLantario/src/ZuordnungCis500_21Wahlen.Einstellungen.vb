@@ -187,10 +187,9 @@ Partial Public Class ZuordnungCis500_21Wahlen
                     If StrDisplaybezeichnung(E1 + i) = Nothing Then
                         strDis = Schachtzuordnung(t, i)
                         ' Takes the last two characters, which is the last shaft assigned. "0512"
-                        ' gives "12", and "00" means no shaft. Mid raises an error for a string
-                        ' shorter than two characters, and the catch reports it with program
-                        ' abort.
-                        AA = Mid(strDis, Len(strDis) - 1, 2)
+                        ' gives "12", and "00" means no shaft. A shorter string is taken whole, and
+                        ' an empty one gives no default.
+                        AA = Microsoft.VisualBasic.Strings.Right(strDis, 2)
 
                         intI = -1
                         bolTextFound = False

@@ -313,9 +313,8 @@ Partial Public Class Zuordnung_BaristaUno
                 If StrDisplaybezeichnung(i) = Nothing Then
                     Dim strSchacht As String = Schachtzuordnung(i)
                     ' Takes the last two characters, the last shaft assigned, e.g. "0312" gives
-                    ' "12". If the assignment is shorter than two characters, Mid throws, and the
-                    ' Catch ends the loop for the remaining selections.
-                    Dim prodGruppe As String = Mid(strSchacht, Len(strSchacht) - 1, 2)
+                    ' "12". A shorter assignment is taken whole, and an empty one gives no default.
+                    Dim prodGruppe As String = Microsoft.VisualBasic.Strings.Right(strSchacht, 2)
                     Dim wahlNr As Integer = -1
                     defaultTexteErsetzt = False
                     HGBezeichnung = String.Empty

@@ -259,7 +259,8 @@ Public Class ScreensTests
     End Sub
 
     ' A Barista Uno (HBU) selection without text whose last shaft is 01 to 09 gets that shaft's text;
-    ' one whose shaft has no text gets none, not the previous selection's.
+    ' one whose shaft has no text gets none, not the previous selection's; one with no shaft at all
+    ' gets none and leaves the defaults of the selections after it.
     <Fact>
     Public Sub BaristaUno_DefaultTextOfAShaftBelowTen()
         Dim Daten As CIData = Nothing
@@ -269,10 +270,15 @@ Public Class ScreensTests
             Daten("WahlBez_1").m_strValue = ""
             Daten("Wahl_2").m_strValue = "99"
             Daten("WahlBez_2").m_strValue = ""
+            Daten("Wahl_3").m_strValue = ""
+            Daten("WahlBez_3").m_strValue = ""
+            Daten("Wahl_4").m_strValue = "05"
+            Daten("WahlBez_4").m_strValue = ""
             Antwort = DialogResult.Yes
             Zeige(Dialog, "Wahlzuordnung")
             Assert.Equal("POT", Daten("WahlBez_1").m_strChangedValue)
             Assert.Equal("", Daten("WahlBez_2").m_strChangedValue)
+            Assert.Equal("POT", Daten("WahlBez_4").m_strChangedValue)
         End Using
     End Sub
 
