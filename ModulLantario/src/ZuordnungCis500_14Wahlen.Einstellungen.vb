@@ -284,7 +284,7 @@ Partial Public Class ZuordnungCis500_14Wahlen
                                 intIndexBezeichnung = -1
                             End If
                         End If
-                        If Änderung Then
+                        If Änderung And Not IsNothing(Displaybezeichnung(wahl + i)) Then
                             If intIndexBezeichnung = -1 Then
                                 StrDisplaybezeichnung(wahl + i) = " "
                             End If

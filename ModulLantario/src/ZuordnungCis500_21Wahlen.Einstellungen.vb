@@ -230,7 +230,7 @@ Partial Public Class ZuordnungCis500_21Wahlen
                                 intI = -1
                             End If
                         End If
-                        If bolTextFound = True Then
+                        If bolTextFound = True And Not IsNothing(Displaybezeichnung(E1 + i)) Then
                             If intI = -1 Then
                                 StrDisplaybezeichnung(E1 + i) = " "
                             End If

@@ -99,7 +99,7 @@ Partial Public Class ZuordnungHG
 
                     End If
 
-                    If Nullsetzen = True Then
+                    If Nullsetzen = True And Not IsNothing(Displaybezeichnung(Wahlnr)) Then
                         ' Check auf Leerschacht
                         If Schachtnummer = -1 Then
                             StrDisplaybezeichnung(Wahlnr) = " "

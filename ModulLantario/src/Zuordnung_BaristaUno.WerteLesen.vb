@@ -363,7 +363,7 @@ Partial Public Class Zuordnung_BaristaUno
 
                     End If
 
-                    If defaultTexteErsetzt = True Then
+                    If defaultTexteErsetzt = True And Not IsNothing(Displaybezeichnung(i)) Then
                         If wahlNr = -1 Then
                             StrDisplaybezeichnung(i) = " "
                         End If
