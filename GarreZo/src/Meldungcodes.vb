@@ -849,8 +849,10 @@ Public Class Meldungcodes
                 If einteilen(2).Substring(0, 1) = "G" Or einteilen(2).Substring(0, 1) = "S" Then
                     ausgeben.MeldungstextKurz = ausgeben.Meldungstext
                     If einteilen(1) = "1" Then
+                        ausgeben.Aktiv = True
                         ausgeben.Meldungstext &= " - " & MyResourcetext("straufgetreten")
                     Else
+                        ausgeben.Aktiv = False
                         ausgeben.Meldungstext &= " - " & MyResourcetext("strbehoben")
                     End If
                 End If

@@ -53,6 +53,8 @@ Public Class GarreZoTests
         Assert.Equal("EIO", m.Meldungscode)
         Assert.Equal("Full flash in online modul", m.MeldungstextKurz)
         Assert.True(m.Aktiv)
+        ' An HG state event outside the device groups is active when it occurred, too.
+        Assert.True(mel.HGSonstigeMeldung("OAK", "0,1,S1_1").Aktiv)
     End Sub
 
     <Fact>
