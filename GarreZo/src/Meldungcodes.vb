@@ -686,14 +686,14 @@ Public Class Meldungcodes
                         If Not (Cash = String.Empty) Then
                             Cash &= " - "
                         End If
-                        Cash = MyResourcetext("strCashless1")
+                        Cash &= MyResourcetext("strCashless2")
                         Fehlermaske = Fehlermaske And Not (CASHLESS2)
                     End If
                     If (Fehlermaske And (TOKEN)) Then
                         If Not (Cash = String.Empty) Then
                             Cash &= " - "
                         End If
-                        Cash = MyResourcetext("strToken")
+                        Cash &= MyResourcetext("strToken")
                         Fehlermaske = Fehlermaske And (Not (TOKEN))
                     End If
                     If System.Convert.ToInt16(einteilen(3)) < TOKEN Then Cash = MyResourcetext("strbar")

@@ -65,13 +65,15 @@ Public Class GarreZoTests
         Assert.Null(mel.Allgemein("PFV", Nothing).Meldungstext)
     End Sub
 
-    ' A vend paid by the first cashless system (payment 128) is not shown as cash.
+    ' A vend paid by the first cashless system (payment 128) is not shown as cash; the second
+    ' system (256) has its own text, and each payment set is named.
     <Fact>
     Public Sub Verkauf_BargeldlosBezahlt_ZeigtKeineBarzahlung()
         Dim mel As New GarreZo.Meldungcodes
         mel.SetCountryCode(0)
         Assert.EndsWith("Zahlung: BAR", mel.Allgemein("PVD", "S,1,100,3").Meldungstext)
         Assert.EndsWith("Zahlung: CARD BALANCE:  .HK -AKTUELLER SALDO", mel.Allgemein("PVD", "S,1,100,128").Meldungstext)
+        Assert.EndsWith("Zahlung: Karten.ID  .HK-KARTEN.ID - Einzahl-Medaillen, Token", mel.Allgemein("PVD", "S,1,100,320").Meldungstext)
         Assert.EndsWith("Zahlung: CARD BALANCE:  .HK -AKTUELLER SALDO", mel.HGSonstigeMeldung("PVD", "S,1,100,128").Meldungstext)
     End Sub
 
