@@ -896,7 +896,7 @@ Public Class Meldungcodes
                         If Not (Cash = String.Empty) Then
                             Cash &= " - "
                         End If
-                        Cash &= MyResourcetext("strCashless1")
+                        Cash &= MyResourcetext("strCashless2")
                         Fehlermaske = Fehlermaske And Not (CASHLESS2)
                     End If
                     If (Fehlermaske And (TOKEN)) Then

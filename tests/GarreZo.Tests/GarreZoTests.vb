@@ -75,6 +75,7 @@ Public Class GarreZoTests
         Assert.EndsWith("Zahlung: CARD BALANCE:  .HK -AKTUELLER SALDO", mel.Allgemein("PVD", "S,1,100,128").Meldungstext)
         Assert.EndsWith("Zahlung: Karten.ID  .HK-KARTEN.ID - Einzahl-Medaillen, Token", mel.Allgemein("PVD", "S,1,100,320").Meldungstext)
         Assert.EndsWith("Zahlung: CARD BALANCE:  .HK -AKTUELLER SALDO", mel.HGSonstigeMeldung("PVD", "S,1,100,128").Meldungstext)
+        Assert.EndsWith("Zahlung: Karten.ID  .HK-KARTEN.ID", mel.HGSonstigeMeldung("PVD", "S,1,100,256").Meldungstext)
     End Sub
 
     <Fact>
