@@ -862,7 +862,8 @@ Public Class Meldungcodes
                 ''Parameter'(j)'        Konsummenge im Betrag Cent
                 If Not (ausgeben.Meldungstext.IndexOf("(j)") = (-1)) Then ausgeben.Meldungstext = ausgeben.Meldungstext.Replace("(j)", einteilen(2))
                 ''Parameter'(k)'        Konsummenge im Betrag Cent
-                If Not (ausgeben.Meldungstext.IndexOf("(k)") = (-1)) Then ausgeben.Meldungstext = ausgeben.Meldungstext.Replace("(k)", einteilen(3))
+                ' PFT's (k) is the selection, shown one-based further below.
+                If Not (ausgeben.Meldungstext.IndexOf("(k)") = (-1)) And Not Code = "PFT" Then ausgeben.Meldungstext = ausgeben.Meldungstext.Replace("(k)", einteilen(3))
 
                 ''Parameter'(x)'        Konsummenge im Betrag Euro
                 If Not (ausgeben.Meldungstext.IndexOf("(x)") = (-1)) Then ausgeben.Meldungstext = ausgeben.Meldungstext.Replace("(x)", System.Convert.ToInt32(einteilen(2)) / 100)

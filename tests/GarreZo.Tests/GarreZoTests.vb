@@ -78,6 +78,14 @@ Public Class GarreZoTests
         Assert.EndsWith("Zahlung: Karten.ID  .HK-KARTEN.ID", mel.HGSonstigeMeldung("PVD", "S,1,100,256").Meldungstext)
     End Sub
 
+    ' An HG free vend names its selection one-based and its value in euros.
+    <Fact>
+    Public Sub HGFreiverkauf_ZeigtWahlUndWert()
+        Dim mel As New GarreZo.Meldungcodes
+        mel.SetCountryCode(0)
+        Assert.Equal("Freiverkauf auf Wahl 5 - Wert 1.5 Euro", mel.HGSonstigeMeldung("PFT", "S,1,150,4").Meldungstext.Replace(",", "."))
+    End Sub
+
     <Fact>
     Public Sub OnlinemodulErrorcode_WirdNachgeschlagen()
         Dim olm As New GarreZo.OnlinemodulErrorcodes
