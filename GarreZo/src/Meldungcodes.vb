@@ -448,7 +448,7 @@ Public Class Meldungcodes
                          {"PVD", "Verkauf für (x) Euro auf Wahl (y)! Zahlung: (b)", "Vending on selection (y) for (x) Euro! Payment: (b)"},
                          {"PTV", "Verkauf (i) - Guthaben (x) Euro", "Vending (i) - Credit (x) Euro"},
                          {"PFT", "Freiverkauf auf Wahl (k) - Wert (x) Euro", "Free vend on selection (k) - Value (x) Euro"},
-                         {"PFV", "Wert (x) Euro", "Value (y) Euro"},
+                         {"PFV", "Wert (x) Euro", "Value (x) Euro"},
                          {"PVE", "Verkauf (i) - Leeranwahl auf Wahl (z)", "Vending (i) - Selection (z) empty"},
                          {"PVX", "Wahl (y) - KartenID (z) - Zuwahlen (k)", "Selection (y) - cardID (z) - Aditions (k)"},
                          {"PPDC", "Verkauf für (x) Euro (c)-Anteil", "Vending for (x) Euro (c)-Part"},

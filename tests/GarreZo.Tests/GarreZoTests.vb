@@ -84,6 +84,8 @@ Public Class GarreZoTests
         Dim mel As New GarreZo.Meldungcodes
         mel.SetCountryCode(0)
         Assert.Equal("Freiverkauf auf Wahl 5 - Wert 1.5 Euro", mel.HGSonstigeMeldung("PFT", "S,1,150,4").Meldungstext.Replace(",", "."))
+        mel.SetCountryCode(1)
+        Assert.Equal("Value 1.2 Euro", mel.HGSonstigeMeldung("PFV", "S,2,120,0").Meldungstext.Replace(",", "."))
     End Sub
 
     <Fact>
