@@ -154,6 +154,8 @@ Partial Public Class Diagramm
                                     ElseIf MachTyp = MACHTYPE_DEF.MT_CFS Or MachTyp = MACHTYPE_DEF.MT_CFT Then
                                         [Label].IsNachblasen = True
                                         SetLabelParameters([Label], 1, Gr, False, False, False, True)
+                                    Else
+                                        SetLabelParameters([Label], 1, Gr, False, False, False, True)
                                     End If
                                 Else
                                     SetLabelParameters([Label], 1, Gr, False, False, False, True)

@@ -100,6 +100,8 @@ Public Class DiagrammTests
         Maus(lz, "OnMouseMove", breite \ 2 + 3)
         Assert.Equal(breite, lz.Width)
         Assert.Equal(3.0F, d.Dia_Laufzeit(2))
+        ' Bar 4, the second bar of the second product, shows its amount and speed, as in every other product.
+        Assert.EndsWith(" / 0%", Balken(d, 4).lblLaufzeit.Text)
     End Sub
 
     <Fact>
